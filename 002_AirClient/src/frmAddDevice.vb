@@ -1,0 +1,125 @@
+Imports System.Drawing.Imaging
+
+Imports quameVik.Android
+Imports quameVik.Components
+Imports quameVik.CoreModule
+Imports quameVik.CoreFoundation
+Imports quameVik.CoreCefSharp
+Imports System.ComponentModel
+
+
+Public Class frmAddDevice
+    Inherits frmPngBase
+
+    Private Shared instance As frmAddDevice = Nothing
+    Private Shared ReadOnly syncRoot As Object = New Object()
+
+    Private WithEvents wbAddDevice As BrowserTabUserControl
+
+    ''' <summary>
+    ''' Any exception from BringToFront is swallowed, so showing the window never fails because of
+    ''' it.
+    ''' </summary>
+    Protected Overrides Sub OnShown(e As EventArgs)
+        MyBase.OnShown(e)
+        Try
+            Me.BringToFront()
+        Catch
+        End Try
+    End Sub
+
+    Protected Overrides Sub SetInterface()
+        MyBase.SetInterface()
+        Me.SuspendLayout()
+        Dim bt As tbLabel
+        Me.SkPictureBox1.BringToFront()
+        bt = New tbLabel()
+
+        Me.Controls.Add(bt)
+        Me.ResumeLayout(False)
+    End Sub
+
+    ''' <summary>
+    ''' Layout stays suspended while the browser is set up, and ResumeLayout(False) does not force a
+    ''' layout pass straight away.
+    ''' </summary>
+    Protected Overrides Sub InitControls()
+        MyBase.InitControls()
+        Me.SuspendLayout()
+        InitBrowser()
+        Me.ResumeLayout(False)
+    End Sub
+
+    ''' <summary>
+    ''' The lock is taken only while no instance exists yet. The second check inside it keeps two
+    ''' threads that both saw Nothing from each creating a form.
+    ''' </summary>
+    Public Shared Function GetInstance() As frmAddDevice
+        If instance Is Nothing Then
+            SyncLock syncRoot
+                If instance Is Nothing Then
+                    instance = New frmAddDevice
+                End If
+            End SyncLock
+        End If
+
+        Return instance
+    End Function
+
+
+#Region "Add Device"
+    ''' <summary>
+    ''' Mouse capture is released on the browser and its parent first, so the parent window, not the
+    ''' browser, gets the &amp;HA1 message built below.
+    ''' </summary>
+    Private Sub wbAddDevice_MouseDown(c As Object, e As MouseEventArgs) Handles wbAddDevice.MouseDown
+        Dim c1 As Control = c
+        c1.Capture = False
+        Dim c2 As Control = c1.Parent
+        If c2 IsNot Nothing Then
+            c2.Capture = False
+        End If
+        '发送一个窗口消息
+        Dim m As Message = Message.Create(c2.Handle, &HA1, 0, 0)
+        CurrentDefWndproc(m)
+
+    End Sub
+
+    Private Sub wbAddDevice_Navigated(c As Object, e As WebNavigatedEventArgs) Handles wbAddDevice.Navigated
+
+    End Sub
+
+    ''' <summary>
+    ''' StartsWith has already matched, so IndexOf returns 0 and the token is everything after the
+    ''' prefix. With the prefix followed by "abc", the message is "Msg_QRCodeToken", LF, CR, "abc",
+    ''' LF, "QRCode". Cancelling keeps the browser from loading the code address.
+    ''' </summary>
+    Private Sub wbAddDevice_Navigating(c As Object, e As WebNavigatingEventArgs) Handles wbAddDevice.Navigating
+        Dim strUrl As String = e.Url
+        If strUrl.StartsWith(WEB_ADDDEVICE_CODE_HOST) Then
+            frmMain.HandleMsg("Msg_QRCodeToken" & ChrW(10) & ChrW(13) &
+                                    strUrl.Substring(strUrl.IndexOf(WEB_ADDDEVICE_CODE_HOST) + WEB_ADDDEVICE_CODE_HOST.Length()) &
+                                    ChrW(10) & "QRCode")
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub wbAddDevice_OnFrameLoadEnd(c As Object, e As String) Handles wbAddDevice.OnFrameLoadEnd
+    End Sub
+
+    Private Sub wbAddDevice_OnLoadError(c As Object, e As LoadErrorEventArgs) Handles wbAddDevice.OnLoadError
+    End Sub
+
+    Private Sub frmAddDevice_FormClosed(c As Object, e As EventArgs) Handles MyBase.FormClosed
+
+    End Sub
+
+    Private Sub frmAddDevice_Closing(c As Object, e As CancelEventArgs) Handles MyBase.Closing
+    End Sub
+
+    Public Shared Sub UpdateCode(webBrowser As BrowserTabUserControl, code As String)
+    End Sub
+
+#End Region
+
+End Class

@@ -1,0 +1,19 @@
+Imports System.Windows.Forms
+
+Public Class frmNearbyTip
+	Inherits quameVik.Components.tbBaseGuiForm
+
+	Protected Overrides Sub InitControls()
+		MyBase.InitControls()
+
+
+		' A click on the tip label is raised as a click of the whole form, so the form's Click
+		' subscribers see it.
+		AddHandler Me.lblTip.Click, Sub(sender As Object, args As EventArgs) OnClick(args)
+
+		AddHandler btnclose.Click, AddressOf btnClose_Click
+	End Sub
+
+	Private Sub btnClose_Click(c As Object, e As EventArgs)
+	End Sub
+End Class

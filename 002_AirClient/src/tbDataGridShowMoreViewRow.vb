@@ -1,0 +1,52 @@
+Imports System.Drawing.Imaging
+Imports quameVik.Components
+
+Public Class tbDataGridShowMoreViewRow
+    Inherits tbDataGridViewRow
+
+    Public Sub New()
+        Me.IsLoading = False
+    End Sub
+
+    Public Sub New(isGroup As Boolean, groupText As String)
+        MyBase.New(isGroup, groupText)
+        Me.IsLoading = False
+    End Sub
+
+
+    Protected Overrides Sub Paint(graphics As Graphics, clipBounds As Rectangle, rowBounds As Rectangle, rowIndex As Integer, rowState As DataGridViewElementStates, isFirstDisplayedRow As Boolean, isLastVisibleRow As Boolean)
+        Dim currentPageActiveColor As Color = ColorTranslator.FromHtml("#F9F9F9")
+        Dim backColorBrush As New SolidBrush(currentPageActiveColor)
+        graphics.FillRectangle(backColorBrush, rowBounds)
+        Dim showMoreString As String = Lang.T("Clickto_show_more")
+
+        ' Height is measured on the "show more" text only, and the loading text reuses it, so both
+        ' labels sit at the same vertical offset.
+        Dim textHeight As SizeF = graphics.MeasureString(showMoreString, Me.DefaultCellStyle.Font)
+
+
+        Dim fontBrush As New SolidBrush(Color.FromArgb(&H99, &H99, &H99))
+        ' The offset is centred within the row's height. With a 32-pixel row and 15-pixel text,
+        ' (32 - 15) / 2 = 8.5, which becomes 8 when converted to an Integer.
+        Dim fontPoint = New Point(390, (rowBounds.Height - textHeight.Height) / 2)
+        If Me.IsLoading Then
+            showMoreString = Lang.T("Loading")
+            ' The loading text starts 100 pixels further right, at x = 490 instead of 390.
+            fontPoint = New Point(390 + 100, (rowBounds.Height - textHeight.Height) / 2)
+        End If
+
+        graphics.DrawString(showMoreString, Me.DefaultCellStyle.Font, fontBrush, fontPoint)
+    End Sub
+    Public Sub SetLoading()
+        Me.IsLoading = True
+        Me.Height = 32
+        Me.Cells(0).Value = 1
+    End Sub
+    Public Sub SetNormal()
+        Me.IsLoading = False
+        Me.Height = 32
+        Me.Cells(0).Value = 1
+    End Sub
+
+    Public Property IsLoading As Boolean
+End Class

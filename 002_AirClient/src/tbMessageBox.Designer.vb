@@ -1,0 +1,8 @@
+Partial Class tbMessageBox
+    Inherits frmPngBase
+
+    Private Sub InitializeComponent()
+
+    End Sub
+
+End Class

@@ -1,0 +1,70 @@
+Imports quameVik.Android
+
+Public Class ucRemoteSupportHistory
+    Public Event Selected As EventHandler
+    Private mNotify As AirRemoteSupportHistory
+
+    ''' <summary>
+    ''' Returns the same history object passed to the constructor.
+    ''' </summary>
+    Public ReadOnly Property History As AirRemoteSupportHistory
+        Get
+            Return Me.mNotify
+        End Get
+    End Property
+
+    Public Sub New(ByVal history As AirRemoteSupportHistory)
+
+        ' 此调用是设计器所必需的。
+        InitializeComponent()
+
+        ' 在 InitializeComponent() 调用之后添加任何初始化。
+
+        Me.mNotify = history
+
+
+        ' These handlers are attached here rather than through Handles clauses.
+        AddHandler Me.btnRemark.Click, AddressOf btnRemark_Click
+        AddHandler Me.txtRemark.OnInputBox, AddressOf txtRemark_OnInputBox
+    End Sub
+
+    Private Sub ucRemoteSupportHistory_VisibleChanged()
+        Me.btnEdit.Visible = Me.Visible
+    End Sub
+
+    Private Function GetCodeDisplayName(ByVal c As String) As String
+        Return c
+    End Function
+
+    Private Sub btnRemark_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Me.txtRemark.Focus()
+    End Sub
+
+    Private Sub txtRemark_OnInputBox(ByVal sender As Object, ByVal e As EventArgs)
+        ' Opaque ARGB of (249, 249, 249), the remark box colour, so the panel blends with it while
+        ' editing.
+        Me.pnlMain.BackColor = Color.FromArgb(&HFFF9F9F9)
+    End Sub
+
+    ''' <summary>
+    ''' Only restores the panel colour; it does not save the remark text.
+    ''' </summary>
+    Public Sub FinishEditing()
+        Me.pnlMain.BackColor = Color.White
+    End Sub
+
+    Private Sub txtNotifyEditing_Leave()
+        If Me.mNotify.Remark <> Me.txtRemark.Text Then
+            Me.mNotify.Remark = Me.txtRemark.Text
+        End If
+        Me.FinishEditing()
+    End Sub
+
+    Private Sub tbTextBox1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            Me.FinishEditing()
+        End If
+    End Sub
+
+End Class
