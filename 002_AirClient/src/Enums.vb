@@ -395,6 +395,9 @@ Public Enum ModuleType As Integer
     RSConnection = 10
     RSConnectionPrompt = 11
     NoDevice = 12
+    Message = 13
+    NewMessage = 14
+    PrivacyNewMessage = 15
 End Enum
 
 Public Enum NeighborInfoType As Integer
@@ -486,6 +489,7 @@ Public Enum PromptMessageState As Integer
     CtrlKeyDropText = 28
     OpenIMETip = 29
     ExitKioskProcessing = 30
+    Mini = 31
 End Enum
 
 Public Enum PushStep As Integer

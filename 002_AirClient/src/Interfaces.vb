@@ -56,4 +56,9 @@ Public Interface IApplication
     Function GetClickedItemName() As String
     Sub GotoSettings()
     Sub ExitApp()
+    Event DeviceChanged As EventHandler(Of quameVik.Android.AirEventArgs)
+    Event OnDeviceDisconnected As EventHandler(Of quameVik.Android.AirEventArgs)
+    Event AIRDeviceOnlineStatusChanged As EventHandler(Of quameVik.Android.AirDeviceOnlineStatusArgs)
+    ReadOnly Property Alert As App.AppAlert
+    ReadOnly Property Utilities As App.AppUtilities
 End Interface

@@ -105,7 +105,7 @@ Public Class frmAddRSDevice
         Next
     End Sub
 
-    Private Sub wbAddDevice_Navigated(c As Object, e As WebNavigatedEventArgs) Handles wbAddDevice.WebNavigated
+    Private Sub wbAddDevice_Navigated(c As Object, e As WebNavigatedEventArgs) Handles wbAddDevice.Navigated
     End Sub
 
     Private Sub InitDeviceQueryPage()

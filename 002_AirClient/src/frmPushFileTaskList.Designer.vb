@@ -192,10 +192,10 @@ Partial Class frmPushFileTaskList
         'ucPageControl
         '
         Me.ucPageControl.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.ucPageControl.CurrentPageIndex = 0
+        Me.ucPageControl.CurrentPage = 0
         Me.ucPageControl.Location = New System.Drawing.Point(569, 0)
         Me.ucPageControl.Name = "ucPageControl"
-        Me.ucPageControl.PageNumber = 0
+        Me.ucPageControl.TotalPageCount = 0
         Me.ucPageControl.Size = New System.Drawing.Size(1, 1)
         Me.ucPageControl.TabIndex = 0
         '

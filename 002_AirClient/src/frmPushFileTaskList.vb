@@ -137,7 +137,7 @@ Public Class frmPushFileTaskList
             ' so pressing Enter keeps the tasks. If every task is Complete, deletion starts
             ' without asking.
             If blnHasNotCompleteTask AndAlso
-                   MessageBoxEx.Show("A task or tasks is/are incomplete, are you sure you want to delete the task(s)?", "", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button2) = DialogResult.No Then
+                   tbMessageBox.Show("A task or tasks is/are incomplete, are you sure you want to delete the task(s)?", "", MessageBoxButtons.YesNo, tbMessageBoxIcon.Information, MessageBoxDefaultButton.Button2) = DialogResult.No Then
                 Exit Sub
             End If
 

@@ -71,7 +71,7 @@ Public Class ucImeMirrorSelect
     ''' method.
     ''' </summary>
     Public Sub btnIme_Click(sender As Object, e As EventArgs) Handles btnIme.Click, picIme.Click, lblIme.Click
-        SelectedType = ImeMirrorSelectType.Ime
+        SelectedType = ImeMirrorSelectType.AirIME
         RaiseEvent SelectedChanged(Me, New EventArgs)
     End Sub
 

@@ -223,7 +223,7 @@ Public Class ucVNCHintInfo
     Public Property RetryText As String
     Public Property RetryVisible As Boolean = True
     Public Property RetryEnabled As Boolean = True
-    Public Property RetryBackground As AirMirrorHintButtonBg
+    Public Property RetryBackground As HintButtonBackground
     Public Property RetryButtonTextColor As Color
 
 #End Region
@@ -246,7 +246,7 @@ Public Class ucVNCHintInfo
     Public Property LinkViewSettingText As String
     Public Property ScreenShotVisible As Boolean = True
     Public Property ScreenShotEnabled As Boolean = True
-    Public Property ScreenShotBackground As AirMirrorHintButtonBg
+    Public Property ScreenShotBackground As HintButtonBackground
     Public Property ScreenShotTextColor As Color
     Public Property PnlOr As Boolean = True
 

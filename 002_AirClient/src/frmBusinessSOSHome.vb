@@ -1,0 +1,6 @@
+''' <summary>
+''' The remote-support home page that frmRemoteSupportHost keeps.
+''' </summary>
+Public Class frmBusinessSOSHome
+    Inherits Form
+End Class

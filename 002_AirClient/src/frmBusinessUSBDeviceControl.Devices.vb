@@ -1,0 +1,28 @@
+Imports quameVik.Android
+
+Partial Class frmBusinessUSBDeviceControl
+
+    ''' <summary>
+    ''' The list of plugged-in USB devices, one row per device with the UsbDevice as Tag.
+    ''' </summary>
+    Friend WithEvents vTabListView1 As New vTabListView() With {.Dock = DockStyle.Fill}
+
+    ''' <summary>
+    ''' The grid whose rows follow the USB devices.
+    ''' </summary>
+    Private ReadOnly Property dataGridViewSync As tbDataGridView
+        Get
+            Return Me.vTabListView1.tbDataGridView1
+        End Get
+    End Property
+
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        Me.pnlMain.Controls.Add(Me.vTabListView1)
+        MyBase.OnLoad(e)
+    End Sub
+
+    Private Function CreateUSBDeviceInstance(ByVal device As AirDevice) As frmUSBDevice
+        Return New frmDeviceConnect(device)
+    End Function
+
+End Class

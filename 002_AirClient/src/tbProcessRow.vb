@@ -1,0 +1,6 @@
+''' <summary>
+''' Base of the rows that show an item with its progress (device rows).
+''' </summary>
+Public Class tbProcessRow
+    Inherits tbDataGridViewRow
+End Class
