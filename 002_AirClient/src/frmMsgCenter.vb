@@ -243,15 +243,17 @@ Public Class frmMsgCenter
 
 
     Public Sub GotoFileTransfer(ByVal device As AirDevice)
-
+        If device IsNot Nothing Then Call New frmPushFileTaskList(device.DeviceFile).Show(Me)
     End Sub
     Public Sub GotoCallHistory(ByVal device As AirDevice)
     End Sub
 
 
     Public Sub GotoAirMirror(ByVal device As AirDevice, ByVal action As AirMirrorMode)
+        If device IsNot Nothing Then Call New frmVNC(device).Show(Me)
     End Sub
     Public Sub GotoUSBTool(ByVal device As AirDevice)
+        Call New frmBusinessUSBDeviceControl(device).Show(Me)
     End Sub
 
     Public Sub ExitApp() Implements IApplication.ExitApp

@@ -7,6 +7,13 @@ Imports System.Runtime.InteropServices
 Public Class frmVNC
     Inherits Form
 
+    Private ReadOnly mDevice As quameVik.Android.AirDevice
+
+    Public Sub New(ByVal device As quameVik.Android.AirDevice)
+        Me.mDevice = device
+        Me.Text = device.Name
+    End Sub
+
     <DllImport("user32.dll")>
     Private Shared Function GetDC(ByVal hWnd As IntPtr) As IntPtr
     End Function
