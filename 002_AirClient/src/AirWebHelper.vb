@@ -59,6 +59,8 @@ Public Class AirWebHelper
     End Sub
 
     Public Shared Sub InitCef()
+        Dim strFolder As String = AppDomain.CurrentDomain.BaseDirectory
+        quameVik.CoreCefSharp.CefSharpSetting.InitializedSettings(strFolder, Path.Combine(strFolder, "Logs"))
     End Sub
 
     Private Shared Sub initWebDataThread()

@@ -40,10 +40,4 @@ Partial Public Class frmMsgCenter
         Me.pnlContainer.Refresh()
     End Sub
 
-    ''' <summary>
-    ''' Builds the sidebar of modules.
-    ''' </summary>
-    Private Sub LoadControls()
-    End Sub
-
 End Class

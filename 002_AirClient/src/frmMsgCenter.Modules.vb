@@ -1,10 +1,93 @@
-Imports quameVik.Android
-
 ''' <summary>
 ''' The modules of the sidebar that have no Goto method of their own open their screens here, for
 ''' the device selected in the device list.
 ''' </summary>
 Partial Public Class frmMsgCenter
+
+    Private ReadOnly mItems As New List(Of tbRadioButton)
+    Private ReadOnly mUnreadCounts As New Dictionary(Of AirUnreadMsgType, Integer)
+    Private ReadOnly mServices As New System.ComponentModel.Design.ServiceContainer()
+    Private ReadOnly pnlSidebar As New Panel() With {.Dock = DockStyle.Left, .Width = 190}
+    Private WithEvents dgvDevices As New tbDataGridViewEx() With {.Dock = DockStyle.Fill, .ReadOnly = True,
+        .AllowUserToAddRows = False, .RowHeadersVisible = False, .ColumnHeadersVisible = False,
+        .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False,
+        .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill, .BackgroundColor = Color.White}
+
+    ''' <summary>
+    ''' The device chosen in the device list; the modules open for it.
+    ''' </summary>
+    Public ReadOnly Property SelectedDevice As AirDevice
+        Get
+            Return AirMore.CurDevice
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Builds the sidebar of modules and the device list of the account.
+    ''' </summary>
+    Private Sub LoadControls()
+        Me.Controls.Add(Me.pnlSidebar)
+        Me.pnlSidebar.SendToBack()
+        Me.dgvDevices.Columns.Add("colDevice", String.Empty)
+        Me.pnlContainer.Add(Me.dgvDevices)
+        Me.dgvDevices.BringToFront()
+        Me.lblNickname.Text = APP_NAME & " - " & Me.User.UserID
+
+        Dim sz As New Size(190, 36)
+        Me.AddItem(AirModelKey.Devices.ToString(), Me.Language.GetString("Devices"), Me.Font, Nothing, {GetType(tbDataGridViewEx)}, sz, Nothing, AirModelKey.Devices, clickHandler:=Sub() Me.RefreshDeviceList())
+        Me.AddItem(AirModelKey.AddDevice.ToString(), Me.Language.GetString("Add device"), Me.Font, Nothing, {GetType(frmAddDevice)}, sz, Nothing, AirModelKey.AddDevice, clickHandler:=Sub() AppContext.Mainform.OpenNewDevice())
+        Me.AddItem("EditDevice", Me.Language.GetString("Edit device"), Me.Font, Nothing, {GetType(frmEditDevice)}, sz, Nothing, AirModelKey.Devices, clickHandler:=Sub() Me.GotoEditDevice(Me.SelectedDevice))
+        Me.AddItem("RSDevice", Me.Language.GetString("Remote support devices"), Me.Font, Nothing, {GetType(frmAddRSDevice)}, sz, Nothing, AirModelKey.RemoteSupport, clickHandler:=Sub() Me.GotoAddRSDevice())
+        Me.AddItem(AirModelKey.RemoteSupport.ToString(), Me.Language.GetString("Remote support"), Me.Font, Nothing, {GetType(frmRemoteSupportHost)}, sz, Nothing, AirModelKey.RemoteSupport, clickHandler:=Sub() Me.GotoRemoteSupport(Me.SelectedDevice))
+        Me.AddItem(AirModelKey.AirMirror.ToString(), Me.Language.GetString("Remote control"), Me.Font, Nothing, {GetType(frmVNC)}, sz, Nothing, AirModelKey.AirMirror, clickHandler:=Sub() Me.GotoAirMirror(Me.SelectedDevice, AirMirrorMode.Control))
+        Me.AddItem(AirModelKey.Nearby.ToString(), Me.Language.GetString("Nearby Devices"), Me.Font, Nothing, {GetType(frmNearbyDeviceListview)}, sz, Nothing, AirModelKey.Nearby, clickHandler:=Sub() Me.GotoNearby())
+        Me.AddItem(AirModelKey.FileTransfer.ToString(), Me.Language.GetString("Push files"), Me.Font, Nothing, {GetType(frmPushFileTaskList)}, sz, Nothing, AirModelKey.FileTransfer, clickHandler:=Sub() Me.GotoFileTransfer(Me.SelectedDevice))
+        Me.AddItem(AirModelKey.DeleteFiles.ToString(), Me.Language.GetString("Delete files"), Me.Font, Nothing, {GetType(frmPushDeleteStartPush)}, sz, Nothing, AirModelKey.DeleteFiles, clickHandler:=Sub() Me.GotoDeleteFiles(Me.SelectedDevice))
+        Me.AddItem(AirModelKey.USBTool.ToString(), Me.Language.GetString("USB tool"), Me.Font, Nothing, {GetType(frmBusinessUSBDeviceControl)}, sz, Nothing, AirModelKey.USBTool, clickHandler:=Sub() Me.GotoUSBTool(Me.SelectedDevice))
+        Me.mItems(0).Checked = True
+
+        AddHandler Me.User.DevicesChanged, AddressOf User_DevicesChanged
+        Me.RefreshDeviceList()
+    End Sub
+
+    Private Sub User_DevicesChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If Me.IsHandleCreated Then Me.BeginInvoke(New Action(AddressOf Me.RefreshDeviceList))
+    End Sub
+
+    ''' <summary>
+    ''' One group row for the account, then one row a device: name, remark and online state.
+    ''' </summary>
+    Public Sub RefreshDeviceList()
+        Me.dgvDevices.Rows.Clear()
+        Dim lstDevices As List(Of AirDevice) = Me.User.Devices
+        Me.dgvDevices.Rows.Add(New tbDataGridViewContactRow(True, String.Format("{0} ({1})", Me.Language.GetString("My devices"), lstDevices.Count)) With {.Height = 30})
+        For Each dev As AirDevice In lstDevices
+            Dim row As New tbDataGridViewContactRow() With {.tbTitle = dev.Name, .tbRemark = dev.Comment, .Tag = dev, .Height = 48,
+                .tbDeviceOnlineStatues = If(dev.Online, AirDeviceOnlineStatus.Online, AirDeviceOnlineStatus.Offline)}
+            Me.dgvDevices.Rows.Add(row)
+            If AirMore.CurDevice IsNot Nothing AndAlso AirMore.CurDevice.DeviceId = dev.DeviceId Then
+                AirMore.CurDevice = dev
+                Me.dgvDevices.CurrentCell = row.Cells(0)
+            End If
+        Next
+    End Sub
+
+    Private Sub dgvDevices_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvDevices.SelectionChanged
+        Dim dev As AirDevice = TryCast(Me.dgvDevices.CurrentRow?.Tag, AirDevice)
+        If dev IsNot Nothing Then AirMore.CurDevice = dev
+    End Sub
+
+    Private Sub btnclose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnclose.Click
+        Me.ExitApp()
+    End Sub
+
+    Private Sub btnmini_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnmini.Click
+        Me.WindowState = FormWindowState.Minimized
+    End Sub
+
+    Private Sub btnMax_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnMax.Click
+        Me.WindowState = If(Me.WindowState = FormWindowState.Maximized, FormWindowState.Normal, FormWindowState.Maximized)
+    End Sub
 
     Public Sub GotoAddRSDevice()
         frmAddRSDevice.GetInstance().Show(Me)
@@ -12,7 +95,12 @@ Partial Public Class frmMsgCenter
 
     Public Sub GotoEditDevice(ByVal device As AirDevice)
         If device Is Nothing Then Return
-        frmEditDevice.GetInstance(device).ShowDialog(Me)
+        Using frm As frmEditDevice = frmEditDevice.GetInstance(device)
+            If frm.ShowDialog(Me) <> DialogResult.OK Then Return
+            ' The setters save to the service, and the device list follows its change.
+            device.Name = frm.txtName.Text.Trim()
+            device.Comment = frm.txtRemark.Text.Trim()
+        End Using
     End Sub
 
     Public Sub GotoRemoteSupport(ByVal device As AirDevice)

@@ -41,6 +41,8 @@ Public Class frmMsgCenter
     ''' </summary>
     Public Sub New(ByVal socket As AirSocket, Optional ByVal blnCanSendClickData As Boolean = True)
         MyBase.New(socket, blnCanSendClickData)
+        Me.InitializeComponent()
+        Me.Language = LanguageInterface.Instance
     End Sub
 #End Region
 
@@ -58,14 +60,14 @@ Public Class frmMsgCenter
         Dim location As String = System.AppDomain.CurrentDomain.BaseDirectory()
         ' BaseDirectory normally ends with a separator, so the joined path has a doubled
         ' backslash, e.g. "C:\App\" + "\Resources\close.png" gives "C:\App\\Resources\close.png".
-        ' Windows accepts this.
-        pnlinterval.CloseImage = System.Drawing.Image.FromFile(location + "\Resources\close.png")
+        ' Windows accepts this; the backslashes become this system's separator for other systems.
+        pnlinterval.CloseImage = System.Drawing.Image.FromFile((location + "\Resources\close.png").Replace("\", IO.Path.DirectorySeparatorChar))
 
         Dim name As String = System.AppDomain.CurrentDomain.BaseDirectory()
-        pnlinterval.ImageLeft = System.Drawing.Image.FromFile(name + "\Resources\scroll-l.png")
+        pnlinterval.ImageLeft = System.Drawing.Image.FromFile((name + "\Resources\scroll-l.png").Replace("\", IO.Path.DirectorySeparatorChar))
 
         Dim path As String = System.AppDomain.CurrentDomain.BaseDirectory()
-        pnlinterval.ImageRight = System.Drawing.Image.FromFile(path + "\Resources\scroll-r.png")
+        pnlinterval.ImageRight = System.Drawing.Image.FromFile((path + "\Resources\scroll-r.png").Replace("\", IO.Path.DirectorySeparatorChar))
 
         ' The panel is added only after its three images are set, so it is never part of the
         ' container without them.
@@ -203,7 +205,15 @@ Public Class frmMsgCenter
                     , Optional ByVal tag As Object = Nothing _
                     , Optional ByVal blnVisible As Boolean = True _
                     , Optional ByVal blnEnabled As Boolean = True) As tbRadioButton
-
+        Dim rdb As New tbRadioButton() With {.Name = strName, .Text = strText, .Font = fnt, .Image = img, .Size = sz,
+                                             .CheckedImage = imgSelected, .HoverImage = imgHover, .Tag = If(tag, key),
+                                             .Visible = blnVisible, .Enabled = blnEnabled, .Dock = DockStyle.Top}
+        If clickHandler IsNot Nothing Then AddHandler rdb.Click, clickHandler
+        AddHandler rdb.MouseLeave, AddressOf rdb_MouseLeave
+        Me.mItems.Add(rdb)
+        Me.pnlSidebar.Controls.Add(rdb)
+        rdb.BringToFront()
+        Return rdb
     End Function
 
     Private Sub rdb_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
@@ -214,8 +224,11 @@ Public Class frmMsgCenter
 #End Region
 
     Public Function GetClickedItem() As tbRadioButton Implements IApplication.GetClickedItem
+        Return Me.mItems.FirstOrDefault(Function(rdb) rdb.Checked)
     End Function
     Public Function GetClickedItemName() As String Implements IApplication.GetClickedItemName
+        Dim rdb As tbRadioButton = Me.GetClickedItem()
+        Return If(rdb Is Nothing, String.Empty, rdb.Name)
     End Function
     Public Sub GotoSettings() Implements IApplication.GotoSettings
     End Sub
@@ -257,33 +270,42 @@ Public Class frmMsgCenter
     End Sub
 
     Public Sub ExitApp() Implements IApplication.ExitApp
-
+        RaiseEvent OnCloseMainForm(Me, EventArgs.Empty)
+        Application.Exit()
     End Sub
 
     Public ReadOnly Property Socket As AirSocket
         Get
+            Return Me.mSocket
         End Get
     End Property
 
     Public ReadOnly Property User As AirUser
         Get
+            Return Me.mSocket.User
         End Get
     End Property
 
 #Region "Service Provider Implementors"
     Public Sub AddService(ByVal serviceType As Type, ByVal serviceInstance As Object) Implements IServiceContainer.AddService
+        Me.mServices.AddService(serviceType, serviceInstance)
     End Sub
     Public Sub AddService(ByVal serviceType As Type, ByVal serviceInstance As Object, ByVal promote As Boolean) Implements IServiceContainer.AddService
+        Me.mServices.AddService(serviceType, serviceInstance, promote)
     End Sub
 
     Public Sub AddService(ByVal serviceType As System.Type, ByVal callback As System.ComponentModel.Design.ServiceCreatorCallback) Implements System.ComponentModel.Design.IServiceContainer.AddService
+        Me.mServices.AddService(serviceType, callback)
     End Sub
     Public Sub AddService(ByVal serviceType As System.Type, ByVal callback As System.ComponentModel.Design.ServiceCreatorCallback, ByVal promote As Boolean) Implements System.ComponentModel.Design.IServiceContainer.AddService
+        Me.mServices.AddService(serviceType, callback, promote)
     End Sub
 
     Public Sub RemoveService(ByVal serviceType As System.Type) Implements System.ComponentModel.Design.IServiceContainer.RemoveService
+        Me.mServices.RemoveService(serviceType)
     End Sub
     Public Sub RemoveService(ByVal serviceType As System.Type, ByVal promote As Boolean) Implements System.ComponentModel.Design.IServiceContainer.RemoveService
+        Me.mServices.RemoveService(serviceType, promote)
     End Sub
 
     ''' <summary>
@@ -292,7 +314,7 @@ Public Class frmMsgCenter
     ''' <param name="serviceType"></param>
     ''' <returns></returns>
     Public Function GetService(ByVal serviceType As System.Type) As Object Implements System.IServiceProvider.GetService
-
+        Return Me.mServices.GetService(serviceType)
     End Function
 
 #End Region
@@ -343,6 +365,16 @@ Public Class frmMsgCenter
     End Sub
 
     Private Sub ConnectFailureGuide_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ' The guide drops down under the button; it closes when it loses the focus, and Retry
+        ' connects again.
+        Dim frm As New frmConnectFailedGuide(Me, ModuleType.NewMessage) With {.StartPosition = FormStartPosition.Manual, .CanRetry = True}
+        frm.Location = Me.btnConnectFailureGuide.PointToScreen(New Point(0, Me.btnConnectFailureGuide.Height))
+        AddHandler frm.Deactivate, Sub() frm.Close()
+        AddHandler frm.OnRetry, Sub()
+                                    frm.Close()
+                                    Me.Socket?.Connect()
+                                End Sub
+        frm.Show(Me)
     End Sub
 
     Private Sub Floating_Click(ByVal sender As Object, ByVal e As EventArgs)
@@ -362,10 +394,15 @@ Public Class frmMsgCenter
 
     '消息总数
     Private Sub Socket_UnreadMsgReceived(ByVal sender As Object, ByVal e As AirUnreadMsgArgs)
-
+        Me.BeginInvoke(New Action(Sub() Me.UpdateUnreadMsgCount(e.MsgType, e.Count)))
     End Sub
     '消息数
     Private Sub UpdateUnreadMsgCount(ByVal msgType As quameVik.Android.AirUnreadMsgType, ByVal count As Integer)
+        Me.mUnreadCounts(msgType) = count
+        Dim rdb As tbRadioButton = Me.mItems.FirstOrDefault(Function(item) item.Name = AirModelKey.Devices.ToString())
+        If rdb Is Nothing Then Return
+        Dim intTotal As Integer = Me.mUnreadCounts.Values.Sum()
+        rdb.Text = Me.Language.GetString("Devices") & If(intTotal > 0, " (" & intTotal & ")", String.Empty)
     End Sub
 
     Private Sub Socket_OnSettingsChanged(ByVal sender As Object, ByVal e As SettingsChangedEventArgs)

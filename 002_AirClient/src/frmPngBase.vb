@@ -9,7 +9,7 @@ Public Class frmPngBase
     Public Event DeviceConnected As EventHandler(Of AirEventArgs)
 
     Private mDevice As AirDevice
-    Private mSocket As AirSocket
+    Protected mSocket As AirSocket
     Private mblnCanSendClickData As Boolean = True
     Private mblnInited As Boolean
     Private mlblTitle As TitleLabel
@@ -47,9 +47,12 @@ Public Class frmPngBase
 #End Region
 
 #Region "Properties"
+    ''' <summary>
+    ''' The device the form was made for; a form made without one works on the current device.
+    ''' </summary>
     Public ReadOnly Property Device As AirDevice
         Get
-            Return Me.mDevice
+            Return If(Me.mDevice, AirMore.CurDevice)
         End Get
     End Property
 
@@ -223,7 +226,7 @@ Public Class frmPngBase
         Public Property Switch As Boolean
     End Class
 
-    ''' <summary>Notices shown over a form; Remove dismisses the latest one.</summary>
+    ''' <summary>Notices shown over a form; Remove dismisses the latest one (the Yes and No handlers call it).</summary>
     Public Class KeyFormController
         Public Event Yes As EventHandler
         Public Event No As EventHandler
@@ -242,7 +245,6 @@ Public Class frmPngBase
             For i As Integer = 0 To lstText.Count - 1
                 Dim btn As New Button() With {.Text = lstText(i), .Size = New Size(70, 26), .Location = New Point(160 - i * 78, 56), .Tag = i}
                 AddHandler btn.Click, Sub(s, e)
-                                          Me.Remove()
                                           If CInt(DirectCast(s, Control).Tag) = 0 Then RaiseEvent Yes(Me, e) Else RaiseEvent No(Me, e)
                                       End Sub
                 pnl.Controls.Add(btn)

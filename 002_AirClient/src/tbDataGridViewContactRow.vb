@@ -400,7 +400,23 @@ Public Class tbDataGridViewContactRow : Inherits tbProcessRow
         ' The base row does all the drawing. Extra painting belongs after this call so it
         ' lands on top of the base output.
         MyBase.Paint(graphics, clipBounds, rowBounds, rowIndex, rowState, isFirstDisplayedRow, isLastVisibleRow)
-
+        Dim fnt As Font = If(Me.mTitleFont, Me.DataGridView.Font)
+        Dim clrText As Color = If(rowState.HasFlag(DataGridViewElementStates.Selected), Me.DataGridView.DefaultCellStyle.SelectionForeColor, Me.DataGridView.DefaultCellStyle.ForeColor)
+        Dim intLeft As Integer = rowBounds.Left + Math.Max(Me.mTitleLeft, 12)
+        If String.IsNullOrEmpty(Me.tbTitle) Then
+            Using fntGroup As New Font(If(Me.tbGroupTextFont, fnt), FontStyle.Bold)
+                TextRenderer.DrawText(graphics, Me.tbText, fntGroup, New Point(intLeft, rowBounds.Top + (rowBounds.Height - fntGroup.Height) \ 2), If(Me.tbGroupTextForeColor.IsEmpty, clrText, Me.tbGroupTextForeColor))
+            End Using
+            Return
+        End If
+        TextRenderer.DrawText(graphics, Me.tbTitle, fnt, New Point(intLeft, rowBounds.Top + 6), If(Me.tbTextForeColor.IsEmpty, clrText, Me.tbTextForeColor))
+        TextRenderer.DrawText(graphics, Me.tbRemark, fnt, New Point(intLeft, rowBounds.Top + 8 + fnt.Height), Color.Gray)
+        If Me.tbDrawDeviceStatus Then
+            Dim clrStatus As Color = If(Me.tbDeviceOnlineStatues = AirDeviceOnlineStatus.Online, Color.LimeGreen, Color.Silver)
+            Using brush As New SolidBrush(clrStatus)
+                graphics.FillEllipse(brush, rowBounds.Right - 24, rowBounds.Top + (rowBounds.Height - 10) \ 2, 10, 10)
+            End Using
+        End If
 
     End Sub
 

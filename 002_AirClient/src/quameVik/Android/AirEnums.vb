@@ -44,6 +44,9 @@ Namespace Global.quameVik.Android
         AirMirror = 3
         RemoteSupport = 4
         Nearby = 5
+        AddDevice = 6
+        DeleteFiles = 7
+        USBTool = 8
     End Enum
 
     ''' <summary>

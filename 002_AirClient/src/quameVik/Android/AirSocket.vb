@@ -39,6 +39,17 @@ Namespace Global.quameVik.Android
             Host.Start()
         End Sub
 
+        ''' <summary>
+        ''' Stops following the service's pushes.
+        ''' </summary>
+        Public Sub Close()
+            If Not Me.IsConnected Then Return
+            RemoveHandler Host.UnreadMessages, AddressOf Me.Host_UnreadMessages
+            RemoveHandler Host.SettingChanged, AddressOf Me.Host_SettingChanged
+            Host.Stop()
+            Me.mUser = Nothing
+        End Sub
+
         Private Sub Host_UnreadMessages(ByVal strType As String, ByVal intCount As Integer)
             Dim msgType As AirUnreadMsgType = AirUnreadMsgType.Message
             [Enum].TryParse(strType, True, msgType)
