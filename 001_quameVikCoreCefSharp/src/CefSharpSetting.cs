@@ -8,6 +8,7 @@ using CefSharp;
 using CefSharp.Internals;
 using CefSharp.Core;
 using CefSharp.WinForms;
+using CefLogSeverity = CefSharp.LogSeverity;
 
 namespace quameVik.CoreCefSharp
 {

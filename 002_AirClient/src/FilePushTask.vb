@@ -15,4 +15,6 @@ Public Class FilePushTask
     Public Property FileCount As Integer
     Public Property CurFileIndex As Integer
     Public Property FileName As String
+    Public Property ChooseTime As String
+    Public Property Scope As String
 End Class

@@ -18,6 +18,11 @@ Public Class AirMirrorView
 
         Public Sub New(dev As AirDevice, view As System.Windows.Forms.Control)
             Host = view
+            AddHandler view.MouseEnter, AddressOf OnMouseEnter
+            AddHandler view.MouseLeave, AddressOf OnMouseLeave
+            AddHandler view.MouseDown, AddressOf OnMouseDown
+            AddHandler view.MouseMove, AddressOf OnMouseMove
+            AddHandler view.MouseUp, AddressOf OnMouseUp
         End Sub
 
         Public Sub Dispose()

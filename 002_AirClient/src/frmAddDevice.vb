@@ -111,7 +111,7 @@ Public Class frmAddDevice
     End Sub
 
     Private Sub frmAddDevice_FormClosed(c As Object, e As EventArgs) Handles MyBase.FormClosed
-
+        instance = Nothing
     End Sub
 
     Private Sub frmAddDevice_Closing(c As Object, e As CancelEventArgs) Handles MyBase.Closing

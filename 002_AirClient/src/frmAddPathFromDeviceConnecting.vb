@@ -16,6 +16,8 @@ Public Class frmAddPathFromDeviceConnecting
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         AddHandler UcPushFileStep1.OnOK, AddressOf UcPushFileStep1_OnOK
         AddHandler UcPushFileStep1.OnCancel, AddressOf UcPushFileStep1_OnCancel
+        AddHandler btnOK.Click, AddressOf UcPushFileStep1_OnOK
+        AddHandler btnCancel.Click, AddressOf UcPushFileStep1_OnCancel
         ' Handlers are attached first so any OK or Cancel raised during Initialize still reaches
         ' the form.
         UcPushFileStep1.Initialize(application, dev)

@@ -57,20 +57,40 @@ Public Class frmAddPathFromDeviceSelectedDevice
         ' The base lblTitle shows the title instead. This label stays only as a position anchor,
         ' and SetInterface still reads its Location while it is hidden.
         lblAddFileTitle.Visible = False
+        Me.InitDeviceList()
 
     End Sub
 
     Private Sub InitDeviceList()
+        Me.lvw = Me.CreateListView(Nothing, Nothing)
+        Me.lvw.Columns.Add(New OLVColumn(Me.Language.GetString("Name"), "DeviceName") With {.Name = COL_NAME, .Width = 170})
+        Me.lvw.Columns.Add(New OLVColumn(Me.Language.GetString("Remark"), "Comment") With {.Width = 160})
+        Me.lvw.MultiSelect = False
+        Me.lvw.HideSelection = False
+        Me.lvw.Bounds = New Rectangle(0, 60, Me.pnlTaskHost.Width, Me.pnlTaskHost.Height - 60)
+        Me.lvw.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+        Me.pnlTaskHost.Controls.Add(Me.lvw)
+        Me.lvw.BringToFront()
+        AddHandler Me.txtSearch.TextChanged, AddressOf Me.TextBoxY33Ex1_OnDeleteKey
+        Me.LoadDevices()
     End Sub
 
     Private Sub LoadDevices(Optional ByVal blnRefresh As Boolean = False)
+        Me.lvw.SetObjects(Me.GetDevices())
+        Me.HideLoading()
+        Me.UpdateDeviceView()
     End Sub
 
+    ''' <summary>
+    ''' The empty page covers the list while the account has no device.
+    ''' </summary>
     Private Sub UpdateDeviceView()
+        Me.pnlEmpty.Visible = Not Me.lvw.Objects.Cast(Of Object)().Any()
     End Sub
 
     Private Function GetDevices() As List(Of AirDevice)
-        Return Nothing
+        If AppContext.Mainform Is Nothing OrElse AppContext.Mainform.User Is Nothing Then Return New List(Of AirDevice)
+        Return AppContext.Mainform.User.Devices
     End Function
 
     Protected Overrides Sub SetInterface()
@@ -325,13 +345,19 @@ Public Class frmAddPathFromDeviceSelectedDevice
         OnSearch()
     End Sub
 
+    ''' <summary>
+    ''' Shows only the rows with a cell that contains the text, in any case.
+    ''' </summary>
     Private Sub FindOLVText(ByVal c As ObjectListView, ByVal e As String)
+        Me.SetSearchText(e)
+        c.ModelFilter = New ModelFilter(Function(o) c.Columns.OfType(Of OLVColumn)().Any(Function(col) col.GetStringValue(o).IndexOf(Me.mSearchText, StringComparison.CurrentCultureIgnoreCase) >= 0))
     End Sub
 
     Private Sub FindOLVText(ByVal c As ObjectListView, ByVal e As String, ByVal g As Integer)
     End Sub
 
     Private Sub SetSearchText(ByVal c As String)
+        Me.mSearchText = c
     End Sub
 
     Private Function MatchContact(ByVal c As Contact, ByVal e As String) As Boolean

@@ -25,7 +25,7 @@ Public Class frmAddPathFromText
                 End If
 
                 Dim fp As New AirFileArgs
-                fp.Path = p
+                fp.Path = p.Trim()
                 ' Every path shares the one folder flag and scope, e.g. three lines give three
                 ' entries with identical settings.
                 fp.IsDirectory = chkIsDir.Checked

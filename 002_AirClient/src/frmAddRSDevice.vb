@@ -65,7 +65,7 @@ Public Class frmAddRSDevice
     End Sub
 
     Private Sub DisplayLanguage()
-
+        Me.lblTitle.Text = Me.Language.GetString(Me.Text)
     End Sub
 
     Public Shared Function GetInstance() As frmAddRSDevice

@@ -117,6 +117,10 @@ Public Class frmAirMirrorTipOnScreen
         gp = CreateGraphics()
     End Sub
 
+    Private Sub frmAirMirrorTipOnScreen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Click
+        RaiseEvent OnTipClicked(Me, e)
+    End Sub
+
     Private Sub frmAirMirrorTipOnScreen_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
             Me.Refresh()
@@ -166,6 +170,7 @@ Public Class frmAirMirrorTipOnScreen
     ''' </value>
     Public ReadOnly Property IsTipDisposed As Boolean Implements IAirMirrorTip.IsTipDisposed
         Get
+            Return Me.IsDisposed
 
         End Get
     End Property
@@ -176,6 +181,7 @@ Public Class frmAirMirrorTipOnScreen
     ''' <value>The text.</value>
     Public ReadOnly Property TipText As String Implements IAirMirrorTip.TipText
         Get
+            Return mTipText
 
         End Get
     End Property

@@ -17,6 +17,30 @@ Partial Class frmAnnotation
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.pnlTools = New System.Windows.Forms.FlowLayoutPanel() With {.Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 58, .BackColor = System.Drawing.Color.WhiteSmoke}
+        Me.pnlSettings = New System.Windows.Forms.Panel()
+        Me.rdbPen = New quameVik.Components.tbRadioButton() With {.Text = "Pen"}
+        Me.rdbRectangle = New quameVik.Components.tbRadioButton() With {.Text = "Rectangle"}
+        Me.rdbCircle = New quameVik.Components.tbRadioButton() With {.Text = "Circle"}
+        Me.rdbArrow = New quameVik.Components.tbRadioButton() With {.Text = "Arrow"}
+        Me.rdbText = New quameVik.Components.tbRadioButton() With {.Text = "Text"}
+        Me.btnUndo = New quameVik.Components.tbButton() With {.Text = "Undo"}
+        Me.btnDiscard = New quameVik.Components.tbButton() With {.Text = "Discard"}
+        Me.btnSave = New quameVik.Components.tbButton() With {.Text = "Save"}
+        Me.btnDone = New quameVik.Components.tbButton() With {.Text = "Done"}
+        Me.rdbRed = New quameVik.Components.tbRadioButton() With {.Text = "Red", .ForeColor = System.Drawing.Color.Red, .Checked = True, .Dock = System.Windows.Forms.DockStyle.Fill}
+        Me.pnlSettings.Controls.Add(Me.rdbRed)
+        For Each ctl As System.Windows.Forms.Control In New System.Windows.Forms.Control() {Me.rdbPen, Me.rdbRectangle, Me.rdbCircle, Me.rdbArrow, Me.rdbText, Me.pnlSettings, Me.btnUndo, Me.btnDiscard, Me.btnSave, Me.btnDone}
+            ctl.Size = New System.Drawing.Size(64, 24)
+            ctl.AutoSize = TypeOf ctl Is quameVik.Components.tbRadioButton
+            Me.pnlTools.Controls.Add(ctl)
+        Next
+        Me.Controls.Add(Me.pnlTools)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.ShowInTaskbar = False
+        Me.KeyPreview = True
+        Me.DoubleBuffered = True
     End Sub
     Friend WithEvents btnCancel As quameVik.Components.tbButton
     Friend WithEvents btnOK As quameVik.Components.tbButton

@@ -189,9 +189,13 @@ Public Class frmAnnotation
           Me.FirstPos = e.Location
 
           If Me.rdbCircle.Checked Then
+            Me.StartElement(e.Location)
           ElseIf Me.rdbRectangle.Checked Then
+            Me.StartElement(e.Location)
           ElseIf Me.rdbArrow.Checked Then
+            Me.StartElement(e.Location)
           ElseIf Me.rdbText.Checked Then
+            Me.StartText(e.Location)
           ElseIf Me.rdbPen.Checked Then
             Me.PenGraphicsPath = New GraphicsPath()
             ' A zero-length segment puts the start point in the path before any move.
@@ -240,11 +244,15 @@ Public Class frmAnnotation
         Me.NewSelRect = r
         Me.Invalidate()
       End If
+    ElseIf e.Button = Windows.Forms.MouseButtons.Left AndAlso Me.CurElement IsNot Nothing AndAlso Not TypeOf Me.CurElement Is TextElement Then
+      Me.MoveElement(e.Location)
     End If
   End Sub
 
   Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
     MyBase.OnMouseUp(e)
+    ' A text in progress stays open for typing until Ctrl+Enter, Escape or the next press.
+    If TypeOf CurElement Is TextElement Then Return
     If e.Button = Windows.Forms.MouseButtons.Left Then
       If CurElement IsNot Nothing Then
         If rdbText.Checked Then

@@ -21,6 +21,18 @@ Partial Class frmBusinessUSBDeviceControl
         MyBase.OnLoad(e)
     End Sub
 
+    ''' <summary>
+    ''' A closed window takes no more USB notifications, and its device windows are disposed.
+    ''' </summary>
+    Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
+        RemoveHandler USBDeviceHandle.UsbDeviceChanged, AddressOf Me.OnUsbChanged
+        RemoveHandler USBDeviceHandle.UsbDriverEvent, AddressOf Me.driver_UsbDriverEventNew
+        RemoveHandler USBDeviceHandle.UsbStateChanged, AddressOf Me.OnUsbStateChanged
+        RemoveHandler USBDeviceHandle.OnAndroidNeedEnableUsbDebug, AddressOf Me.OnAndroidDeviceNeedEnableUsbDebug
+        Me.frmBusinessUSB_FormClosed(Me, e)
+        MyBase.OnFormClosed(e)
+    End Sub
+
     Private Function CreateUSBDeviceInstance(ByVal device As AirDevice) As frmUSBDevice
         Return New frmDeviceConnect(device)
     End Function

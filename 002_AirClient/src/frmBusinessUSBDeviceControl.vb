@@ -151,6 +151,8 @@ Public Class frmBusinessUSBDeviceControl
             deviceControl.Device = dev
             ' The map owns the new form from here on; RemoveDevice and ClearAllWindow dispose it.
             ObjList.Add(deviceId, deviceControl)
+            Me.SetUsbConnectState(dev, param.USBConnectState)
+            deviceControl.Show(Me)
         End If
     End Sub
 
@@ -166,6 +168,7 @@ Public Class frmBusinessUSBDeviceControl
     End Sub
 
     Private Sub UsbGetDeviceInfo_ConnectStepSuccess(ByVal sender As Object, ByVal e As EventArgs)
+        Me.SetUsbConnectState(DirectCast(sender, frmUSBDevice).Device, DirectCast(sender, frmUSBDevice).ConnectState)
         RaiseEvent OnRefreshConnectState(sender, e)
     End Sub
 
@@ -228,7 +231,13 @@ Public Class frmBusinessUSBDeviceControl
     End Sub
 
     Private Sub SetUsbConnectState(ByVal c As UsbDevice, ByVal e As USBConnectState, ByVal g As UsbDriverEventArgs)
-
+        Dim dr As tbDataGridViewRow = Me.GetDataRowByDeviceID(c.DeviceId)
+        If dr Is Nothing Then
+            dr = New tbDataGridViewRow() With {.Tag = c}
+            dr.CreateCells(Me.dataGridViewSync, c.Name, c.IDSerial)
+            Me.dataGridViewSync.Rows.Add(dr)
+        End If
+        dr.Cells(2).Value = Me.Language.T("USBConnectState." & e.ToString())
     End Sub
 #End Region
 

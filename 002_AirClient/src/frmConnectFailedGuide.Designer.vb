@@ -72,7 +72,7 @@ Partial Class frmConnectFailedGuide
         'frmConnectFailedGuide
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(12.0!, 17.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.Transparent
         Me.BorderCorlor = System.Drawing.Color.Empty
         Me.ClientSize = New System.Drawing.Size(272, 293)

@@ -37,6 +37,7 @@ Public Class frmConnectFailedGuide
     ''' </summary>
     Protected Overrides Sub SetInterface()
         With App.Utilities.UI
+            btnRetry.Text = .GetString("Retry")
             If _moduleType = ModuleType.Message Then
                 lblHowAuthContent.Text = .GetString("airdroid_health_failed_how_to_turn_on_sms_to_push")
             ElseIf _moduleType = ModuleType.NewMessage Then
@@ -45,13 +46,15 @@ Public Class frmConnectFailedGuide
                 lblHowAuthContent.Text = .GetString("airdroid_health_failed_how_to_turn_on_privacy")
             End If
         End With
+        ' The quoted part of the text is the link and the address it opens.
+        StringHelper.LinkLabelAddLinks(lblHowAuthContent, lblHowAuthContent.Text)
     End Sub
 
     ''' <summary>
     ''' The link is marked visited first so it recolours. LinkData is handed to the shell, which
     ''' opens it with its default handler.
     ''' </summary>
-    Private Sub VisitURL(ByVal c As Object, ByVal e As LinkLabelLinkClickedEventArgs)
+    Private Sub VisitURL(ByVal c As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lblHowAuthContent.LinkClicked
         e.Link.Visited = True
         Process.Start(e.Link.LinkData.ToString())
     End Sub
@@ -60,7 +63,7 @@ Public Class frmConnectFailedGuide
     End Sub
 
     Private Sub btnOpenCamera_Click(c As Object, e As EventArgs) Handles btnRetry.Click
-
+        RaiseEvent OnRetry(Me, EventArgs.Empty)
     End Sub
 
 End Class

@@ -30,6 +30,7 @@ Public Class frmDeviceListViewBase
     Public Sub New()
         MyBase.New()
         Me.FormBorderStyle = FormBorderStyle.Sizable
+        Me.Size = New Size(700, 500)
         Me.pnlTool.Controls.AddRange(New Control() {Me.btnBack, Me.btnRefresh, Me.btnViewList, Me.txtSearch, Me.btnSearch})
         AddHandler Me.btnBack.Click, Sub(s, e) Me.OnBack()
         AddHandler Me.btnRefresh.Click, Sub(s, e) Me.OnRefresh()
@@ -52,6 +53,7 @@ Public Class frmDeviceListViewBase
         MyBase.InitControls()
         Me.lvw = Me.CreateListView(Me.imlSmall, Me.imlLarge, New ObjectListView())
         Me.lvw.Dock = DockStyle.Fill
+        Me.lvw.Columns.AddRange(New ColumnHeader() {New OLVColumn(Me.GetString("Name"), "DeviceName") With {.Width = 200}, New OLVColumn(Me.GetString("Platform"), "PlatformType") With {.Width = 100}, New OLVColumn(Me.GetString("Online"), "Online") With {.Width = 80}})
         AddHandler Me.lvw.BeforeSorting, AddressOf Me.lvw_BeforeSorting
         Me.Controls.Add(Me.lvw)
         Me.Controls.Add(Me.pnlTool)

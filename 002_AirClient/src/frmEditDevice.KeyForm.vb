@@ -7,6 +7,7 @@ Partial Class frmEditDevice
         For Each ctl As Control In New Control() {Me, Me.lblName, Me.lblRemark, Me.lblNameTip, Me.lblRemarkTip, Me.btnOk, Me.btnCancel}
             ctl.Text = LanguageInterface.Instance.GetString(ctl.Text)
         Next
+        Me.lblTitle.Text = Me.Text
     End Sub
 
     ''' <summary>

@@ -35,50 +35,77 @@ Partial Class frmEmoji
         '
         'pnlEmojiGroup
         '
+        Me.pnlEmojiGroup.AutoScroll = True
+        Me.pnlEmojiGroup.Font = New System.Drawing.Font(System.Drawing.SystemFonts.DefaultFont.FontFamily, 14.0!, System.Drawing.GraphicsUnit.Pixel)
+        Me.pnlEmojiGroup.Location = New System.Drawing.Point(4, 46)
         Me.pnlEmojiGroup.Name = "pnlEmojiGroup"
+        Me.pnlEmojiGroup.Size = New System.Drawing.Size(322, 182)
         '
         'pnlButton
         '
         Me.pnlButton.Name = "pnlButton"
+        Me.pnlButton.Size = New System.Drawing.Size(330, 40)
         '
         'cbAutoClose
         '
+        Me.cbAutoClose.AutoSize = True
+        Me.cbAutoClose.Location = New System.Drawing.Point(8, 234)
         Me.cbAutoClose.Name = "cbAutoClose"
+        Me.cbAutoClose.Text = "Close after choosing"
         '
         'btnNature
         '
+        Me.btnNature.Location = New System.Drawing.Point(50, 4)
         Me.btnNature.Name = "btnNature"
+        Me.btnNature.Size = New System.Drawing.Size(42, 34)
         '
         'btnPeople
         '
+        Me.btnPeople.Location = New System.Drawing.Point(4, 4)
         Me.btnPeople.Name = "btnPeople"
+        Me.btnPeople.Size = New System.Drawing.Size(42, 34)
         '
         'btnObjects
         '
+        Me.btnObjects.Location = New System.Drawing.Point(280, 4)
         Me.btnObjects.Name = "btnObjects"
+        Me.btnObjects.Size = New System.Drawing.Size(42, 34)
         '
         'btnTravel
         '
+        Me.btnTravel.Location = New System.Drawing.Point(234, 4)
         Me.btnTravel.Name = "btnTravel"
+        Me.btnTravel.Size = New System.Drawing.Size(42, 34)
         '
         'btnActivity
         '
+        Me.btnActivity.Location = New System.Drawing.Point(188, 4)
         Me.btnActivity.Name = "btnActivity"
+        Me.btnActivity.Size = New System.Drawing.Size(42, 34)
         '
         'btnCelebration
         '
+        Me.btnCelebration.Location = New System.Drawing.Point(142, 4)
         Me.btnCelebration.Name = "btnCelebration"
+        Me.btnCelebration.Size = New System.Drawing.Size(42, 34)
         '
         'btnFood
         '
+        Me.btnFood.Location = New System.Drawing.Point(96, 4)
         Me.btnFood.Name = "btnFood"
+        Me.btnFood.Size = New System.Drawing.Size(42, 34)
         '
         'pnlLine
         '
+        Me.pnlLine.BackColor = System.Drawing.Color.Gainsboro
+        Me.pnlLine.Location = New System.Drawing.Point(0, 42)
         Me.pnlLine.Name = "pnlLine"
+        Me.pnlLine.Size = New System.Drawing.Size(330, 1)
         '
         'frmEmoji
         '
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(330, 260)
         Me.Controls.Add(Me.pnlLine)
         Me.Controls.Add(Me.btnFood)
         Me.Controls.Add(Me.btnCelebration)

@@ -22,15 +22,23 @@ Partial Class frmExitHint
         '
         'lblHint
         '
+        Me.lblHint.Location = New System.Drawing.Point(24, 48)
         Me.lblHint.Name = "lblHint"
+        Me.lblHint.Size = New System.Drawing.Size(402, 150)
+        Me.lblHint.Text = "The program keeps running in the notification area. To quit it, right-click its icon there and choose Exit."
         '
         'btnClose
         '
+        Me.btnClose.Image = Me.IMGClose
+        Me.btnClose.Location = New System.Drawing.Point(416, 6)
         Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(28, 24)
         '
         'frmExitHint
         '
+        Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(450, 231)
+        Me.KeyPreview = True
         Me.Controls.Add(Me.lblHint)
         Me.Controls.Add(Me.btnClose)
         Me.Name = "frmExitHint"

@@ -4,6 +4,7 @@ Partial Class frmInlineVNC
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -14,6 +15,8 @@ Partial Class frmInlineVNC
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
+        Me.btnClose = New quameVik.Components.tbButton() With {.Text = "Close", .Dock = System.Windows.Forms.DockStyle.Bottom}
+        Me.Controls.Add(Me.btnClose)
     End Sub
 
     Friend WithEvents btnOut As quameVik.Components.tbButton

@@ -112,6 +112,7 @@ Public Class frmInlineVNC
     End Property
 
     Public Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
     End Sub
     Private Sub OnCloseMe() Implements IAirMirrorHost.OnCloseMe
     End Sub

@@ -7,6 +7,12 @@ Partial Class frmLogin
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
+        Me.niTray = New System.Windows.Forms.NotifyIcon()
+        '
+        'niTray
+        '
+        Me.niTray.Icon = Global.AirClient.My.Resources.Resources.ICON緩存
+        Me.niTray.Visible = True
         '
         'frmLogin
         '

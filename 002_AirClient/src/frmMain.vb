@@ -37,6 +37,9 @@ Public Class frmMain
         Select Case strCommand
             Case "Msg_QRCodeToken"
                 If arrArgs.Length > 0 Then Me.mLastQRCodeToken = arrArgs(0)
+                If arrArgs.Length = 0 OrElse Me.Socket.User.BindDevice(arrArgs(0)) Is Nothing Then
+                    tbMessageBox.Show(Form.ActiveForm, Me.Language.GetString("No device is waiting for this code."))
+                End If
         End Select
     End Sub
 

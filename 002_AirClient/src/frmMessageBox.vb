@@ -19,13 +19,13 @@ Public Class frmMessageBox : Inherits frmPngBase
 #Region "事件"
 
 
-        Private Sub OnCloseButtonClick(c As Object, e As EventArgs)
+        Private Sub OnCloseButtonClick(c As Object, e As EventArgs) Handles btnClose.Click
             ' Dispose skips FormClosing and FormClosed, so nothing can cancel this path.
             ' OnCloseClick uses Close, which raises both events.
             Me.Dispose()
         End Sub
 
-        Private Sub OnMinimizeButtonClick(c As Object, e As EventArgs)
+        Private Sub OnMinimizeButtonClick(c As Object, e As EventArgs) Handles btnMini.Click
             ' Minimizes whatever tbMinimizeBox holds.
             Me.WindowState = FormWindowState.Minimized
         End Sub
@@ -39,16 +39,16 @@ Public Class frmMessageBox : Inherits frmPngBase
             Me.Dispose()
         End Sub
 
-        Private Sub OnTopMouseDown(c As Object, e As MouseEventArgs)
-
+        Private Sub OnTopMouseDown(c As Object, e As MouseEventArgs) Handles pnlTop.MouseDown
+            Me.frm_MouseDown(c, e)
         End Sub
 
         Private Sub OnMouseClose(c As Object, e As MouseEventArgs)
             Me.Dispose()
         End Sub
 
-        Private Sub OnTopMouseMove(c As Object, e As MouseEventArgs)
-
+        Private Sub OnTopMouseMove(c As Object, e As MouseEventArgs) Handles pnlTop.MouseMove
+            Me.frm_MouseMove(c, e)
         End Sub
 
 #End Region

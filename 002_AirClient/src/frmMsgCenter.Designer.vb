@@ -16,6 +16,7 @@ Partial Class frmMsgCenter
         Me.btnMax = New quameVik.Components.tbButton()
         Me.btnclose = New quameVik.Components.tbButton()
         Me.btnConnectFailureGuide = New quameVik.Components.tbButton()
+        Me.menuMain = New quameVik.Components.tbContextMenuStrip()
         Me.SuspendLayout()
         '
         'rdbUserCenter

@@ -6,6 +6,7 @@ Partial Public Class frmMsgCenter
 
     Private ReadOnly mItems As New List(Of tbRadioButton)
     Private ReadOnly mUnreadCounts As New Dictionary(Of AirUnreadMsgType, Integer)
+    Private ReadOnly mTray As New frmLogin()
     Private ReadOnly mServices As New System.ComponentModel.Design.ServiceContainer()
     Private ReadOnly pnlSidebar As New Panel() With {.Dock = DockStyle.Left, .Width = 190}
     Private WithEvents dgvDevices As New tbDataGridViewEx() With {.Dock = DockStyle.Fill, .ReadOnly = True,
@@ -45,6 +46,9 @@ Partial Public Class frmMsgCenter
         Me.AddItem(AirModelKey.DeleteFiles.ToString(), Me.Language.GetString("Delete files"), Me.Font, Nothing, {GetType(frmPushDeleteStartPush)}, sz, Nothing, AirModelKey.DeleteFiles, clickHandler:=Sub() Me.GotoDeleteFiles(Me.SelectedDevice))
         Me.AddItem(AirModelKey.USBTool.ToString(), Me.Language.GetString("USB tool"), Me.Font, Nothing, {GetType(frmBusinessUSBDeviceControl)}, sz, Nothing, AirModelKey.USBTool, clickHandler:=Sub() Me.GotoUSBTool(Me.SelectedDevice))
         Me.mItems(0).Checked = True
+        Me.menuMain.Items.Add(Me.Language.GetString("Connection failure guide"), Nothing, AddressOf Me.ConnectFailureGuide_Click)
+        Me.menuMain.Items.Add(Me.Language.GetString("Verify phone"), Nothing, Sub() frmVerificationMobile.ShowForm(Me.Device, Me))
+        Me.menuMain.Items.Add(Me.Language.GetString("Exit"), Nothing, Sub() Me.ShowExitHint())
 
         AddHandler Me.User.DevicesChanged, AddressOf User_DevicesChanged
         Me.RefreshDeviceList()
@@ -75,6 +79,20 @@ Partial Public Class frmMsgCenter
     Private Sub dgvDevices_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvDevices.SelectionChanged
         Dim dev As AirDevice = TryCast(Me.dgvDevices.CurrentRow?.Tag, AirDevice)
         If dev IsNot Nothing Then AirMore.CurDevice = dev
+    End Sub
+
+    Private Sub btn_Setting_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Setting.Click
+        Me.GotoSettings()
+    End Sub
+
+    ''' <summary>
+    ''' Leaving the program asks first; the hint's normal close leaves it.
+    ''' </summary>
+    Private Sub ShowExitHint()
+        Using frm As New frmExitHint()
+            AddHandler frm.NormalClick, Sub() Me.ExitApp()
+            frm.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub btnclose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnclose.Click

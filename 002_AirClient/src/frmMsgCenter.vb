@@ -231,6 +231,7 @@ Public Class frmMsgCenter
         Return If(rdb Is Nothing, String.Empty, rdb.Name)
     End Function
     Public Sub GotoSettings() Implements IApplication.GotoSettings
+        Me.menuMain.Show(Me.btn_Setting, New Point(0, Me.btn_Setting.Height))
     End Sub
     Public Sub GotoSMSGroup(ByVal device As AirDevice, ByVal strPhone As String)
     End Sub
@@ -399,6 +400,7 @@ Public Class frmMsgCenter
     '消息数
     Private Sub UpdateUnreadMsgCount(ByVal msgType As quameVik.Android.AirUnreadMsgType, ByVal count As Integer)
         Me.mUnreadCounts(msgType) = count
+        If count > 0 Then Me.mTray.ShowBalloonTip(String.Format(Me.Language.GetString("{0} unread ({1})"), count, msgType))
         Dim rdb As tbRadioButton = Me.mItems.FirstOrDefault(Function(item) item.Name = AirModelKey.Devices.ToString())
         If rdb Is Nothing Then Return
         Dim intTotal As Integer = Me.mUnreadCounts.Values.Sum()
@@ -419,8 +421,8 @@ Public Class frmMsgCenter
 
     End Sub
 
-    Private Sub MainForm_Closed(ByVal sender As Object, ByVal e As EventArgs)
-
+    Private Sub MainForm_Closed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.FormClosed
+        Me.mTray.Dispose()
     End Sub
 
     Private Sub AirModel_Track(ByVal sender As Object, ByVal e As AirEventArgs)

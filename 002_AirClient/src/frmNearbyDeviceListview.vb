@@ -47,7 +47,15 @@ Partial Public Class frmNearbyDeviceListview
 	Dim blnIsSearchShow As Boolean
 	Dim pnlSearch As quameVik.Components.tbPanel
 	Private Sub SetGuidePanelVisible()
+		If mGuide Is Nothing Then
+			mGuide = New ucNearbyBottom() With {.Dock = DockStyle.Bottom, .Height = 130}
+			Me.Controls.Add(mGuide)
+		End If
+		mGuide.Visible = lvw.Items.Count = 0
+	End Sub
 
+	Private Sub mGuide_OnClickSearching(c As ucNearbyBottom) Handles mGuide.OnClickSearching
+		OnRefresh()
 	End Sub
 
 	''' <summary>
@@ -56,6 +64,7 @@ Partial Public Class frmNearbyDeviceListview
 	''' </summary>
 	Protected Overrides Sub IntiData()
 		MyBase.IntiData()
+		SetGuidePanelVisible()
 		mAirClient.NearbyDevices.Tick = TickTime.Second
 
 		' Every handler added here must be removed in BeforeFormClose. Otherwise NearbyDevices
@@ -147,6 +156,12 @@ Partial Public Class frmNearbyDeviceListview
 #Region "VM 中的事件"
 
 	Private Sub OnNearbyDeviceChanged(c As Object, e As AirNearbyDevicesChangedEventArgs)
+		If Me.InvokeRequired Then
+			Me.BeginInvoke(New EventHandler(Of AirNearbyDevicesChangedEventArgs)(AddressOf OnNearbyDeviceChanged), c, e)
+			Return
+		End If
+		lvw.SetObjects(e.Devices)
+		SetGuidePanelVisible()
 	End Sub
 
 	Private Sub OnNeighborMessageUnRead(c As Object, e As AirUnreadMsgArgs)

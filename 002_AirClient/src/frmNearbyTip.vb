@@ -15,5 +15,6 @@ Public Class frmNearbyTip
 	End Sub
 
 	Private Sub btnClose_Click(c As Object, e As EventArgs)
+		Me.Close()
 	End Sub
 End Class

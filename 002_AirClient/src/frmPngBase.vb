@@ -116,6 +116,8 @@ Public Class frmPngBase
     End Sub
 
     Protected Overrides Sub OnLoad(e As EventArgs)
+        ' A transparent window has no skin image here, so it is shown white.
+        If Me.BackColor = Color.Transparent Then Me.BackColor = Color.White
         Me.BeforeFormShow()
         Me.InitCustomComponents()
         MyBase.OnLoad(e)

@@ -62,12 +62,17 @@ Public Class frmPromptMessage
     End Sub
 
     Public Sub SetPromptMessage(pmsState As PromptMessageState)
+        tmsState = pmsState
     End Sub
 
     Public Sub SetPromptMessage(sz As Size, pn As Point)
+        Me.StartPosition = FormStartPosition.Manual
+        Me.Bounds = New Rectangle(pn, sz)
     End Sub
 
     Public Sub SetPromptMessage(sz As Size, pn As Point, pmsState As PromptMessageState)
+        SetPromptMessage(sz, pn)
+        SetPromptMessage(pmsState)
     End Sub
 #End Region
 
@@ -78,7 +83,7 @@ Public Class frmPromptMessage
     ''' </summary>
     Public ReadOnly Property State As PromptMessageState
         Get
-            Return Nothing
+            Return tmsState
         End Get
     End Property
 

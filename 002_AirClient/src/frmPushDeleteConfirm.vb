@@ -128,6 +128,15 @@ Public Class frmPushDeleteConfirm
 
     End Sub
     Private Sub AddDownloadTaskByItem(ByVal item As AirFileArgs, Optional ByVal index As Integer = -1, Optional ByVal blnLoadFromDB As Boolean = False)
+        ' The list of files sits above the progress line of the uploading panel.
+        If Me.dgvTask Is Nothing Then
+            Me.dgvTask = New tbDataGridViewEx() With {.Bounds = New Rectangle(3, 0, 425, 126), .AllowUserToAddRows = False, .RowHeadersVisible = False, .ColumnHeadersVisible = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+            Me.dgvTask.Columns.Add("colPath", "")
+            Me.pnlUploading.Controls.Add(Me.dgvTask)
+        End If
+        Dim row As New DataGridViewRow() With {.Tag = item}
+        row.CreateCells(Me.dgvTask, item.Path)
+        If index >= 0 AndAlso index <= Me.dgvTask.Rows.Count Then Me.dgvTask.Rows.Insert(index, row) Else Me.dgvTask.Rows.Add(row)
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click

@@ -68,9 +68,11 @@ Public Class frmPushDeleteSetting
     End Sub
 
     Protected Overrides Sub btnAddFiles_Click(ByVal sender As Object, e As EventArgs)
+        MyBase.btnAddFiles_Click(sender, e)
     End Sub
 
     Protected Overrides Sub AddDownloadTaskByItem(ByVal item As AirFileArgs, Optional ByVal index As Integer = -1, Optional ByVal blnLoadFronDB As Boolean = False)
+        MyBase.AddDownloadTaskByItem(item, index, blnLoadFronDB)
     End Sub
     Protected Overrides Sub pnlMain_MouseWheel(ByVal sender As Object, e As MouseEventArgs)
     End Sub

@@ -276,6 +276,7 @@ Partial Class frmPushFileTaskList
         '
         'frmPushFileTaskList
         '
+        Me.ClientSize = New System.Drawing.Size(806, 652)
         Me.Controls.Add(Me.btnBack)
         Me.Controls.Add(Me.pnlTools)
         Me.Controls.Add(Me.pnlTaskHost)

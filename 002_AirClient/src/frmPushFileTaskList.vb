@@ -32,7 +32,7 @@ Public Class frmPushFileTaskList
 
     Private mHostForm As tbBaseGuiForm
 
-    Friend WithEvents tbDataGridViewEx1 As tbDataGridViewEx
+    Friend WithEvents tbDataGridViewEx1 As New tbDataGridViewEx
 
     Sub New()
         Me.InitializeComponent()
@@ -201,6 +201,9 @@ Public Class frmPushFileTaskList
     ''' <param name="index">指定下标  大于等于0 指定位置 小于0添加到末尾</param>
     ''' <remarks></remarks>
     Protected Overridable Sub AddDownloadTaskByItem(info As FilePushTask, Optional index As Integer = -1, Optional blnLoadFronDB As Boolean = False)
+        If info Is Nothing Then Return
+        Dim row As DataGridViewRow = Me.CreateTaskRow(info)
+        If index >= 0 AndAlso index <= Me.tbDataGridViewEx1.Rows.Count Then Me.tbDataGridViewEx1.Rows.Insert(index, row) Else Me.tbDataGridViewEx1.Rows.Add(row)
     End Sub
     Public Overridable Sub UpdateTask(task As FilePushTask, intTotalTaskCount As Integer)
         MyBase.UpdateTask(task)

@@ -62,12 +62,22 @@ Public Class frmRemoteSupportHost
     End Sub
 
     Private Sub InitData()
+        ' The code field starts with the current device's support code from the service.
+        If AirMore.CurDevice Is Nothing Then Return
+        AirMore.CurDevice.GetSOSCode()
+        Me._ShareCodeForm.txtCode.Text = AirMore.CurDevice.SOSCode
     End Sub
 
     Private Sub InitShareCodeForm()
+        Me._ShareCodeForm = New frmShareCode() With {.TopLevel = False, .Dock = DockStyle.Top}
+        AddHandler Me._ShareCodeForm.Save, Sub(c, e) frmSOS.ShowMe(Me._ShareCodeForm.ShareCode, Me)
+        AddHandler Me._ShareCodeForm.HowToUse, Sub(c, e) Me.InitSOSWebPage()
+        Me.pnlMain.Controls.Add(Me._ShareCodeForm)
+        Me.ShowShareCodeForm()
     End Sub
 
     Private Sub ShowShareCodeForm()
+        Me._ShareCodeForm.Show()
     End Sub
 
     Private Sub InitVNCConnectDevice()
@@ -111,12 +121,23 @@ Public Class frmRemoteSupportHost
 #Region "Init Control"
 
     Protected Overrides Sub InitControls()
+        Me.InitShareCodeForm()
+        Me.InitAdvertisement()
+        Me.InitData()
     End Sub
 
     Private Sub InitAdvertisement()
+        ' The banners come from the signed-in account of the main window.
+        Dim center As frmMsgCenter = TryCast(Me._Application, frmMsgCenter)
+        If center Is Nothing Then Return
+        Me._Advertisement = New ucAdvertisement(center.User.StoreConfigs) With {.Dock = DockStyle.Fill}
+        Me.pnlMain.Controls.Add(Me._Advertisement)
+        Me._Advertisement.BringToFront()
     End Sub
 
     Private Sub InitSOSWebPage()
+        Me._pnlSOSWebPage = New frmSOSWebPage("www.product.example")
+        Me._pnlSOSWebPage.Show(Me)
     End Sub
 
     Private Sub ShowTeamViewer(sender As Object, e As EventArgs)
@@ -133,12 +154,15 @@ Public Class frmRemoteSupportHost
     End Sub
 
     Private Sub btnClose_PartialControlClick(sender As Object, e As EventArgs) Handles btnclose.Click
+        Me.Close()
     End Sub
 
     Private Sub btnMini_PartialControlClick(sender As Object, e As EventArgs) Handles btnMini.Click
+        Me.WindowState = FormWindowState.Minimized
     End Sub
 
     Private Sub btnMax_PartialControlClick(sender As Object, e As EventArgs) Handles btnMax.Click
+        Me.WindowState = If(Me.WindowState = FormWindowState.Maximized, FormWindowState.Normal, FormWindowState.Maximized)
     End Sub
 
     Private Sub ExpandAllItem(sender As Object, e As EventArgs)

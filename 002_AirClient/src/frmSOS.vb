@@ -73,6 +73,19 @@ Partial Public Class frmSOS
 
     Public Shared Sub ShowMe(strShareCode As AirRemoteSupportHistory, Optional frmParent As Form = Nothing)
         If String.IsNullOrEmpty(strShareCode.Code) Then Exit Sub
+        Dim form As frmSOS = Nothing
+        SyncLock mShownForms
+            If Not mShownForms.TryGetValue(strShareCode.Code, form) Then
+                form = New frmSOS(TryCast(frmParent, IApplication), AirMore.CurDevice)
+                mShownForms(strShareCode.Code) = form
+            End If
+        End SyncLock
+        If Not form.Visible Then
+            form.Show(frmParent)
+            form.ShowSupport()
+        End If
+        If form.WindowState = FormWindowState.Minimized Then form.WindowState = FormWindowState.Normal
+        form.Activate()
     End Sub
 
     Public Shared Sub FlashMe(strShareCode As String)
@@ -89,7 +102,7 @@ Partial Public Class frmSOS
     Public Shared Sub CloseAll()
         If mShownForms.Count > 0 Then
             Dim form As frmSOS
-            For Each code As String In mShownForms.Keys
+            For Each code As String In mShownForms.Keys.ToList()
                 form = TryCast(mShownForms(code), frmSOS)
                 form.ExitMe()
             Next
@@ -134,6 +147,7 @@ Partial Public Class frmSOS
         lblTitle.Text = "User help - ID"
         ' mClientID stays Nothing when no device is passed.
         If dev IsNot Nothing Then mClientID = dev.ClientId
+        If dev IsNot Nothing Then AddHandler dev.OnGetSOSCode, AddressOf Dev_OnGetSOSCode
     End Sub
 
     Public Sub SetBtnShowDevInfo(isShow As Boolean)
@@ -169,7 +183,9 @@ Partial Public Class frmSOS
     End Sub
 
     Private Sub Dev_OnGetSOSCode(sender As Object, e As AirEventArgs)
-
+        ' The service may answer on another thread.
+        If Me.InvokeRequired Then Me.BeginInvoke(New EventHandler(Of AirEventArgs)(AddressOf Dev_OnGetSOSCode), sender, e) : Exit Sub
+        lblTitle.Text = "User help - ID: " & mDevice.SOSCode
     End Sub
 
     Private Sub TrySaveCode(code As AirRemoteSupportHistory, device As String)
@@ -187,10 +203,20 @@ Partial Public Class frmSOS
         MyBase.InitControls()
         ' Runs after the base setup, so 390x400 replaces the designer's 338x224 minimum.
         MyBase.MinimumSize = New Size(390, 400)
+        ' The intro panel goes below the title row, so the title with the code and the caption
+        ' buttons stay in sight.
+        lblTitle.Size = New Size(btnMini.Left - lblTitle.Left, 20)
+        pnlMain.Top = lblTitle.Bottom + 10
+        btnClose.BackgroundImage = Me.IMGClose
     End Sub
 
     Private Sub frmSOS_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-
+        SyncLock mShownForms
+            For Each code As String In mShownForms.Keys.Where(Function(k) mShownForms(k) Is Me).ToList()
+                mShownForms.Remove(code)
+            Next
+        End SyncLock
+        If mDevice IsNot Nothing Then RemoveHandler mDevice.OnGetSOSCode, AddressOf Dev_OnGetSOSCode
     End Sub
 
     Public Sub SetSafeModeWin()
@@ -311,7 +337,7 @@ Partial Public Class frmSOS
     End Sub
 
     Private Sub btnMin_Click(sender As Object, e As EventArgs)
-
+        Me.WindowState = FormWindowState.Minimized
     End Sub
 
     Private Sub btnClose_MouseEnter(sender As Object, e As EventArgs) Handles btnClose.MouseEnter, btnMini.MouseEnter, btnMax.MouseEnter
@@ -324,7 +350,13 @@ Partial Public Class frmSOS
     End Sub
 
     Private Sub btnClose_MouseClick(sender As Object, e As MouseEventArgs) Handles btnClose.MouseClick, btnMini.MouseClick, btnMax.MouseClick
-
+        If sender Is btnClose Then
+            Me.ExitMe()
+        ElseIf sender Is btnMini Then
+            btnMin_Click(sender, e)
+        Else
+            btnMax_Click(sender, e)
+        End If
     End Sub
 
     Private Sub frmRemoteV2_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave

@@ -32,9 +32,13 @@ Public Class frmSOSWebPage
         CurrentUrl = strUrl '记录窗体打开时的URl地址  
     End Sub
     Protected Overrides Sub InitControls()
+        wbFeedback = New BrowserTabUserControl(pnlContainer.Width, pnlContainer.Height) With {.Dock = DockStyle.Fill}
+        pnlContainer.Controls.Add(wbFeedback)
+        NavigateToCurrentUrl()
     End Sub
 
     Private Sub NavigateToCurrentUrl()
+        wbFeedback.LoadUrl(CurrentUrl)
     End Sub
 
     ''' <summary>
@@ -111,12 +115,15 @@ Public Class frmSOSWebPage
     ''' a button there breaks them.
     ''' </summary>
     Private Sub btnForward_Click(c As Object, e As EventArgs) Handles btnForward.Click
+        wbFeedback.Forward()
     End Sub
 
     Private Sub btnBack_Click(c As Object, e As EventArgs) Handles btnBack.Click
+        wbFeedback.Back()
     End Sub
 
     Private Sub btnRefresh_Click(c As Object, e As EventArgs) Handles btnRefresh.Click
+        wbFeedback.LoadUrl(wbFeedback.Browser.Address)
     End Sub
 
     ''' <summary>

@@ -4,6 +4,7 @@ Partial Class frmScreenRecordingTime
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Windows 窗体设计器所必需的

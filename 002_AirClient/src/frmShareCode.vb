@@ -35,12 +35,13 @@ Public Class frmShareCode
     Private Sub CodeArea_Click(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub lnkHowToUse_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkHowToUse_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHowToUse.LinkClicked
+        RaiseEvent HowToUse(Me, e)
     End Sub
 
     Public ReadOnly Property ShareCode As AirRemoteSupportHistory
         Get
-            Return Nothing
+            Return New AirRemoteSupportHistory With {.Code = Me.txtCode.Text.Trim()}
         End Get
     End Property
 
@@ -52,6 +53,7 @@ Public Class frmShareCode
     End Sub
 
     Private Sub btnSave_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.MouseDown
+        RaiseEvent Save(Me, e)
     End Sub
 
     Private Sub Control_Click(ByVal sender As Object, ByVal e As System.EventArgs)

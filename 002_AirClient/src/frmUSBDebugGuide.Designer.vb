@@ -37,35 +37,54 @@ Partial Class frmUSBDebugGuide
         'pnlGuide
         '
         Me.pnlGuide.Controls.Add(Me.pnlPicGuides)
+        Me.pnlGuide.Location = New System.Drawing.Point(20, 70)
         Me.pnlGuide.Name = "pnlGuide"
+        Me.pnlGuide.Size = New System.Drawing.Size(560, 250)
         '
         'pnlPicGuides
         '
         Me.pnlPicGuides.AutoScroll = True
+        Me.pnlPicGuides.AutoScrollMinSize = New System.Drawing.Size(0, 1000)
+        Me.pnlPicGuides.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlPicGuides.Name = "pnlPicGuides"
         '
         'lblTitle
         '
+        Me.lblTitle.AutoSize = True
+        Me.lblTitle.Location = New System.Drawing.Point(20, 16)
         Me.lblTitle.Name = "lblTitle"
+        Me.lblTitle.Text = "Turn on USB debugging"
         '
         'lblSubTitle
         '
+        Me.lblSubTitle.AutoSize = True
+        Me.lblSubTitle.Location = New System.Drawing.Point(20, 40)
         Me.lblSubTitle.Name = "lblSubTitle"
+        Me.lblSubTitle.Text = "Settings > Developer options > USB debugging"
         '
         'btnclose
         '
+        Me.btnclose.Location = New System.Drawing.Point(510, 340)
         Me.btnclose.Name = "btnclose"
+        Me.btnclose.Size = New System.Drawing.Size(28, 28)
         '
         'btnPreviousPage
         '
+        Me.btnPreviousPage.Location = New System.Drawing.Point(330, 340)
         Me.btnPreviousPage.Name = "btnPreviousPage"
+        Me.btnPreviousPage.Size = New System.Drawing.Size(80, 28)
+        Me.btnPreviousPage.Text = "Previous"
         '
         'btnNextPage
         '
+        Me.btnNextPage.Location = New System.Drawing.Point(420, 340)
         Me.btnNextPage.Name = "btnNextPage"
+        Me.btnNextPage.Size = New System.Drawing.Size(80, 28)
+        Me.btnNextPage.Text = "Next"
         '
         'frmUSBDebugGuide
         '
+        Me.ClientSize = New System.Drawing.Size(600, 390)
         Me.Controls.Add(Me.pnlGuide)
         Me.Controls.Add(Me.lblTitle)
         Me.Controls.Add(Me.lblSubTitle)

@@ -50,7 +50,7 @@ Public Class frmUSBDebugGuide
         End If
     End Sub
 
-    Private Sub pnlPicGuides_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
+    Private Sub pnlPicGuides_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles pnlPicGuides.Scroll
         CalcButtonVisible()
     End Sub
 

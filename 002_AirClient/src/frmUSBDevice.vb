@@ -20,6 +20,15 @@ Public Class frmUSBDevice
     Public Property Device As UsbDevice
 
     ''' <summary>
+    ''' The connection state the last connect step reached.
+    ''' </summary>
+    Public ReadOnly Property ConnectState As USBConnectState
+        Get
+            Return If(Me.mParam Is Nothing, USBConnectState.None, Me.mParam.USBConnectState)
+        End Get
+    End Property
+
+    ''' <summary>
     ''' Takes the callbacks and starting state for the connection.
     ''' </summary>
     Public Sub initDevice(ByVal param As DeviceControlParam)

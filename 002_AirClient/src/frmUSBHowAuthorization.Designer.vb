@@ -22,6 +22,7 @@ Partial Class frmUSBHowAuthorization
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmUSBHowAuthorization))
         Me.ClientSize = New System.Drawing.Size(480, 300)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Sizable
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
     End Sub
 

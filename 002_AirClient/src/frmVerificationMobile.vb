@@ -105,8 +105,8 @@ Public Class frmVerificationMobile
     ''' <param name="frmOwner">父窗口size及位置</param>
     ''' <param name="callback">回调函数</param>
     Public Shared Function ShowForm(ByVal dev As AirDevice, ByVal frmOwner As Form, Optional ByVal callback As EventHandler = Nothing) As DialogResult
-        ' Only one dialog at a time. A second call returns Nothing, which is DialogResult.None,
-        ' and this class never clears the flag.
+        ' Only one dialog at a time. A second call while it is open returns Nothing, which is
+        ' DialogResult.None; the flag is cleared when the dialog closes.
         If App.IsVerificationMobileOpened Then
             Return Nothing
         Else
@@ -116,7 +116,11 @@ Public Class frmVerificationMobile
         Dim frm = New frmVerificationMobile(dev)
         AddHandler frm.Load, callback
         frm.Owner = frmOwner
-        Return frm.ShowDialog(frmOwner)
+        Try
+            Return frm.ShowDialog(frmOwner)
+        Finally
+            App.IsVerificationMobileOpened = False
+        End Try
     End Function
 
 End Class

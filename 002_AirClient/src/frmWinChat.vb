@@ -30,6 +30,7 @@ Public Class frmWinChat : Inherits tbBaseGuiForm
 
 #Region "Function/Method"
     Sub New(ByVal dev As AirDevice, ByVal app As IApplication)
+        InitializeComponent()
         language = quameVik.CoreFoundation.LanguageInterface.Instance
         runtime = app
     End Sub
@@ -56,7 +57,7 @@ Public Class frmWinChat : Inherits tbBaseGuiForm
     Private Sub btnCloseChat_Click(c As Object, e As EventArgs)
     End Sub
 
-    Private Sub btnGiveUp_Click(c As Object, e As EventArgs)
+    Private Sub btnGiveUp_Click(c As Object, e As EventArgs) Handles btnCloseChat.Click
         ' Needs mChat.sos to be set; the session is left before its messages are cleared and the
         ' form closes.
         mChat.sos.Leave()
@@ -64,7 +65,7 @@ Public Class frmWinChat : Inherits tbBaseGuiForm
         Me.CloseForm()
     End Sub
 
-    Private Sub btnTop_Click(c As Object, e As EventArgs)
+    Private Sub btnTop_Click(c As Object, e As EventArgs) Handles btnTop.Click
         ' Each click flips the pin state.
         Me.TopMost = Not Me.TopMost
     End Sub
@@ -90,12 +91,12 @@ Public Class frmWinChat : Inherits tbBaseGuiForm
 
     End Sub
 
-    Private Sub frmWinChat_MouseDown(c As Object, e As MouseEventArgs) Handles Me.MouseDown
+    Private Sub frmWinChat_MouseDown(c As Object, e As MouseEventArgs) Handles Me.MouseDown, pnlTitle.MouseDown, lblTitle.MouseDown
         ' Client coordinates of the press; MouseMove uses this as the drag anchor.
         mMouseDownPoint = e.Location
     End Sub
 
-    Private Sub frmSOSChat_MouseMove(c As Object, e As MouseEventArgs) Handles Me.MouseMove
+    Private Sub frmSOSChat_MouseMove(c As Object, e As MouseEventArgs) Handles Me.MouseMove, pnlTitle.MouseMove, lblTitle.MouseMove
         Try
             If e.Button = MouseButtons.Left Then
                 ' Moves the form by how far the cursor has moved from the press point, so the

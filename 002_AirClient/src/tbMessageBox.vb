@@ -16,6 +16,7 @@ Public Class tbMessageBox
     Private WithEvents tbCheckBoxDis As quameVik.Components.tbCheckBox = Nothing
 
     Private MyButtons As MessageBoxButtons = MessageBoxButtons.OK
+    Private MyIcon As tbMessageBoxIcon = tbMessageBoxIcon.None
     Private DefaultButtoneValue As MessageBoxDefaultButton
 
     Private _intCountDown As Integer = 0 ' 倒计时时间
@@ -107,6 +108,25 @@ Public Class tbMessageBox
         Me._intCountDownBtnIndex = intCountDownBtnIndex
         Me._blnCountDownDialogResult = blnCountDownDialogResult
 
+        ' The caption is the title; the text wraps at intMaxTextSize. linkText is the clickable
+        ' part after linkInfo and opens linkUrl.
+        Me.Text = caption
+        Me.lblTitle.Text = caption
+        Me.lblMessage.Text = text
+        Me.lblMessage.MaximumSize = New Size(intMaxTextSize, 0)
+        Me.MyIcon = icon
+        Me.picIcon.Image = Me.GetIconImage()
+        Me.picImage.Image = imgInMessageBootom
+        Me.picImage.Visible = imgInMessageBootom IsNot Nothing
+        If Not String.IsNullOrEmpty(linkText) Then
+            Me.lnkLink.Text = linkInfo & linkText
+            Me.lnkLink.Links.Clear()
+            Me.lnkLink.Links.Add(Len(linkInfo), linkText.Length, linkUrl)
+        End If
+        Me.SetButtonTextAndWidth(arrButtonText, arrButtonWidth)
+        Me.CreateCheckBox(strCheckText, blnChecked)
+        Me.RefreshLayout()
+
     End Sub
 
     ''' <summary>
@@ -119,7 +139,18 @@ Public Class tbMessageBox
     End Sub
 
     Private Function GetIconImage() As Image
-
+        Select Case Me.MyIcon
+            Case tbMessageBoxIcon.None
+                Return Nothing
+            Case tbMessageBoxIcon.Error, tbMessageBoxIcon.Hand, tbMessageBoxIcon.Stop
+                Return SystemIcons.Error.ToBitmap()
+            Case tbMessageBoxIcon.Exclamation, tbMessageBoxIcon.Warning
+                Return SystemIcons.Warning.ToBitmap()
+            Case tbMessageBoxIcon.Question
+                Return SystemIcons.Question.ToBitmap()
+            Case Else
+                Return SystemIcons.Information.ToBitmap()
+        End Select
     End Function
 
     ''' <summary>
@@ -166,20 +197,80 @@ Public Class tbMessageBox
         Me.DialogResult = CType(CType(sender, Control).Tag, DialogResult)
     End Sub
 
+    ''' <summary>
+    ''' Adds the buttons MyButtons asks for, left to right. A text or width the caller gives for a
+    ''' position replaces the default text or measured width; the default button takes Enter.
+    ''' </summary>
     Private Sub SetButtonTextAndWidth(ByVal arrButtonText As String(), ByVal arrButtonWidth As Integer())
+        Dim arrResult As DialogResult()
+        Select Case MyButtons
+            Case MessageBoxButtons.OKCancel : arrResult = {DialogResult.OK, DialogResult.Cancel}
+            Case MessageBoxButtons.AbortRetryIgnore : arrResult = {DialogResult.Abort, DialogResult.Retry, DialogResult.Ignore}
+            Case MessageBoxButtons.YesNo : arrResult = {DialogResult.Yes, DialogResult.No}
+            Case MessageBoxButtons.YesNoCancel : arrResult = {DialogResult.Yes, DialogResult.No, DialogResult.Cancel}
+            Case MessageBoxButtons.RetryCancel : arrResult = {DialogResult.Retry, DialogResult.Cancel}
+            Case Else : arrResult = {DialogResult.OK}
+        End Select
 
+        For i As Integer = 0 To arrResult.Length - 1
+            Dim strText As String = Me.Language.T(arrResult(i).ToString())
+            If arrButtonText IsNot Nothing AndAlso i < arrButtonText.Length AndAlso Not String.IsNullOrEmpty(arrButtonText(i)) Then strText = arrButtonText(i)
+            Dim btn As tbButton = Me.CreateSpecialButton(strText, Color.Black, Nothing, ImageState.OneState, arrResult(i))
+            If arrButtonWidth IsNot Nothing AndAlso i < arrButtonWidth.Length AndAlso arrButtonWidth(i) > 0 Then btn.Width = arrButtonWidth(i)
+            Me.pnlButtons.Controls.Add(btn)
+            ' Button1 is 0, Button2 256, Button3 512.
+            If i = CInt(DefaultButtoneValue) \ 256 Then
+                Me.AcceptButton = btn
+                Me.ActiveControl = btn
+            End If
+        Next
     End Sub
 
     Private Sub CreateCheckBox(ByVal strCheckText As String, ByVal blnChecked As Boolean)
-
+        If String.IsNullOrEmpty(strCheckText) Then Return
+        Me.tbCheckBoxDis = New quameVik.Components.tbCheckBox() With {.Text = strCheckText, .Checked = blnChecked, .AutoSize = True}
+        Me.Controls.Add(Me.tbCheckBoxDis)
     End Sub
 
+    ''' <summary>
+    ''' Right-aligns the buttons in the button region, 10 px apart.
+    ''' </summary>
     Private Sub RefreshBottomButtons()
-
+        Dim intLeft As Integer = Me.pnlButtons.Width
+        For i As Integer = Me.pnlButtons.Controls.Count - 1 To 0 Step -1
+            Dim btn As Control = Me.pnlButtons.Controls(i)
+            intLeft -= btn.Width + 10
+            btn.Location = New Point(intLeft, (Me.pnlButtons.Height - btn.Height) \ 2)
+        Next
     End Sub
 
+    ''' <summary>
+    ''' The icon left of the text; the image, link and checkbox in rows under it; the window takes
+    ''' the size of its content, at least 360 px wide.
+    ''' </summary>
     Private Sub RefreshLayout()
+        Dim intLeft As Integer = If(Me.picIcon.Image Is Nothing, 20, 64)
+        Me.picIcon.Visible = Me.picIcon.Image IsNot Nothing
+        Me.lblMessage.Bounds = New Rectangle(New Point(intLeft, 48), GetStringPixsByWidth(Me.lblMessage.Font, Me.lblMessage.Text, Me.lblMessage.MaximumSize.Width) + New Size(4, 4))
+        Dim intTop As Integer = Math.Max(Me.lblMessage.Bottom, If(Me.picIcon.Image Is Nothing, 0, Me.picIcon.Bottom)) + 12
+        Dim intRight As Integer = Me.lblMessage.Right
 
+        Dim lstRows As New List(Of Control)
+        If Me.picImage.Image IsNot Nothing Then lstRows.Add(Me.picImage)
+        If Me.lnkLink.Text.Length > 0 Then lstRows.Add(Me.lnkLink)
+        If Me.tbCheckBoxDis IsNot Nothing Then lstRows.Add(Me.tbCheckBoxDis)
+        For Each ctl As Control In lstRows
+            ctl.Bounds = New Rectangle(New Point(intLeft, intTop), If(ctl Is Me.picImage, Me.picImage.Image.Size, ctl.PreferredSize))
+            intTop = ctl.Bottom + 8
+            intRight = Math.Max(intRight, ctl.Right)
+        Next
+
+        Dim intButtons As Integer = 10
+        For Each btn As Control In Me.pnlButtons.Controls
+            intButtons += btn.Width + 10
+        Next
+        Me.ClientSize = New Size(Math.Max(360, Math.Max(intRight + 20, intButtons)), intTop + Me.pnlButtons.Height)
+        Me.RefreshBottomButtons()
     End Sub
 
     Protected Overrides Sub OnFontChanged(ByVal e As System.EventArgs)
@@ -193,11 +284,11 @@ Public Class tbMessageBox
 
     Protected Overrides Sub OnShown(e As EventArgs)
         MyBase.OnShown(e)
-
+        tbMessageBox.OBJ_tbMessageBox = Me
     End Sub
 
     Protected Overrides Sub OnPaint(pe As PaintEventArgs)
-
+        pe.Graphics.DrawRectangle(Pens.Silver, 0, 0, Me.Width - 1, Me.Height - 1)
     End Sub
 
     Protected Overrides Sub OnClosed(e As EventArgs)

@@ -24,6 +24,18 @@ Public Class ucAdvertisement
         Me.pnlAd.Left = 0
         Me.pnlAd.Top = 109
         pnlAd.Width = Me.picMain.Width
+
+        ' The links get their address while their text is still empty, so the link spans the text.
+        For Each lnk As LinkLabel In New LinkLabel() {Me.lnkDownload, Me.lnkQRCode, Me.lnkCopy}
+            setupQR(lnk, "www.product.example")
+        Next
+        Me.lnkDownload.Text = "Get"
+        Me.lnkQRCode.Text = "QR"
+        Me.lnkCopy.Text = "Copy"
+        AddHandler Me.pnlMain.MouseEnter, Sub(c, e) pnlMain_MouseEnter(c, Nothing)
+        AddHandler Me.lnkDownload.LinkClicked, AddressOf lnkClick
+        AddHandler Me.lnkQRCode.LinkClicked, Sub(c, e) pnlQrCode.Visible = Not pnlQrCode.Visible
+        AddHandler Me.lnkCopy.LinkClicked, AddressOf lnkCopyClick
     End Sub
 
     Private Sub dot_CheckedChanged(c As Object, e As EventArgs)
@@ -32,6 +44,9 @@ Public Class ucAdvertisement
             ' Each dot is named "dot" plus its index, and the index is parsed back out of that
             ' name here and found again by name in the timer and button handlers, so renaming dots
             ' breaks navigation.
+            ' The timer and the arrows move currentIndex before they check a dot, so -1 makes
+            ' showContent load the dot's banner.
+            currentIndex = -1
             showContent(Integer.Parse(dot.Name.Replace("dot", "")))
         End If
     End Sub

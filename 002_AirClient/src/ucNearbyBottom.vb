@@ -23,7 +23,7 @@ Public Class ucNearbyBottom
 c As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         ' The guide form is created once and reused, so repeated clicks bring back the same window
         ' instead of opening new ones.
-        If IsNothing(Me.mNoDeviceGuide) = True Then
+        If IsNothing(Me.mNoDeviceGuide) = True OrElse Me.mNoDeviceGuide.IsDisposed Then
             Me.mNoDeviceGuide = New frmNearbyNoDeviceGuide
         End If
         Me.mNoDeviceGuide.Show()

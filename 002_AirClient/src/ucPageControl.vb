@@ -49,6 +49,7 @@ Public Class ucPageControl
         End Get
         Set(ByVal c As Integer)
             Me.mCurrentPageIndex = c
+            Me.RefreshPageLabels()
         End Set
     End Property
 

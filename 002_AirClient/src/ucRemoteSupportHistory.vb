@@ -21,6 +21,8 @@ Public Class ucRemoteSupportHistory
         ' 在 InitializeComponent() 调用之后添加任何初始化。
 
         Me.mNotify = history
+        Me.lblCode.Text = Me.GetCodeDisplayName(history.Code)
+        Me.txtRemark.Text = history.Remark
 
 
         ' These handlers are attached here rather than through Handles clauses.
@@ -44,6 +46,7 @@ Public Class ucRemoteSupportHistory
         ' Opaque ARGB of (249, 249, 249), the remark box colour, so the panel blends with it while
         ' editing.
         Me.pnlMain.BackColor = Color.FromArgb(&HFFF9F9F9)
+        Me.txtRemark.ReadOnly = False
     End Sub
 
     ''' <summary>
@@ -51,9 +54,10 @@ Public Class ucRemoteSupportHistory
     ''' </summary>
     Public Sub FinishEditing()
         Me.pnlMain.BackColor = Color.White
+        Me.txtRemark.ReadOnly = True
     End Sub
 
-    Private Sub txtNotifyEditing_Leave()
+    Private Sub txtNotifyEditing_Leave() Handles txtRemark.Leave
         If Me.mNotify.Remark <> Me.txtRemark.Text Then
             Me.mNotify.Remark = Me.txtRemark.Text
         End If

@@ -421,7 +421,7 @@ Public Class ucVNCHint1
     ''' Re-raises with the button as sender, not this control. An exception thrown by a subscriber
     ''' is caught and discarded, so it never reaches the click.
     ''' </summary>
-    Private Sub btnRetry_Click(c As Object, e As EventArgs)
+    Private Sub btnRetry_Click(c As Object, e As EventArgs) Handles btnRetry.Click
         Try
             RaiseEvent Retry(c, e)
         Catch ex As Exception
@@ -429,7 +429,7 @@ Public Class ucVNCHint1
         End Try
     End Sub
 
-    Private Sub btnTop_Click(c As Object, e As EventArgs)
+    Private Sub btnTop_Click(c As Object, e As EventArgs) Handles btnTop.Click
         Try
             RaiseEvent FirstButtonClick(c, e)
         Catch ex As Exception
@@ -437,7 +437,7 @@ Public Class ucVNCHint1
         End Try
     End Sub
 
-    Private Sub btnGotoScreenShot_Click(c As Object, e As EventArgs)
+    Private Sub btnGotoScreenShot_Click(c As Object, e As EventArgs) Handles btnGotoScreenShot.Click
         Try
             RaiseEvent ScreenShotButtonClick(c, e)
         Catch ex As Exception
@@ -445,7 +445,7 @@ Public Class ucVNCHint1
         End Try
     End Sub
 
-    Private Sub btnSelectDevice_Click(c As Object, e As EventArgs)
+    Private Sub btnSelectDevice_Click(c As Object, e As EventArgs) Handles btnSelectDevice.Click
         Try
             RaiseEvent SelectDevice(c, e)
         Catch ex As Exception
@@ -469,7 +469,7 @@ Public Class ucVNCHint1
     ''' The link arguments are passed on as plain EventArgs. A subscriber must cast to read the
     ''' clicked link.
     ''' </summary>
-    Private Sub lnkViewSetting_LinkClicked(c As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkViewSetting_LinkClicked(c As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkViewSetting.LinkClicked
         Try
             RaiseEvent SettingLinkClick(c, e)
         Catch ex As Exception

@@ -8,6 +8,7 @@
 //   devices/<id>/device.txt   a bound device: name, remark, model, platform (Android|iOS),
 //                             online (true|false), user, client, sos
 //   devices/<id>/storage/     the device's storage: deletes act here, pushed files land here
+//   devices/<id>/screen.png   the device's screen, as its remote-control window shows it
 //   devices/<id>/tasks/<task>.txt   task lists sent to the device: type, status, time, count, file
 //                             (last path) lines, an empty line, then one path a line
 //   pending/<token>           a device waiting to be bound by that QR token (keys as device.txt;
@@ -58,10 +59,15 @@ namespace DeviceHost
         public static event Action<string, string> SettingChanged;
         public static event Action DevicesChanged;
 
+        private static string dataFolder;
+
+        /// <summary>The data folder; setting it (tests do) overrides the config.</summary>
         public static string DataFolder
         {
+            set { dataFolder = value; }
             get
             {
+                if (dataFolder != null) return dataFolder;
                 string folder = ConfigurationManager.AppSettings["DeviceHostDataFolder"];
                 if (string.IsNullOrEmpty(folder)) folder = "DeviceHostData";
                 return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, folder));
@@ -83,6 +89,16 @@ namespace DeviceHost
                 if (timer != null) return;
                 devicesStamp = DevicesStamp();
                 timer = new Timer(_ => Poll(), null, 0, 1000);
+            }
+        }
+
+        /// <summary>Stops polling the data folder.</summary>
+        public static void Stop()
+        {
+            lock (locker)
+            {
+                if (timer != null) timer.Dispose();
+                timer = null;
             }
         }
 
@@ -138,6 +154,13 @@ namespace DeviceHost
         }
 
         public static string StorageFolder(string id) { return Dir("devices", id, "storage"); }
+
+        /// <summary>The device's screen image (devices/id/screen.png); null when it has none.</summary>
+        public static byte[] GetScreen(string id)
+        {
+            string file = Path.Combine(DataFolder, "devices", id, "screen.png");
+            return File.Exists(file) ? File.ReadAllBytes(file) : null;
+        }
 
         /// <summary>Binds the device waiting under pending/token to the account; null for an unknown token.</summary>
         public static DeviceRecord BindDevice(string token)

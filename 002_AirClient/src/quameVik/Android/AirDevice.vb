@@ -123,6 +123,15 @@ Namespace Global.quameVik.Android
         End Sub
 
         ''' <summary>
+        ''' The device's current screen from the service; Nothing when it sends none.
+        ''' </summary>
+        Public Function GetScreenImage() As Image
+            Dim bytScreen As Byte() = Host.GetScreen(Me.DeviceId)
+            If bytScreen Is Nothing Then Return Nothing
+            Return Image.FromStream(New MemoryStream(bytScreen))
+        End Function
+
+        ''' <summary>
         ''' Takes the host's newer record; raises IsOnlineChanged when the online state changed.
         ''' </summary>
         Friend Sub Update(ByVal record As DeviceRecord)
@@ -190,7 +199,7 @@ Namespace Global.quameVik.Android
                 [Enum].TryParse(r("status"), True, status)
                 Dim intCount As Integer = 0
                 Integer.TryParse(r("count"), intCount)
-                lstTasks.Add(New Global.AirClient.FilePushTask With {.Task_ID = r.Id, .Status = status, .FileCount = intCount, .CurFileIndex = intCount, .FileName = r("file")})
+                lstTasks.Add(New Global.AirClient.FilePushTask With {.Task_ID = r.Id, .Status = status, .FileCount = intCount, .CurFileIndex = intCount, .FileName = r("file"), .ChooseTime = r("time"), .Scope = r("type")})
             Next
             RaiseEvent TaskListChanged(Me, New AirEventArgs(Of List(Of Global.AirClient.FilePushTask))(lstTasks, Me.mDevice))
         End Sub

@@ -4,8 +4,8 @@ Namespace Global.quameVik.Android
 
     ''' <summary>
     ''' The devices near this computer, as the DeviceHost reports them. While Tick is not None the
-    ''' list is read at that interval and OnNearbyDevicesChanged is raised when it changed; events
-    ''' come on a pool thread.
+    ''' list is read at that interval and OnNearbyDevicesChanged is raised when it changed (and on the
+    ''' first read after Tick is set); events come on a pool thread.
     ''' </summary>
     Public Class AirNearbyDevices
 
@@ -24,8 +24,13 @@ Namespace Global.quameVik.Android
             End Get
             Set(value As TickTime)
                 Me.mTick = value
+                ' The first read comes one tick later, after the caller subscribed, and reports the current list.
+                SyncLock Me
+                    Me.mStrLastList = Nothing
+                End SyncLock
                 If Me.mTimer Is Nothing Then Me.mTimer = New System.Threading.Timer(Sub(o) Me.Scan(False))
-                Me.mTimer.Change(If(value = TickTime.None, System.Threading.Timeout.Infinite, 0), If(value = TickTime.None, System.Threading.Timeout.Infinite, CInt(value)))
+                Dim intPeriod As Integer = If(value = TickTime.None, System.Threading.Timeout.Infinite, CInt(value))
+                Me.mTimer.Change(intPeriod, intPeriod)
             End Set
         End Property
 

@@ -7,7 +7,10 @@ Namespace Global.quameVik.Android
     ''' </summary>
     Public Class UsbDevice
 
-        Private ReadOnly mRecord As DeviceRecord
+        ''' <summary>
+        ''' The host's latest record of the device; USBDeviceHandle replaces it when the state changes.
+        ''' </summary>
+        Friend mRecord As DeviceRecord
 
         Public Sub New(ByVal record As DeviceRecord)
             Me.mRecord = record
@@ -66,9 +69,12 @@ Namespace Global.quameVik.Android
 
     ''' <summary>
     ''' USB notifications for the whole client, raised on the DeviceHost's polling thread: a device
-    ''' plugged in or out, its state changed, or it needs USB debugging turned on.
+    ''' plugged in or out, its state changed, or it needs USB debugging turned on. A plugged-in
+    ''' device keeps one UsbDevice, whose state follows the host until it is unplugged.
     ''' </summary>
     Public Class USBDeviceHandle
+
+        Private Shared ReadOnly mDictDevices As New Dictionary(Of String, UsbDevice)
 
         Public Shared Event UsbDeviceChanged As EventHandler(Of UsbDeviceEventArgs)
         Public Shared Event UsbDriverEvent As EventHandler(Of UsbDriverEventArgs)
@@ -81,14 +87,26 @@ Namespace Global.quameVik.Android
             Host.Start()
         End Sub
 
+        Private Shared Function GetDevice(ByVal record As DeviceRecord) As UsbDevice
+            Dim dev As UsbDevice = Nothing
+            If mDictDevices.TryGetValue(record.Id, dev) Then
+                dev.mRecord = record
+            Else
+                dev = New UsbDevice(record)
+                mDictDevices(record.Id) = dev
+            End If
+            Return dev
+        End Function
+
         Private Shared Sub Host_UsbChanged(ByVal record As DeviceRecord, ByVal blnPlugged As Boolean)
-            Dim dev As New UsbDevice(record)
+            Dim dev As UsbDevice = GetDevice(record)
+            If Not blnPlugged Then mDictDevices.Remove(record.Id)
             RaiseEvent UsbDeviceChanged(Nothing, New UsbDeviceEventArgs With {.UsbDevice = dev, .ActionState = If(blnPlugged, 0, 1)})
             If blnPlugged AndAlso Not dev.IsUsbDebugEnabled Then RaiseEvent OnAndroidNeedEnableUsbDebug(Nothing, New AndroidUsbEventArgs With {.UsbDevice = dev})
         End Sub
 
         Private Shared Sub Host_UsbStateChanged(ByVal record As DeviceRecord)
-            Dim dev As New UsbDevice(record)
+            Dim dev As UsbDevice = GetDevice(record)
             RaiseEvent UsbStateChanged(Nothing, New UsbDeviceEventArgs With {.UsbDevice = dev})
             If Not dev.IsUsbDebugEnabled Then RaiseEvent OnAndroidNeedEnableUsbDebug(Nothing, New AndroidUsbEventArgs With {.UsbDevice = dev})
         End Sub

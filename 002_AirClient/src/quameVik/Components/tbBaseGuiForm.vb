@@ -13,6 +13,7 @@ Namespace Global.quameVik.Components
 
         Public Sub New()
             MyBase.New()
+            Me.SetStyle(ControlStyles.SupportsTransparentBackColor, True)
         End Sub
 
         Public Sub New(ByVal application As Global.AirClient.IApplication)

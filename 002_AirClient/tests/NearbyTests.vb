@@ -1,0 +1,129 @@
+Imports System.Reflection
+Imports BrightIdeasSoftware
+
+''' <summary>
+''' A13: the nearby-device list over the DeviceHost's nearby/ files, its bottom guide and the tip.
+''' </summary>
+<Collection("DeviceHost")>
+Public Class NearbyTests
+    Implements IDisposable
+
+    Private ReadOnly mStrFolder As String = Path.Combine(Path.GetTempPath(), "nearby" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly mUser As AirUser
+
+    Public Sub New()
+        DeviceHost.Host.DataFolder = Me.mStrFolder
+        Directory.CreateDirectory(Path.Combine(Me.mStrFolder, "nearby"))
+        Me.mUser = New AirUser()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Me.mUser.NearbyDevices.Tick = TickTime.None
+        For Each frm As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) TypeOf f Is frmNearbyDeviceListview OrElse TypeOf f Is frmNearbyNoDeviceGuide OrElse TypeOf f Is frmNearbyTip).ToList()
+            frm.Dispose()
+        Next
+        Directory.Delete(Me.mStrFolder, True)
+    End Sub
+
+    Private Sub AddNearby(ByVal strId As String, ByVal strName As String)
+        File.WriteAllText(Path.Combine(Me.mStrFolder, "nearby", strId), "name=" & strName & vbLf & "platform=Android" & vbLf & "online=true")
+    End Sub
+
+    Private Shared Function Field(Of T)(ByVal obj As Object, ByVal strName As String) As T
+        Return CType(GetType(frmDeviceListViewBase).GetField(strName, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(obj), T)
+    End Function
+
+    Private Shared Sub Raise(ByVal ctl As Control, ByVal strMethod As String, ByVal e As EventArgs)
+        ctl.GetType().GetMethod(strMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, New Object() {e})
+    End Sub
+
+    Private Shared Function Names(ByVal lvw As ListView) As String
+        Return String.Join(",", lvw.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).OrderBy(Function(s) s))
+    End Function
+
+    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean)) As Boolean
+        Dim dtEnd As DateTime = DateTime.Now.AddSeconds(8)
+        While Not cond() AndAlso DateTime.Now < dtEnd
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Return cond()
+    End Function
+
+    <Fact>
+    Public Sub ListFollowsTheHostRefreshAsksAgainAndBackRemovesTheHandlers()
+        Me.AddNearby("a", "Alpha")
+        Dim frm As New frmNearbyDeviceListview(Me.mUser)
+        frm.Show()
+        Dim lvw As ObjectListView = Field(Of ObjectListView)(frm, "lvw")
+        Assert.True(WaitFor(Function() Names(lvw) = "Alpha"))
+
+        Me.AddNearby("b", "Beta")
+        Assert.True(WaitFor(Function() Names(lvw) = "Alpha,Beta"))
+        File.Delete(Path.Combine(Me.mStrFolder, "nearby", "a"))
+        Assert.True(WaitFor(Function() Names(lvw) = "Beta"))
+
+        ' Refresh reads the host at once, without waiting for the next tick.
+        Me.AddNearby("c", "Gamma")
+        Field(Of Button)(frm, "btnRefresh").PerformClick()
+        Assert.Equal("Beta,Gamma", Names(lvw))
+
+        Field(Of Button)(frm, "btnBack").PerformClick()
+        Assert.True(frm.IsDisposed)
+        Dim fldChanged As FieldInfo = GetType(AirNearbyDevices).GetField("OnNearbyDevicesChangedEvent", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Assert.Null(fldChanged.GetValue(Me.mUser.NearbyDevices))
+
+        ' Opened again over an unchanged host, the list still shows the nearby devices.
+        frm = New frmNearbyDeviceListview(Me.mUser)
+        frm.Show()
+        lvw = Field(Of ObjectListView)(frm, "lvw")
+        Assert.True(WaitFor(Function() Names(lvw) = "Beta,Gamma"))
+    End Sub
+
+    <Fact>
+    Public Sub OnlyAnotherColumnChangesTheSortKeyAndTheBuiltInSortIsCancelled()
+        Dim frm As New frmNearbyDeviceListview(Me.mUser)
+        frm.Show()
+        Dim lvw As ObjectListView = Field(Of ObjectListView)(frm, "lvw")
+        Dim colName As OLVColumn = DirectCast(lvw.Columns(0), OLVColumn)
+        Dim colPlatform As OLVColumn = DirectCast(lvw.Columns(1), OLVColumn)
+
+        lvw.Sort(colPlatform, SortOrder.Ascending)
+        Assert.Equal(1, frm.SortKey)
+        lvw.Sort(colName, SortOrder.Ascending)
+        Assert.Equal(0, frm.SortKey)
+        lvw.Sort(colName, SortOrder.Descending)
+        Assert.Equal(0, frm.SortKey)
+        Assert.Null(lvw.LastSortColumn)
+    End Sub
+
+    <Fact>
+    Public Sub GuideLinkOpensOneGuideEvenAfterItWasClosedAndScanSearches()
+        Dim uc As New ucNearbyBottom()
+        Dim lnk As LinkLabel = uc.Controls.OfType(Of LinkLabel)().First()
+        Dim intSearches As Integer = 0
+        AddHandler uc.OnClickSearching, Sub(c) intSearches += 1
+
+        Raise(lnk, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
+        Raise(lnk, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
+        Dim lstGuides = Application.OpenForms.OfType(Of frmNearbyNoDeviceGuide)().ToList()
+        Assert.Equal(1, lstGuides.Count)
+        lstGuides(0).Close()
+        Raise(lnk, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
+        Assert.Equal(1, Application.OpenForms.OfType(Of frmNearbyNoDeviceGuide)().Count())
+
+        Raise(uc.Controls.OfType(Of PictureBox)().First(), "OnClick", EventArgs.Empty)
+        Assert.Equal(1, intSearches)
+    End Sub
+
+    <Fact>
+    Public Sub TipLabelClickIsAFormClick()
+        Dim frm As New frmNearbyTip()
+        frm.Show()
+        Dim intClicks As Integer = 0
+        AddHandler frm.Click, Sub(s, e) intClicks += 1
+        Raise(frm.Controls.OfType(Of LinkLabel)().First(), "OnClick", EventArgs.Empty)
+        Assert.Equal(1, intClicks)
+    End Sub
+
+End Class
