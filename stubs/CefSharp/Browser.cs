@@ -10,11 +10,11 @@ using CefSharp.JavascriptBinding;
 
 namespace CefSharp
 {
-    public enum CefErrorCode { None = 0, Failed = -2, Aborted = -3, FileNotFound = -6, TimedOut = -7, ConnectionRefused = -102, NameNotResolved = -105, UnknownUrlScheme = -302 }
+    public enum CefErrorCode { Failed = -2, Aborted = -3, FileNotFound = -6, TimedOut = -7, ConnectionRefused = -102, NameNotResolved = -105, UnknownUrlScheme = -302 }
     public enum CefMenuCommand { NotFound = -1, Back = 100, Forward = 101, Reload = 102, ViewSource = 132 }
-    public enum MenuItemType { None, Command, Separator }
+    public enum MenuItemType { Command = 1, Separator = 4 }
     public enum CefEventFlags { None = 0 }
-    public enum WindowOpenDisposition { Unknown, CurrentTab, NewForegroundTab = 3 }
+    public enum WindowOpenDisposition { NewForegroundTab = 3 }
     public enum CefJsDialogType { Alert, Confirm, Prompt }
 
     public interface IPopupFeatures { }
@@ -26,7 +26,6 @@ namespace CefSharp
 
     public interface IWebBrowser
     {
-        string Address { get; }
         bool CanGoBack { get; }
         bool CanGoForward { get; }
         void Load(string url);
@@ -184,8 +183,7 @@ namespace CefSharp
 
 namespace CefSharp.Enums
 {
-    [Flags]
-    public enum DragOperationsMask : uint { None = 0, Copy = 1, Link = 2, Move = 16, Every = uint.MaxValue }
+    public enum DragOperationsMask : uint { None = 0 }
 }
 
 namespace CefSharp.JavascriptBinding

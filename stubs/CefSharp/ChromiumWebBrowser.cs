@@ -22,9 +22,9 @@ namespace CefSharp.WinForms
     public class ChromiumWebBrowser : Control, IWebBrowser
     {
         private readonly TextBox m_txtAddress = new TextBox { Dock = DockStyle.Top };
-        private readonly TextBox m_txtPage = new TextBox { Dock = DockStyle.Fill, Multiline = true, ReadOnly = true, ScrollBars = ScrollBars.Vertical, BackColor = Color.White };
-        private readonly ListBox m_lstLinks = new ListBox { Dock = DockStyle.Right, Width = 200, HorizontalScrollbar = true };
-        private readonly ListBox m_lstScripts = new ListBox { Dock = DockStyle.Bottom, Height = 64, HorizontalScrollbar = true };
+        private readonly TextBox m_txtPage = new TextBox { Multiline = true, ReadOnly = true, ScrollBars = ScrollBars.Vertical, BackColor = Color.White, Dock = DockStyle.Fill };
+        private readonly ListBox m_lstLinks = new ListBox { IntegralHeight = false, Width = 200, HorizontalScrollbar = true, Dock = DockStyle.Right };
+        private readonly ListBox m_lstScripts = new ListBox { IntegralHeight = false, Height = 64, HorizontalScrollbar = true, Dock = DockStyle.Bottom };
         private readonly List<string> m_history = new List<string>();
         private readonly List<KeyValuePair<string, bool>> m_links = new List<KeyValuePair<string, bool>>();
         private readonly Host m_host;
@@ -92,6 +92,8 @@ namespace CefSharp.WinForms
         protected override void OnHandleCreated(EventArgs e)
         {
             base.OnHandleCreated(e);
+            // Mono gives a multiline TextBox one line's height when its handle is created: lay out again.
+            Post(() => PerformLayout());
             if (IsBrowserInitialized)
                 return;
             IsBrowserInitialized = true;
@@ -177,7 +179,8 @@ namespace CefSharp.WinForms
             else
             {
                 m_source = t.Result.Value;
-                var text = Regex.Replace(m_source, @"<(script|style)[^>]*>.*?</\1\s*>|<[^>]+>", " ", RegexOptions.Singleline | RegexOptions.IgnoreCase);
+                var text = Regex.Replace(m_source, @"<(script|style)[^>]*>.*?</\1\s*>", "", RegexOptions.Singleline | RegexOptions.IgnoreCase);
+                text = Regex.Replace(Regex.Replace(text, @"<(br|/?(p|div|h\d|li|tr|title|table|ul|ol))\b[^>]*>", "\n", RegexOptions.IgnoreCase), "<[^>]+>", " ");
                 m_txtPage.Text = string.Join(Environment.NewLine, WebUtility.HtmlDecode(text).Split('\n').Select(l => l.Trim()).Where(l => l.Length > 0));
                 foreach (Match m in Regex.Matches(m_source, @"<a\s[^>]*?href\s*=\s*[""']([^""']+)[""'][^>]*>", RegexOptions.IgnoreCase))
                 {
@@ -210,7 +213,7 @@ namespace CefSharp.WinForms
             if (LifeSpanHandler != null && LifeSpanHandler.OnBeforePopup(this, m_host, m_host, url, "_blank", WindowOpenDisposition.NewForegroundTab, true, null, null, null, ref noJavascriptAccess, out newBrowser))
                 return;
             var popup = new Form { Text = url, Size = FindForm()?.Size ?? new Size(800, 600) };
-            popup.Controls.Add(new ChromiumWebBrowser(url) { Dock = DockStyle.Fill });
+            popup.Controls.Add(new ChromiumWebBrowser(url) { Size = popup.ClientSize, Dock = DockStyle.Fill });
             popup.Show();
         }
 
