@@ -1,5 +1,3 @@
-Imports System.Runtime.InteropServices
-
 Namespace gaming
 
     ''' <summary>

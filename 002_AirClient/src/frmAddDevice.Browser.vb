@@ -1,5 +1,3 @@
-Imports quameVik.CoreCefSharp
-
 Partial Class frmAddDevice
 
     ''' <summary>

@@ -1,5 +1,3 @@
-Imports BrightIdeasSoftware
-
 ''' <summary>
 ''' Base of the push/delete dialogs and guides: a title bar (FormBarControls
 ''' drag the window), the dialog colours and button images, and a simple layout helper.

@@ -1,5 +1,3 @@
-Imports quameVik.Android
-
 Partial Class frmBusinessUSBDeviceControl
 
     ''' <summary>

@@ -1,5 +1,3 @@
-Imports quameVik.Android
-
 ''' <summary>
 ''' A message dialog with OK and Cancel buttons that the caller shows or hides.
 ''' </summary>

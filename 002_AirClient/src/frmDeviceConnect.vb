@@ -1,5 +1,3 @@
-Imports quameVik.Android
-
 ''' <summary>
 ''' The USB device window that connects the device; its ConnectEnd callback names it as sender.
 ''' It shows frmUSBConnecting while the phone has not yet allowed this computer, and

@@ -1,5 +1,3 @@
-Imports BrightIdeasSoftware
-
 ''' <summary>
 ''' Base of the device list windows: a tool bar (back, refresh, view, search) over an
 ''' ObjectListView of the user's devices. Derived forms fill the list in IntiData and the On...

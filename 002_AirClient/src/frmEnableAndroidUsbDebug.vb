@@ -1,5 +1,3 @@
-Imports quameVik.Android
-
 ''' <summary>
 ''' Asks the user to turn on USB debugging on the plugged-in Android device; OK closes.
 ''' </summary>

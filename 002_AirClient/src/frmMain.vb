@@ -1,5 +1,3 @@
-Imports quameVik.Android
-
 ''' <summary>
 ''' The main window: frmMsgCenter's device list and module sidebar, plus the messages other screens
 ''' hand to it.

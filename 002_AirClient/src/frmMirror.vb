@@ -1,5 +1,3 @@
-Imports quameVik.Android
-
 ''' <summary>
 ''' The mirror window: a frmMsgCenter whose user-centre click never refreshes the browser.
 ''' </summary>

@@ -1,5 +1,3 @@
-Imports quameVik.Android
-
 ''' <summary>
 ''' The steps of the delete wizard, each in its own window over this one: the target device, the
 ''' files (frmPushDeleteSetting inside the frmPushDeleteTaskList whose TaskID it sends the list

@@ -1,5 +1,3 @@
-Imports quameVik.Android
-
 ''' <summary>
 ''' The window of one USB device, kept by frmBusinessUSBDeviceControl per device ID.
 ''' </summary>

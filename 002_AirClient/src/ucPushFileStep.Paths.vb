@@ -1,5 +1,3 @@
-Imports quameVik.Android
-
 Partial Public Class ucPushFileStep
 
     Public Event OnOK As EventHandler

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports quameVik.CoreCefSharp
-
 ''' <summary>
 ''' A2-A4: adding a device by its QR token, the remote-support device page and editing a device,
 ''' through the main window over a DeviceHost data folder of the test's own.

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports BrightIdeasSoftware
-
 ''' <summary>
 ''' A13: the nearby-device list over the DeviceHost's nearby/ files, its bottom guide and the tip.
 ''' </summary>

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports quameVik.CoreCefSharp
-
 ''' <summary>
 ''' A12 remote support and A16 advertisement, through the main window over a DeviceHost data folder
 ''' of the test's own.

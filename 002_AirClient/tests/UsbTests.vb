@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' A11: the USB window over the DeviceHost's usb/ files, the connection windows and the guides.
 ''' </summary>

@@ -1,6 +1,3 @@
-Imports System.Threading.Tasks
-Imports DeviceHost
-
 Namespace Global.quameVik.Android
 
     ''' <summary>

@@ -1,5 +1,3 @@
-Imports DeviceHost
-
 Namespace Global.quameVik.Android
 
     ''' <summary>

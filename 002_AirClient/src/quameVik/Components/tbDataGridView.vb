@@ -1,5 +1,3 @@
-Imports System.Runtime.CompilerServices
-
 Namespace Global.quameVik.Components
 
     Public Enum VerticalAlignment

@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-
 Namespace Global.quameVik.Components
 
     ''' <summary>A context menu strip.</summary>

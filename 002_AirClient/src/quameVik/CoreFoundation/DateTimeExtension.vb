@@ -1,5 +1,3 @@
-Imports System.Runtime.CompilerServices
-
 Namespace Global.quameVik.CoreFoundation
 
     Public Module DateTimeExtension

@@ -1,6 +1,3 @@
-Imports System.Drawing.Drawing2D
-Imports System.Runtime.CompilerServices
-
 Namespace Global.quameVik.CoreFoundation
 
     Public Module ImageExtension

@@ -1,5 +1,3 @@
-Imports System.Drawing.Drawing2D
-
 Namespace Global.quameVik.CoreFoundation
 
     ''' <summary>
