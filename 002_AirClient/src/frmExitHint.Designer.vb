@@ -25,7 +25,7 @@ Partial Class frmExitHint
         Me.lblHint.Location = New System.Drawing.Point(24, 48)
         Me.lblHint.Name = "lblHint"
         Me.lblHint.Size = New System.Drawing.Size(402, 150)
-        Me.lblHint.Text = "The program keeps running in the notification area. To quit it, right-click its icon there and choose Exit."
+        Me.lblHint.Text = "The program will close and stop following your devices."
         '
         'btnClose
         '

@@ -89,10 +89,12 @@ Partial Public Class frmMsgCenter
     ''' Leaving the program asks first; the hint's normal close leaves it.
     ''' </summary>
     Private Sub ShowExitHint()
+        Dim blnExit As Boolean = False
         Using frm As New frmExitHint()
-            AddHandler frm.NormalClick, Sub() Me.ExitApp()
+            AddHandler frm.NormalClick, Sub() blnExit = True
             frm.ShowDialog(Me)
         End Using
+        If blnExit Then Me.ExitApp()
     End Sub
 
     Private Sub btnclose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnclose.Click
