@@ -1,5 +1,3 @@
-Imports ZBobb
-
 Partial Class frmAnnotation
 
   ''' <summary>
@@ -12,12 +10,18 @@ Partial Class frmAnnotation
     frm.Elements = New List(Of IAnnotationElement)
     frm.RegionsList = New Dictionary(Of Point, Rectangle)
     frm.NewSelRect = Common.AppSettings.ScreenshotRectangle
-    frm.m_DlgText = New AlphaBlendTextBox() With {.Visible = False, .Width = 200, .ForeColor = frm.rdbRed.ForeColor}
+    frm.m_DlgText = New ZBobb.AlphaBlendTextBox() With {.Visible = False, .Width = 200, .ForeColor = frm.rdbRed.ForeColor}
     frm.Controls.Add(frm.m_DlgText)
     frm.Bounds = parent.RectangleToScreen(parent.ClientRectangle)
     frm.Show(parent)
     Return frm
   End Function
+
+  Private ReadOnly Property IsDrawing As Boolean
+    Get
+      Return rdbPen.Checked OrElse rdbRectangle.Checked OrElse rdbCircle.Checked OrElse rdbArrow.Checked OrElse rdbText.Checked
+    End Get
+  End Property
 
   ''' <summary>
   ''' The shape from the press to pt in the chosen tool; the pen adds pt to its path.

@@ -126,6 +126,8 @@ Public Class frmAnnotation
     ' Each handle is an 8x8 box centred on its key point, since 8 \ 2 is 4. With Left=100,
     ' Width=200, Top=50 and Height=100, PosX is 200, PosY is 100 and the left handle is (96, 96,
     ' 8, 8).
+    ' The handles of an earlier selection are dropped first.
+    RegionsList.Clear()
     RegionsList(New Point(NewSelRect.Left, PosY)) = New Rectangle(NewSelRect.Left - 8 \ 2, PosY - 8 \ 2, 8, 8)
     RegionsList(New Point(NewSelRect.Right, PosY)) = New Rectangle(NewSelRect.Right - 8 \ 2, PosY - 8 \ 2, 8, 8)
     RegionsList(New Point(PosX, NewSelRect.Top)) = New Rectangle(PosX - 8 \ 2, NewSelRect.Top - 8 \ 2, 8, 8)
@@ -251,8 +253,9 @@ Public Class frmAnnotation
 
   Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
     MyBase.OnMouseUp(e)
-    ' A text in progress stays open for typing until Ctrl+Enter, Escape or the next press.
-    If TypeOf CurElement Is TextElement Then Return
+    ' A text in progress stays open for typing until Ctrl+Enter, Escape or the next press; a press
+    ' with a drawing tool that started no shape leaves the selection as it is.
+    If TypeOf CurElement Is TextElement OrElse (CurElement Is Nothing AndAlso Me.IsDrawing) Then Return
     If e.Button = Windows.Forms.MouseButtons.Left Then
       If CurElement IsNot Nothing Then
         If rdbText.Checked Then

@@ -69,6 +69,8 @@ Partial Public Class frmMsgCenter
             Dim row As New tbDataGridViewContactRow() With {.tbTitle = dev.Name, .tbRemark = dev.Comment, .Tag = dev, .Height = 48,
                 .tbDeviceOnlineStatues = If(dev.Online, AirDeviceOnlineStatus.Online, AirDeviceOnlineStatus.Offline)}
             Me.dgvDevices.Rows.Add(row)
+            RemoveHandler dev.IsOnlineChanged, AddressOf Device_IsOnlineChanged
+            AddHandler dev.IsOnlineChanged, AddressOf Device_IsOnlineChanged
             If AirMore.CurDevice IsNot Nothing AndAlso AirMore.CurDevice.DeviceId = dev.DeviceId Then
                 AirMore.CurDevice = dev
                 Me.dgvDevices.CurrentCell = row.Cells(0)
@@ -78,7 +80,13 @@ Partial Public Class frmMsgCenter
 
     Private Sub dgvDevices_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvDevices.SelectionChanged
         Dim dev As AirDevice = TryCast(Me.dgvDevices.CurrentRow?.Tag, AirDevice)
-        If dev IsNot Nothing Then AirMore.CurDevice = dev
+        If dev Is Nothing OrElse dev Is AirMore.CurDevice Then Return
+        AirMore.CurDevice = dev
+        RaiseEvent DeviceChanged(Me, New AirEventArgs(dev))
+    End Sub
+
+    Private Sub Device_IsOnlineChanged(ByVal sender As Object, ByVal e As AirDeviceOnlineStatusArgs)
+        If Me.IsHandleCreated Then Me.BeginInvoke(New Action(Sub() RaiseEvent AIRDeviceOnlineStatusChanged(Me, e)))
     End Sub
 
     Private Sub btn_Setting_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Setting.Click

@@ -1,5 +1,3 @@
-Imports System.Runtime.InteropServices
-
 ''' <summary>
 ''' The remote-control window of one device: the device's screen and the mirror tools. frmActionMenu
 ''' keeps one per device ID; frmAnnotation copies its screen for screenshots.
@@ -123,7 +121,7 @@ Public Class frmVNC
     ''' The quality panel; OK keeps the checked quality for the next time.
     ''' </summary>
     Private Sub ShowQuality()
-        Dim ucQuality As New ucAirMirrorSwitchQuality(Me.mQuality, ScreenshotDefinition.LD, ScreenshotDefinition.SD, ScreenshotDefinition.HD) With {.Size = New Size(350, 280)}
+        Dim ucQuality As New ucAirMirrorSwitchQuality(Me.mQuality, ScreenshotDefinition.LD, ScreenshotDefinition.SD, ScreenshotDefinition.HD) With {.Size = New Size(420, 340)}
         ucQuality.lblTitle.Text = "Picture quality"
         ucQuality.rdbLD.Text = "LD" : ucQuality.rdbSD.Text = "SD" : ucQuality.rdbHD.Text = "HD"
         ucQuality.btnOK.Text = "OK" : ucQuality.btnCancel.Text = "Cancel"
@@ -187,8 +185,11 @@ Public Class frmVNC
     Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
         RemoveHandler Me.mDevice.IsOnlineChanged, AddressOf Me.Device_IsOnlineChanged
         If Me.mTip IsNot Nothing Then Me.mTip.Dispose()
-        Dim frm As frmVNC = Nothing
-        If frmActionMenu.dicCloneDevices.TryGetValue(Me.mDevice.DeviceId, frm) AndAlso frm Is Me Then frmActionMenu.CloseCloneDevice(Me.mDevice.DeviceId, True)
+        For Each frm As Form In Me.OwnedForms
+            frm.Close()
+        Next
+        Dim frmOpen As frmVNC = Nothing
+        If frmActionMenu.dicCloneDevices.TryGetValue(Me.mDevice.DeviceId, frmOpen) AndAlso frmOpen Is Me Then frmActionMenu.CloseCloneDevice(Me.mDevice.DeviceId, True)
         MyBase.OnFormClosed(e)
     End Sub
 
