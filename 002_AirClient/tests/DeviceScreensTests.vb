@@ -38,19 +38,6 @@ Public Class DeviceScreensTests
         Return CType(frm.GetType().GetProperty("wbAddDevice", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), BrowserTabUserControl)
     End Function
 
-    Private Shared Sub Raise(ByVal ctl As Control, ByVal strMethod As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(strMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, New Object() {e})
-    End Sub
-
-    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean)) As Boolean
-        Dim dtEnd As DateTime = DateTime.Now.AddSeconds(8)
-        While Not cond() AndAlso DateTime.Now < dtEnd
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Return cond()
-    End Function
-
     ''' <summary>The texts the stand-in browser lists: its scripts, with "script: " in front.</summary>
     Private Shared Function Scripts(ByVal wb As BrowserTabUserControl) As String
         Return String.Join("|", wb.Browser.Controls.OfType(Of ListBox)().SelectMany(Function(l) l.Items.Cast(Of String)()).Where(Function(s) s.StartsWith("script: ")))

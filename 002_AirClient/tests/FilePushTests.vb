@@ -61,15 +61,6 @@ Public Class FilePushTests
         Throw New ArgumentException(strName)
     End Function
 
-    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean)) As Boolean
-        Dim dtEnd As DateTime = DateTime.Now.AddSeconds(8)
-        While Not cond() AndAlso DateTime.Now < dtEnd
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Return cond()
-    End Function
-
     Private Shared Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().LastOrDefault()
     End Function

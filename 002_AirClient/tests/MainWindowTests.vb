@@ -36,15 +36,6 @@ Public Class MainWindowTests
         Return Me.mFrm.Controls.Find("pnlContainer", False)(0).Controls.OfType(Of tbDataGridViewEx)().Single()
     End Function
 
-    Private Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
-        Dim dtEnd As DateTime = DateTime.Now.AddSeconds(5)
-        While Not condition() AndAlso DateTime.Now < dtEnd
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        End While
-        Return condition()
-    End Function
-
     <Fact>
     Public Sub StartShowsTheModulesAndOneRowPerDeviceOfTheAccount()
         Assert.Same(Me.mFrm, AppContext.Mainform)
@@ -62,14 +53,14 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ANewDeviceOfTheHostAppearsAsARow()
         Me.AddDevice("moto", "name=Moto G" & vbLf & "platform=Android" & vbLf & "online=true" & vbLf & "user=local")
-        Assert.True(Me.WaitFor(Function() Me.Grid().Rows.Count = 4))
+        Assert.True(WaitFor(Function() Me.Grid().Rows.Count = 4))
     End Sub
 
     <Fact>
     Public Sub UnreadMessagesShowTheirCountOnTheDevicesItem()
         Directory.CreateDirectory(Path.Combine(Me.mStrFolder, "messages"))
         File.WriteAllText(Path.Combine(Me.mStrFolder, "messages", "m1"), "type=Notification" & vbLf & "count=3")
-        Assert.True(Me.WaitFor(Function() Me.mFrm.GetClickedItem().Text = "Devices (3)"))
+        Assert.True(WaitFor(Function() Me.mFrm.GetClickedItem().Text = "Devices (3)"))
     End Sub
 
     <Fact>

@@ -20,10 +20,6 @@ Public Class MessageBoxTests
         tmr.Start()
     End Sub
 
-    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal strName As String) As T
-        Return DirectCast(parent.Controls.Find(strName, True)(0), T)
-    End Function
-
     ''' <summary>
     ''' Raises the control's Click as a mouse click does, also on a form that is not shown.
     ''' </summary>

@@ -43,30 +43,17 @@ Public Class MirrorTests
         Return If(fld IsNot Nothing, fld.GetValue(o), o.GetType().GetProperty(strName, flags).GetValue(o))
     End Function
 
-    Private Shared Sub Fire(ByVal o As Object, ByVal strMethod As String, ByVal e As EventArgs)
-        o.GetType().GetMethod(strMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(o, {e})
-    End Sub
-
     Private Shared Sub Drag(ByVal frm As Form, ByVal ParamArray arrPoints As Point())
-        Fire(frm, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, arrPoints(0).X, arrPoints(0).Y, 0))
+        Raise(frm, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, arrPoints(0).X, arrPoints(0).Y, 0))
         For Each pt As Point In arrPoints.Skip(1)
-            Fire(frm, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, pt.X, pt.Y, 0))
+            Raise(frm, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, pt.X, pt.Y, 0))
         Next
-        Fire(frm, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, arrPoints.Last().X, arrPoints.Last().Y, 0))
+        Raise(frm, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, arrPoints.Last().X, arrPoints.Last().Y, 0))
     End Sub
 
     Private Sub SetOnline(ByVal blnOnline As Boolean)
         File.WriteAllText(Path.Combine(Me.mStrFolder, "devices", "pixel", "device.txt"), "name=Pixel 7" & vbLf & "online=" & blnOnline.ToString().ToLower() & vbLf & "user=local")
     End Sub
-
-    Private Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
-        Dim dtEnd As DateTime = DateTime.Now.AddSeconds(5)
-        While Not condition() AndAlso DateTime.Now < dtEnd
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        End While
-        Return condition()
-    End Function
 
     Private Function OpenVNC() As frmVNC
         Me.mMain.GotoAirMirror(Me.mDevice, AirMirrorMode.Control)
@@ -133,19 +120,19 @@ Public Class MirrorTests
         Drag(frm, New Point(30, 150))
         Assert.True(txt.Visible)
         txt.Text = "Hi"
-        Fire(frm, "OnKeyDown", New KeyEventArgs(Keys.Return Or Keys.Control))
+        Raise(frm, "OnKeyDown", New KeyEventArgs(Keys.Return Or Keys.Control))
         Assert.False(txt.Visible)
         Assert.IsType(Of TextElement)(lstElements(4))
         Drag(frm, New Point(30, 200))
         txt.Text = "gone"
-        Fire(frm, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Raise(frm, "OnKeyDown", New KeyEventArgs(Keys.Escape))
         Assert.False(txt.Visible)
         Assert.Equal(5, lstElements.Count)
         CType(Member(frm, "btnUndo"), Button).PerformClick()
         CType(Member(frm, "btnDiscard"), Button).PerformClick()
         Assert.Equal(4, lstElements.Count)
         Assert.Same(Member(frm, "SourceImage"), Member(frm, "BackgroundImage"))
-        Fire(frm, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Raise(frm, "OnKeyDown", New KeyEventArgs(Keys.Escape))
         Assert.True(frm.IsDisposed)
         Assert.Equal(New Rectangle(10, 10, 190, 290), Common.AppSettings.ScreenshotRectangle)
         frm = frmAnnotation.ShowAnnotation(vnc)
@@ -197,7 +184,7 @@ Public Class MirrorTests
         Assert.False(frm.Visible)
         Assert.False(frm.IsTipDisposed)
         frm.Show()
-        Fire(frm, "OnClick", EventArgs.Empty)
+        Raise(frm, "OnClick", EventArgs.Empty)
         Assert.False(frm.Visible)
     End Sub
 
@@ -212,7 +199,7 @@ Public Class MirrorTests
         Assert.True(WaitFor(Function() Not pnlExpired.Visible))
         Dim intChanged As Integer = 0
         AddHandler uc.SelectedChanged, Sub() intChanged += 1
-        Fire(Member(uc, "lblIme"), "OnClick", EventArgs.Empty)
+        Raise(Member(uc, "lblIme"), "OnClick", EventArgs.Empty)
         Assert.Equal(1, intChanged)
         Assert.Equal(ImeMirrorSelectType.AirIME, uc.SelectedType)
         Assert.True(frm.IsDisposed)
@@ -254,8 +241,8 @@ Public Class MirrorTests
         AddHandler view.MouseEnter, Sub() lstRaised.Add("enter")
         AddHandler view.MouseLeave, Sub() lstRaised.Add("leave")
         Dim pic As Control = CType(Member(vnc, "picScreen"), Control)
-        Fire(pic, "OnMouseEnter", EventArgs.Empty)
-        Fire(pic, "OnMouseLeave", EventArgs.Empty)
+        Raise(pic, "OnMouseEnter", EventArgs.Empty)
+        Raise(pic, "OnMouseLeave", EventArgs.Empty)
         Assert.Equal({"enter", "leave"}, lstRaised.ToArray())
     End Sub
 

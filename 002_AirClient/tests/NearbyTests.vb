@@ -30,21 +30,8 @@ Public Class NearbyTests
         Return CType(GetType(frmDeviceListViewBase).GetField(strName, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(obj), T)
     End Function
 
-    Private Shared Sub Raise(ByVal ctl As Control, ByVal strMethod As String, ByVal e As EventArgs)
-        ctl.GetType().GetMethod(strMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, New Object() {e})
-    End Sub
-
     Private Shared Function Names(ByVal lvw As ListView) As String
         Return String.Join(",", lvw.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).OrderBy(Function(s) s))
-    End Function
-
-    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean)) As Boolean
-        Dim dtEnd As DateTime = DateTime.Now.AddSeconds(8)
-        While Not cond() AndAlso DateTime.Now < dtEnd
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Return cond()
     End Function
 
     <Fact>

@@ -36,23 +36,6 @@ Public Class RemoteSupportTests
         Directory.Delete(Me.mStrFolder, True)
     End Sub
 
-    Private Shared Sub Raise(ByVal ctl As Control, ByVal strMethod As String, ByVal e As EventArgs)
-        ctl.GetType().GetMethod(strMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(ctl, New Object() {e})
-    End Sub
-
-    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal strName As String) As T
-        Return DirectCast(parent.Controls.Find(strName, True).Single(), T)
-    End Function
-
-    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean)) As Boolean
-        Dim dtEnd As DateTime = DateTime.Now.AddSeconds(8)
-        While Not cond() AndAlso DateTime.Now < dtEnd
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Return cond()
-    End Function
-
     <Fact>
     Public Sub RemoteSupportShowsTheDevicesCodeInOneWindowPerCode()
         Me.mMain.GotoRemoteSupport(AirMore.CurDevice)

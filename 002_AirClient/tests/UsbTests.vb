@@ -32,30 +32,9 @@ Public Class UsbTests
         Return Me.mFrm
     End Function
 
-    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean), Optional ByVal dblSeconds As Double = 5) As Boolean
-        Dim dtEnd As DateTime = DateTime.Now.AddSeconds(dblSeconds)
-        While Not cond() AndAlso DateTime.Now < dtEnd
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Return cond()
-    End Function
-
-    Private Shared Function Find(Of T As Control)(ByVal parent As Control, Optional ByVal strName As String = Nothing) As T
-        Return Descendants(parent).OfType(Of T)().FirstOrDefault(Function(c) strName Is Nothing OrElse c.Name = strName)
-    End Function
-
-    Private Shared Function Descendants(ByVal parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Descendants(c)))
-    End Function
-
     Private Shared Function Windows() As List(Of frmDeviceConnect)
         Return Application.OpenForms.OfType(Of frmDeviceConnect)().ToList()
     End Function
-
-    Private Shared Sub Raise(ByVal ctl As Control, ByVal strMethod As String, ByVal e As EventArgs)
-        ctl.GetType().GetMethod(strMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, New Object() {e})
-    End Sub
 
     Private Shared Function LogCount(ByVal strText As String) As Integer
         Dim strFolder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Logs")
