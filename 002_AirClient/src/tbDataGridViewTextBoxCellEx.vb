@@ -38,7 +38,7 @@ Public Class tbDataGridViewTextBoxCellEx
 
     End Sub
     Public Overrides Function Clone() As Object
-        Return Nothing
+        Return MyBase.Clone()
     End Function
 
     Protected Overrides Sub OnMouseDown(e As DataGridViewCellMouseEventArgs)

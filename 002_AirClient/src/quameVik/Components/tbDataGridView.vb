@@ -11,9 +11,13 @@ Namespace Global.quameVik.Components
         Inherits DataGridView
     End Class
 
-    ''' <summary>A text cell that paints its value with its own font, colour, margins and alignment.</summary>
+    ''' <summary>A text cell whose value is painted with its own font, colour, margins and alignment (by the derived cell): the base paints all but the text.</summary>
     Public Class tbDataGridViewTextBoxCell
         Inherits DataGridViewTextBoxCell
+
+        Protected Overrides Sub Paint(ByVal g As Graphics, ByVal clipBounds As Rectangle, ByVal cellBounds As Rectangle, ByVal rowIndex As Integer, ByVal elementState As DataGridViewElementStates, ByVal value As Object, ByVal formattedValue As Object, ByVal errorText As String, ByVal cellStyle As DataGridViewCellStyle, ByVal advancedBorderStyle As DataGridViewAdvancedBorderStyle, ByVal paintParts As DataGridViewPaintParts)
+            MyBase.Paint(g, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts And Not DataGridViewPaintParts.ContentForeground)
+        End Sub
 
         Public Property tbFont As Font = Control.DefaultFont
         Public Property tbForeColor As Color = Color.Black
