@@ -66,9 +66,4 @@ Public Class frmFilePushBase
         Me.Opacity = 1
     End Sub
 
-    ''' <summary>Closes the window when the session logs out.</summary>
-    Protected Sub OnLogout(ByVal sender As Object, ByVal e As AirLogoutEventsArgs)
-        Me.ExcuteOrInvoke(Sub(c, args) Me.Close())
-    End Sub
-
 End Class

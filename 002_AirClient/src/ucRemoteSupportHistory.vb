@@ -50,7 +50,7 @@ Public Class ucRemoteSupportHistory
     End Sub
 
     ''' <summary>
-    ''' Only restores the panel colour; it does not save the remark text.
+    ''' Restores the panel colour and locks the remark box again; it does not save the remark text.
     ''' </summary>
     Public Sub FinishEditing()
         Me.pnlMain.BackColor = Color.White

@@ -128,8 +128,6 @@ namespace DeviceHost
             return Directory.GetDirectories(Dir("devices")).Select(d => Read(Path.Combine(d, "device.txt"), Path.GetFileName(d))).ToList();
         }
 
-        public static List<DeviceRecord> GetUsbDevices() { return List("usb"); }
-
         public static List<DeviceRecord> GetNearbyDevices() { return List("nearby"); }
 
         public static List<byte[]> GetBanners()

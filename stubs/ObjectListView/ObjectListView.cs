@@ -13,8 +13,6 @@ namespace BrightIdeasSoftware
 
     public class OLVColumn : ColumnHeader
     {
-        public OLVColumn() { }
-
         public OLVColumn(string title, string aspectName)
         {
             this.Text = title;
@@ -74,10 +72,6 @@ namespace BrightIdeasSoftware
 
     public class CellEditEventArgs : EventArgs
     {
-        public bool Cancel { get; set; }
-        public OLVColumn Column { get; set; }
-        public object RowObject { get; set; }
-        public object NewValue { get; set; }
     }
 
     public interface IModelFilter
@@ -121,15 +115,6 @@ namespace BrightIdeasSoftware
             set { this.SetObjects(value); }
         }
 
-        public object SelectedObject
-        {
-            get
-            {
-                var item = this.SelectedItems.Count == 0 ? null : this.SelectedItems[0] as OLVListItem;
-                return item == null ? null : item.RowObject;
-            }
-        }
-
         /// <summary>Rows the filter rejects are hidden; Nothing shows every row.</summary>
         public IModelFilter ModelFilter
         {
@@ -146,29 +131,6 @@ namespace BrightIdeasSoftware
             if (collection != null)
                 this.objects.AddRange(collection.Cast<object>());
             this.BuildList();
-        }
-
-        public void AddObject(object modelObject)
-        {
-            this.objects.Add(modelObject);
-            this.BuildList();
-        }
-
-        public void AddObjects(ICollection modelObjects)
-        {
-            this.objects.AddRange(modelObjects.Cast<object>());
-            this.BuildList();
-        }
-
-        public void RemoveObject(object modelObject)
-        {
-            this.objects.Remove(modelObject);
-            this.BuildList();
-        }
-
-        public void ClearObjects()
-        {
-            this.SetObjects(null);
         }
 
         public new OLVListItem GetItemAt(int x, int y)

@@ -41,7 +41,7 @@ Namespace Global.quameVik.Android
         Home = 0
         Devices = 1
         FileTransfer = 2
-        AirMirror = 3
+        RemoteControl = 3
         RemoteSupport = 4
         Nearby = 5
         AddDevice = 6

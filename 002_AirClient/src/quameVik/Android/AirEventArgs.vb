@@ -29,15 +29,6 @@ Namespace Global.quameVik.Android
 
     Public Class AirEventArgs(Of T1, T2)
         Inherits AirEventArgs
-
-        Public Property Value1 As T1
-        Public Property Value2 As T2
-
-        Public Sub New(ByVal value1 As T1, ByVal value2 As T2, Optional ByVal dev As AirDevice = Nothing)
-            MyBase.New(dev)
-            Me.Value1 = value1
-            Me.Value2 = value2
-        End Sub
     End Class
 
     ''' <summary>
@@ -139,12 +130,6 @@ Namespace Global.quameVik.Android
         Public Property Files As List(Of AirFileArgs)
         Public Property FailedFiles As New List(Of AirFileArgs)
         Public Property State As Object
-
-        Public ReadOnly Property DeletedCount As Integer
-            Get
-                Return Me.Files.Count - Me.FailedFiles.Count
-            End Get
-        End Property
     End Class
 
 End Namespace

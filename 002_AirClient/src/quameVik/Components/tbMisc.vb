@@ -3,15 +3,6 @@ Namespace Global.quameVik.Components
     ''' <summary>A context menu strip.</summary>
     Public Class tbContextMenuStrip
         Inherits ContextMenuStrip
-
-        Public Sub New()
-            MyBase.New()
-        End Sub
-
-        Public Sub New(ByVal container As IContainer)
-            MyBase.New(container)
-        End Sub
-
     End Class
 
     ''' <summary>A list view.</summary>
