@@ -81,7 +81,7 @@ Public Class frmMsgCenter
         ' Only Android devices write a log entry for this click. On other platforms the click does
         ' nothing in this handler.
         AddHandler btn_Setting.Track, Sub(sender, e)
-                                          If Me.Device.PlatformType = AirPlatformType.Android Then
+                                          If Me.Device?.PlatformType = AirPlatformType.Android Then
                                               EventLogger.Log(Me, "User clicked system setting button")
                                           End If
                                       End Sub
@@ -92,7 +92,7 @@ Public Class frmMsgCenter
         ' The user centre click handler is attached only for non-iOS devices that support
         ' CheckFunc.Avantor. Elsewhere rdbUserCenter is still shown but this handler does nothing
         ' on click.
-        If Not Me.Device.PlatformType = AirPlatformType.iOS Then
+        If Not Me.Device?.PlatformType = AirPlatformType.iOS Then
             If quameVik.Android.Feature.IsSupport(CheckFunc.Avantor) Then
                 AddHandler rdbUserCenter.MouseClick, Sub(sender, e)
                                                          ' While the web text box has focus, the click only
