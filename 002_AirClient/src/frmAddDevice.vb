@@ -33,6 +33,7 @@ Public Class frmAddDevice
         Me.SuspendLayout()
         Dim bt As tbLabel
         Me.SkPictureBox1.BringToFront()
+        Me.btnClose.BringToFront()
         bt = New tbLabel()
 
         Me.Controls.Add(bt)

@@ -43,11 +43,11 @@ Partial Class frmConnectFailedGuide
         Me.lblHowAuthContent.Location = New System.Drawing.Point(21, 162)
         Me.lblHowAuthContent.Name = "lblHowAuthContent"
         Me.lblHowAuthContent.Padding = New System.Windows.Forms.Padding(3)
-        Me.lblHowAuthContent.Size = New System.Drawing.Size(231, 39)
+        Me.lblHowAuthContent.Size = New System.Drawing.Size(231, 57)
         Me.lblHowAuthContent.TabIndex = 2
         Me.lblHowAuthContent.TabStop = True
         Me.lblHowAuthContent.Text = "@Use web browser Safari, Chrome, Firefox ..."
-        Me.lblHowAuthContent.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblHowAuthContent.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'btnRetry
         '

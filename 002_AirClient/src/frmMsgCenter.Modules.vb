@@ -66,7 +66,7 @@ Partial Public Class frmMsgCenter
         Dim lstDevices As List(Of AirDevice) = Me.User.Devices
         Me.dgvDevices.Rows.Add(New tbDataGridViewContactRow(True, String.Format("{0} ({1})", Me.Language.GetString("My devices"), lstDevices.Count)) With {.Height = 30})
         For Each dev As AirDevice In lstDevices
-            Dim row As New tbDataGridViewContactRow() With {.tbTitle = dev.Name, .tbRemark = dev.Comment, .Tag = dev, .Height = 48,
+            Dim row As New tbDataGridViewContactRow() With {.tbTitle = dev.DeviceName, .tbRemark = dev.Comment, .Tag = dev, .Height = 48,
                 .tbDeviceOnlineStatues = If(dev.Online, AirDeviceOnlineStatus.Online, AirDeviceOnlineStatus.Offline)}
             Me.dgvDevices.Rows.Add(row)
             RemoveHandler dev.IsOnlineChanged, AddressOf Device_IsOnlineChanged

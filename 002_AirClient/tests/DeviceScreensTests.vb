@@ -12,7 +12,7 @@ Public Class DeviceScreensTests
 
     Public Sub New()
         DeviceHost.Host.DataFolder = Me.mStrFolder
-        Me.AddDevice("devices/d1/device.txt", "name=Old" & vbLf & "remark=desk")
+        Me.AddDevice("devices/d1/device.txt", "name=Old" & vbLf & "remark=desk" & vbLf & "user=local")
         AirWebHelper.InitCef()
         Me.mSocket.Connect()
         Me.mMain = New frmMain(Me.mSocket)
@@ -88,6 +88,16 @@ Public Class DeviceScreensTests
         ' Closed, the window is made anew the next time.
         frm.Close()
         Assert.NotSame(frm, frmAddDevice.GetInstance())
+    End Sub
+
+    <Fact>
+    Public Sub AddDeviceCloseButtonIsOnTopAndClosesTheWindow()
+        Me.mMain.OpenNewDevice()
+        Dim frm As frmAddDevice = frmAddDevice.GetInstance()
+        Dim btn As Control = frm.Controls("btnClose")
+        Assert.Same(btn, frm.GetChildAtPoint(New Point(btn.Left + btn.Width \ 2, btn.Top + btn.Height \ 2)))
+        DirectCast(btn, Button).PerformClick()
+        Assert.True(frm.IsDisposed)
     End Sub
 
     <Fact>

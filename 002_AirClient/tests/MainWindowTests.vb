@@ -13,6 +13,7 @@ Public Class MainWindowTests
         DeviceHost.Host.DataFolder = Me.mStrFolder
         Me.AddDevice("pixel", "name=Pixel 7" & vbLf & "remark=Test phone" & vbLf & "platform=Android" & vbLf & "online=true" & vbLf & "user=local")
         Me.AddDevice("tab", "name=Galaxy Tab" & vbLf & "remark=Warehouse" & vbLf & "platform=Android" & vbLf & "online=false" & vbLf & "user=local")
+        Me.AddDevice("other", "name=Not mine" & vbLf & "platform=Android" & vbLf & "online=true" & vbLf & "user=someoneelse")
         Me.mSocket.Connect()
         AirMore.CurDevice = Me.mSocket.User.Devices.First()
         Me.mFrm = New frmMain(Me.mSocket)
@@ -48,6 +49,13 @@ Public Class MainWindowTests
         Dim rowPixel = rows.First(Function(r) r.tbTitle = "Pixel 7")
         Assert.Equal("Test phone", rowPixel.tbRemark)
         Assert.Equal(AirDeviceOnlineStatus.Online, rowPixel.tbDeviceOnlineStatues)
+    End Sub
+
+    <Fact>
+    Public Sub ADeviceSavedWithNoNameIsListedUnderItsFallbackName()
+        Me.mSocket.User.Devices.First(Function(d) d.DeviceId = "tab").Name = ""
+        Me.mFrm.RefreshDeviceList()
+        Assert.Contains(Me.Grid().Rows.Cast(Of tbDataGridViewContactRow)(), Function(r) r.tbTitle = "tab" AndAlso r.Tag IsNot Nothing)
     End Sub
 
     <Fact>

@@ -121,6 +121,7 @@ Public Class MessageBoxTests
             Dim lnk As LinkLabel = Find(Of LinkLabel)(frm, "lblHowAuthContent")
             Assert.Equal(app.Utilities.UI.GetString("airdroid_health_failed_how_to_turn_on_sms_to_push").Replace("""", ""), lnk.Text)
             Assert.Equal("https://support.google.com/android", lnk.Links(0).LinkData)
+            Assert.True(lnk.GetPreferredSize(New Size(lnk.Width, 0)).Height <= lnk.Height)
             ' Other module types keep the designer text, with no link left to open.
             Assert.StartsWith("@Use web browser", Find(Of LinkLabel)(frmOther, "lblHowAuthContent").Text)
             Assert.Empty(Find(Of LinkLabel)(frmOther, "lblHowAuthContent").Links)
@@ -155,7 +156,11 @@ Public Class MessageBoxTests
             frm.ShowBalloonTip("Your device is connected.")
             Assert.Equal("Your device is connected.", niTray.BalloonTipText)
             Assert.True(niTray.Visible)
-            niTray.Dispose()
+            ' The icon goes with the form, so no finaliser is left to fail once the program exits.
+            Dim blnDisposed As Boolean = False
+            AddHandler niTray.Disposed, Sub() blnDisposed = True
+            frm.Dispose()
+            Assert.True(blnDisposed)
         End Using
     End Sub
 

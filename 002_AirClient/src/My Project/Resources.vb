@@ -2,9 +2,9 @@ Namespace My.Resources
 
     ''' <summary>
     ''' The program's images, icons and sounds. The art is not part of the sources, so every name
-    ''' holds a blank placeholder: a 16x16 transparent PNG, a 16x16 transparent icon or 0.1 s of
-    ''' silent WAV, embedded in the assembly. Each name holds its own instance, made when the module
-    ''' is first used.
+    ''' holds a blank placeholder: a 16x16 plain light-grey PNG with a darker border (so a button
+    ''' that has no text can be seen), a 16x16 transparent icon or 0.1 s of silent WAV, embedded in
+    ''' the assembly. Each name holds its own instance, made when the module is first used.
     ''' </summary>
     Friend Module Resources
 

@@ -70,7 +70,7 @@ Namespace Global.quameVik.Android
             SyncLock Me.mDevices
                 Dim lstOld As List(Of AirDevice) = New List(Of AirDevice)(Me.mDevices)
                 Me.mDevices.Clear()
-                For Each record As DeviceRecord In Host.GetDevices()
+                For Each record As DeviceRecord In Host.GetDevices().Where(Function(r) r("user") = Me.UserID)
                     Dim dev As AirDevice = lstOld.FirstOrDefault(Function(d) d.DeviceId = record.Id)
                     If dev Is Nothing Then
                         dev = New AirDevice(record)
