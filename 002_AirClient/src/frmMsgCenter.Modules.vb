@@ -132,6 +132,7 @@ Partial Public Class frmMsgCenter
     End Sub
 
     Public Sub GotoRemoteSupport(ByVal device As AirDevice)
+        If device Is Nothing Then Return
         Dim frm As New frmRemoteSupportHost(Me)
         frm.Show(Me)
     End Sub

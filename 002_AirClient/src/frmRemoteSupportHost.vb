@@ -185,10 +185,10 @@ Public Class frmRemoteSupportHost
     End Sub
 
     ''' <summary>
-    ''' There is no Handles clause, so this runs only if it is attached with AddHandler.
+    ''' Closing the host closes the support windows it opened.
     ''' </summary>
-    Private Sub frmAndroidRemoteControlSOSHome_FormClosing(sender As Object, e As FormClosingEventArgs)
-
+    Private Sub frmAndroidRemoteControlSOSHome_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        frmSOS.CloseAll()
     End Sub
 
     Private Sub frmAndroidRemoteControlSOSHome_Resize(sender As Object, e As EventArgs) Handles Me.Resize

@@ -83,6 +83,7 @@ Partial Public Class frmSOS
         If Not form.Visible Then
             form.Show(frmParent)
             form.ShowSupport()
+            form.TrySaveCode(strShareCode, form.mDevice.DeviceId)
         End If
         If form.WindowState = FormWindowState.Minimized Then form.WindowState = FormWindowState.Normal
         form.Activate()
@@ -189,6 +190,12 @@ Partial Public Class frmSOS
     End Sub
 
     Private Sub TrySaveCode(code As AirRemoteSupportHistory, device As String)
+        ' A code already kept keeps its device and remark.
+        Dim lstHistory As List(Of AirRemoteSupportHistory) = GetHistory()
+        If lstHistory.Any(Function(h) h.Code = code.Code) Then Return
+        code.Device = device
+        lstHistory.Add(code)
+        SaveHistory(lstHistory)
     End Sub
 
     Private Sub TryUpdateCode(cod As String, devSerial As String, callback As EventHandler)

@@ -21,6 +21,7 @@ Partial Class frmShareCode
         Me.lblShareCode = New System.Windows.Forms.Label()
         Me.txtCode = New AirClient.tbTextBoxEx()
         Me.btnSave = New quameVik.Components.tbButton()
+        Me.btnHistory = New quameVik.Components.tbButton()
         Me.lnkHowToUse = New System.Windows.Forms.LinkLabel()
         Me.SuspendLayout()
         '
@@ -44,6 +45,13 @@ Partial Class frmShareCode
         Me.btnSave.Size = New System.Drawing.Size(90, 28)
         Me.btnSave.Text = "Connect"
         '
+        'btnHistory
+        '
+        Me.btnHistory.Location = New System.Drawing.Point(330, 38)
+        Me.btnHistory.Name = "btnHistory"
+        Me.btnHistory.Size = New System.Drawing.Size(90, 28)
+        Me.btnHistory.Text = "History"
+        '
         'lnkHowToUse
         '
         Me.lnkHowToUse.Location = New System.Drawing.Point(20, 76)
@@ -58,6 +66,7 @@ Partial Class frmShareCode
         Me.Controls.Add(Me.lblShareCode)
         Me.Controls.Add(Me.txtCode)
         Me.Controls.Add(Me.btnSave)
+        Me.Controls.Add(Me.btnHistory)
         Me.Controls.Add(Me.lnkHowToUse)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "frmShareCode"

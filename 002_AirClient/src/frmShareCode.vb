@@ -88,6 +88,7 @@ Public Class frmShareCode
     End Sub
 
     Private Sub btnHistory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnHistory.Click
+        Me.CreateShareHistory(sender, e)
     End Sub
 
     Private Sub CodeArea_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -99,7 +100,14 @@ Public Class frmShareCode
     Private Sub lnkHowToUse_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
     End Sub
 
+    ''' <summary>
+    ''' Opens the history anew, so it lists the codes connected to since; a chosen code fills the box.
+    ''' </summary>
     Private Sub CreateShareHistory(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Me.m_shareHistory IsNot Nothing Then Me.m_shareHistory.Dispose()
+        Me.m_shareHistory = New frmSOSHistory()
+        AddHandler Me.m_shareHistory.Selected, Sub(uc, ev) Me.txtCode.Text = DirectCast(uc, ucRemoteSupportHistory).History.Code
+        Me.m_shareHistory.Show(Me.ParentForm)
     End Sub
 
 End Class

@@ -38,6 +38,10 @@ Public Class ucRemoteSupportHistory
         Return c
     End Function
 
+    Private Sub lblCode_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblCode.Click, pnlMain.Click
+        RaiseEvent Selected(Me, e)
+    End Sub
+
     Private Sub btnRemark_Click(ByVal sender As Object, ByVal e As EventArgs)
         Me.txtRemark.Focus()
     End Sub

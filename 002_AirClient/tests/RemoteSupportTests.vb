@@ -21,6 +21,7 @@ Public Class RemoteSupportTests
                 bmp.Save(Path.Combine(Me.mStrFolder, "store", clr.Name & ".png"), Imaging.ImageFormat.Png)
             End Using
         Next
+        File.Delete(frmSOS.HistoryFile)
         AirWebHelper.InitCef()
         Me.mSocket.Connect()
         Me.mMain = New frmMain(Me.mSocket)
@@ -34,6 +35,58 @@ Public Class RemoteSupportTests
         Me.mMain.Dispose()
         Me.mSocket.Close()
         Directory.Delete(Me.mStrFolder, True)
+        File.Delete(frmSOS.HistoryFile)
+    End Sub
+
+    <Fact>
+    Public Sub RemoteSupportWithNoDeviceOpensNothing()
+        Me.mMain.GotoRemoteSupport(Nothing)
+        Assert.Empty(Application.OpenForms.OfType(Of frmRemoteSupportHost)())
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheHostClosesItsSupportWindowsSoTheCodeOpensAgain()
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)
+        Me.mMain.GotoRemoteSupport(AirMore.CurDevice)
+        Dim host As frmRemoteSupportHost = Application.OpenForms.OfType(Of frmRemoteSupportHost)().Single()
+        Raise(Find(Of Control)(host, "btnSave"), "OnMouseDown", e)
+        Dim frm As frmSOS = Application.OpenForms.OfType(Of frmSOS)().Single()
+        Raise(Find(Of Control)(host, "btnclose"), "OnClick", EventArgs.Empty)
+        Assert.True(frm.IsDisposed)
+
+        Me.mMain.GotoRemoteSupport(AirMore.CurDevice)
+        host = Application.OpenForms.OfType(Of frmRemoteSupportHost)().Single()
+        Raise(Find(Of Control)(host, "btnSave"), "OnMouseDown", e)
+        Assert.True(Application.OpenForms.OfType(Of frmSOS)().Single().Visible)
+    End Sub
+
+    <Fact>
+    Public Sub HistoryListsConnectedCodesFillsTheBoxAndKeepsRemarks()
+        Me.mMain.GotoRemoteSupport(AirMore.CurDevice)
+        Dim host As frmRemoteSupportHost = Application.OpenForms.OfType(Of frmRemoteSupportHost)().Single()
+        Dim txtCode As TextBox = Find(Of TextBox)(host, "txtCode")
+        For Each strCode As String In {"111", "222"}
+            txtCode.Text = strCode
+            Raise(Find(Of Control)(host, "btnSave"), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+        Next
+        Dim fnRows As Func(Of List(Of ucRemoteSupportHistory)) = Function()
+                                                                     Raise(Find(Of Control)(host, "btnHistory"), "OnClick", EventArgs.Empty)
+                                                                     Return Descendants(Application.OpenForms.OfType(Of frmSOSHistory)().Single()).OfType(Of ucRemoteSupportHistory)().ToList()
+                                                                 End Function
+        Dim lstRows As List(Of ucRemoteSupportHistory) = fnRows()
+        Assert.Equal({"111", "222"}, lstRows.Select(Function(uc) uc.History.Code))
+        Assert.Equal(AirMore.CurDevice.DeviceId, lstRows(0).History.Device)
+
+        Dim txtRemark As TextBox = Find(Of TextBox)(lstRows(0), "txtRemark")
+        Raise(txtRemark, "OnEnter", EventArgs.Empty)
+        txtRemark.Text = "desk PC"
+        Raise(txtRemark, "OnLeave", EventArgs.Empty)
+        Raise(Find(Of Control)(lstRows(0), "lblCode"), "OnClick", EventArgs.Empty)
+        Assert.Equal("111", txtCode.Text)
+        Assert.Empty(Application.OpenForms.OfType(Of frmSOSHistory)())
+
+        ' A new history reads the remark back from the store.
+        Assert.Equal("desk PC", Find(Of TextBox)(fnRows()(0), "txtRemark").Text)
     End Sub
 
     <Fact>

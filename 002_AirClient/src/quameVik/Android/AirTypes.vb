@@ -21,10 +21,12 @@ Namespace Global.quameVik.Android
     End Class
 
     ''' <summary>
-    ''' A remote support code the user shared, with the user's remark on it.
+    ''' A remote support code the user shared, with the id of the device it was connected from and
+    ''' the user's remark on it.
     ''' </summary>
     Public Class AirRemoteSupportHistory
         Public Property Code As String
+        Public Property Device As String
         Public Property Remark As String
     End Class
 
