@@ -7,6 +7,7 @@ Partial Class frmActionMenu
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
+            MyBase.Dispose(disposing)
         Catch ex As Exception
         End Try
     End Sub
@@ -16,6 +17,47 @@ Partial Class frmActionMenu
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.btnScreenshot = New AirClient.tbMiddleCenterIconButton()
+        Me.cmsSaveAS = New quameVik.Components.tbContextMenuStrip()
+        Me.smiSaveAs = New System.Windows.Forms.ToolStripMenuItem()
+        Me.smiSaveToClip = New System.Windows.Forms.ToolStripMenuItem()
+        Me.cmsSaveAS.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'cmsSaveAS
+        '
+        Me.cmsSaveAS.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.smiSaveAs, Me.smiSaveToClip})
+        Me.cmsSaveAS.Name = "cmsSaveAS"
+        '
+        'smiSaveAs
+        '
+        Me.smiSaveAs.Name = "smiSaveAs"
+        Me.smiSaveAs.Text = "Save as..."
+        '
+        'smiSaveToClip
+        '
+        Me.smiSaveToClip.Name = "smiSaveToClip"
+        Me.smiSaveToClip.Text = "Copy to clipboard"
+        '
+        'btnScreenshot
+        '
+        Me.btnScreenshot.ContextMenuStrip = Me.cmsSaveAS
+        Me.btnScreenshot.Location = New System.Drawing.Point(4, 4)
+        Me.btnScreenshot.Name = "btnScreenshot"
+        Me.btnScreenshot.Size = New System.Drawing.Size(92, 40)
+        Me.btnScreenshot.Text = "Screenshot"
+        '
+        'frmActionMenu
+        '
+        Me.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.ClientSize = New System.Drawing.Size(100, 48)
+        Me.ContextMenuStrip = Me.cmsSaveAS
+        Me.Controls.Add(Me.btnScreenshot)
+        Me.Name = "frmActionMenu"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.cmsSaveAS.ResumeLayout(False)
+        Me.ResumeLayout(False)
     End Sub
 
     Friend WithEvents btnRotate As AirClient.tbMiddleCenterIconButton

@@ -74,18 +74,30 @@ Public Class frmActionMenu
 
     End Function
 
+    ''' <summary>
+    ''' One action menu per device ID: NewActionMenu makes it (removing an older one), GetActionMenu
+    ''' finds it or gives Nothing, RemoveMenu closes it and drops it.
+    ''' </summary>
+    Private Shared dicMenus As New Dictionary(Of String, frmActionMenu)
+
     Public Shared Function NewActionMenu(ByVal dev As AirDevice) As frmActionMenu
-
-
+        RemoveMenu(dev)
+        dicMenus.Add(dev.DeviceId, New frmActionMenu(dev))
+        Return dicMenus(dev.DeviceId)
     End Function
 
     Public Shared Function GetActionMenu(ByVal dev As AirDevice) As frmActionMenu
-
-
+        Dim frm As frmActionMenu = Nothing
+        dicMenus.TryGetValue(dev.DeviceId, frm)
+        Return frm
     End Function
 
     Public Shared Sub RemoveMenu(ByVal dev As AirDevice)
-
+        Dim frm As frmActionMenu = GetActionMenu(dev)
+        If frm Is Nothing Then Return
+        dicMenus.Remove(dev.DeviceId)
+        frm.Close()
+        frm.Dispose()
     End Sub
 
 
@@ -170,13 +182,12 @@ Public Class frmActionMenu
 
     Public Event AMNormal As EventHandler
 
-    Private Sub btnScreenshot_Click(ByVal c As Object, ByVal e As EventArgs)
-
+    Private Sub btnScreenshot_Click(ByVal c As Object, ByVal e As EventArgs) Handles btnScreenshot.Click
+        RaiseEvent ScreenshotClick(Me, e)
     End Sub
 
-    Private Sub ClickSaveAs(ByVal c As Object, ByVal e As EventArgs)
-
-
+    Private Sub ClickSaveAs(ByVal c As Object, ByVal e As EventArgs) Handles smiSaveAs.Click
+        RaiseEvent SaveAsClick(Me, e)
     End Sub
 
     Private Sub ClickOpenFolder(ByVal c As Object, ByVal e As EventArgs)
@@ -184,9 +195,8 @@ Public Class frmActionMenu
 
     End Sub
 
-    Private Sub ClickSaveToClip(ByVal c As Object, ByVal e As EventArgs)
-
-
+    Private Sub ClickSaveToClip(ByVal c As Object, ByVal e As EventArgs) Handles smiSaveToClip.Click
+        RaiseEvent SaveToClip(Me, e)
     End Sub
 
 

@@ -112,9 +112,11 @@ Public Class frmAirMirrorTipOnScreen
         Me.Refresh()
     End Sub
 
+    ''' <summary>
+    ''' Draws the tip's text centred in the TipSize area.
+    ''' </summary>
     Private Sub frmAirMirrorTipOnScreen_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
-        Me.WindowState = FormWindowState.Maximized
-        gp = CreateGraphics()
+        TextRenderer.DrawText(e.Graphics, mTipText, Font, New Rectangle(Point.Empty, TipSize), ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.WordBreak)
     End Sub
 
     Private Sub frmAirMirrorTipOnScreen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Click

@@ -4,6 +4,7 @@ Partial Class frmPromptMessage
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then components.Dispose()
         MyBase.Dispose(disposing)
     End Sub
 
@@ -15,6 +16,12 @@ Partial Class frmPromptMessage
     '不要使用代码编辑器修改它。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.timHide = New System.Windows.Forms.Timer(Me.components)
+        '
+        'timHide
+        '
+        Me.timHide.Interval = 3000
     End Sub
 
     Friend WithEvents timHide As System.Windows.Forms.Timer

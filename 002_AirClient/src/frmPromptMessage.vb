@@ -56,13 +56,21 @@ Public Class frmPromptMessage
         Me.AllowDrop = True
         '小黑条默认为缩小模式
         tmsState = PromptMessageState.Mini
+        AddHandler Me.MouseClick, AddressOf PromptMessage_MouseClick
+        AddHandler Me.timHide.Tick, AddressOf timHide_Tick
     End Sub
 
     Private Sub SetTextContain()
     End Sub
 
+    ''' <summary>
+    ''' Shows the state's text and starts the countdown that hides the bar.
+    ''' </summary>
     Public Sub SetPromptMessage(pmsState As PromptMessageState)
         tmsState = pmsState
+        RefreshPromptText()
+        timHide.Stop()
+        timHide.Start()
     End Sub
 
     Public Sub SetPromptMessage(sz As Size, pn As Point)
@@ -87,7 +95,16 @@ Public Class frmPromptMessage
         End Get
     End Property
 
+    ''' <summary>
+    ''' The text of the state, from the language file's "PromptMessage.State" key.
+    ''' </summary>
     Private Sub RefreshPromptText()
+        Me.Text = LanguageInterface.Instance.GetString("PromptMessage." & tmsState.ToString())
+        Me.Invalidate()
+    End Sub
+
+    Private Sub frmPromptMessage_Paint(c As Object, e As PaintEventArgs) Handles Me.Paint
+        TextRenderer.DrawText(e.Graphics, Me.Text, Me.Font, Me.ClientRectangle, Color.Black, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
     End Sub
 
 #End Region
@@ -102,6 +119,8 @@ Public Class frmPromptMessage
     End Sub
 
     Private Sub HidePromptMessage()
+        timHide.Stop()
+        Me.Hide()
     End Sub
 
     ''' <summary>
@@ -109,9 +128,12 @@ Public Class frmPromptMessage
     ''' AddHandler.
     ''' </summary>
     Private Sub PromptMessage_MouseClick(c As Object, e As MouseEventArgs)
+        RaiseEvent ClickPromptMessage(Me, e)
+        HidePromptMessage()
     End Sub
 
     Private Sub timHide_Tick(c As Object, e As EventArgs)
+        HidePromptMessage()
     End Sub
 #End Region
 End Class

@@ -9,6 +9,7 @@ Public Class frmVNC
     Private ReadOnly mView As AirMirrorView
     Private mQuality As ScreenshotDefinition = ScreenshotDefinition.HD
     Private mTip As frmAirMirrorTipOnScreen
+    Private WithEvents mMenu As frmActionMenu
     Private WithEvents picScreen As PictureBox
     Private WithEvents ucOffline As ucVNCHintEx
 
@@ -30,7 +31,7 @@ Public Class frmVNC
         mnuTools.DropDownItems.Add("Inline window", Nothing, Sub() Call New frmInlineVNC(device, Nothing, TryCast(Me.Owner, IApplication)).Show(Me))
         mnuTools.DropDownItems.Add("Connecting hint", Nothing, Sub() Me.ShowConnecting())
         Dim mnuMain As New MenuStrip()
-        mnuMain.Items.Add(New ToolStripMenuItem("Annotate", Nothing, Sub() frmAnnotation.ShowAnnotation(Me)))
+        mnuMain.Items.Add(New ToolStripMenuItem("Annotate", Nothing, Sub() Me.ShowActionMenu()))
         mnuMain.Items.Add(mnuTools)
         Me.Controls.Add(Me.ucOffline)
         Me.Controls.Add(Me.picScreen)
@@ -147,16 +148,17 @@ Public Class frmVNC
     ''' </summary>
     Private Sub ShowTip(ByVal strText As String)
         If Me.mTip Is Nothing OrElse Me.mTip.IsTipDisposed Then
-            Me.mTip = New frmAirMirrorTipOnScreen()
+            Me.mTip = New frmAirMirrorTipOnScreen() With {.StartPosition = FormStartPosition.Manual, .TipSize = New Size(Me.picScreen.Width, 48)}
             AddHandler Me.mTip.OnTipClicked, Sub() Me.mTip.CloseTip()
         End If
         Me.mTip.SetText(strText)
+        Me.mTip.Location = Me.picScreen.PointToScreen(Point.Empty)
         Me.mTip.Show()
     End Sub
 
     Private Sub ShowPrompt()
         Dim frm As New frmPromptMessage()
-        frm.SetPromptMessage(New Size(Me.Width, 32), Me.PointToScreen(Point.Empty), PromptMessageState.Mini)
+        frm.SetPromptMessage(New Size(Me.ClientSize.Width, 32), Me.PointToScreen(New Point(0, Me.MainMenuStrip.Bottom)), PromptMessageState.Mini)
         frm.Show(Me)
     End Sub
 
@@ -176,6 +178,34 @@ Public Class frmVNC
 
 #End Region
 
+#Region "Action menu"
+
+    ''' <summary>
+    ''' The device's action menu beside the window; its screenshot, save-as and copy entries are
+    ''' answered with the annotation, a PNG file and the clipboard.
+    ''' </summary>
+    Private Sub ShowActionMenu()
+        Me.mMenu = If(frmActionMenu.GetActionMenu(Me.mDevice), frmActionMenu.NewActionMenu(Me.mDevice))
+        Me.mMenu.Location = New Point(Me.Right, Me.Top)
+        If Not Me.mMenu.Visible Then Me.mMenu.Show(Me)
+    End Sub
+
+    Private Sub mMenu_ScreenshotClick(ByVal sender As Object, ByVal e As EventArgs) Handles mMenu.ScreenshotClick
+        frmAnnotation.ShowAnnotation(Me)
+    End Sub
+
+    Private Sub mMenu_SaveAsClick(ByVal sender As Object, ByVal e As EventArgs) Handles mMenu.SaveAsClick
+        Using dlg As New SaveFileDialog() With {.Filter = "PNG(*.PNG)|*.png", .FileName = quameVik.Utils.GetCurrentTimeInLocalTimeZone(Me.NowServerTime).ToResponseFormat("") & ".png"}
+            If dlg.ShowDialog(Me) = DialogResult.OK Then frmAnnotation.GetScreenshotImage(Me).Save(dlg.FileName, Imaging.ImageFormat.Png)
+        End Using
+    End Sub
+
+    Private Sub mMenu_SaveToClip(ByVal sender As Object, ByVal e As EventArgs) Handles mMenu.SaveToClip
+        Common.CopyImageToClipboard(frmAnnotation.GetScreenshotImage(Me))
+    End Sub
+
+#End Region
+
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         MyBase.OnLoad(e)
         If frmActionMenu.dicCloneDevices.ContainsKey(Me.mDevice.DeviceId) Then frmActionMenu.CloseCloneDevice(Me.mDevice.DeviceId)
@@ -189,7 +219,10 @@ Public Class frmVNC
             frm.Close()
         Next
         Dim frmOpen As frmVNC = Nothing
-        If frmActionMenu.dicCloneDevices.TryGetValue(Me.mDevice.DeviceId, frmOpen) AndAlso frmOpen Is Me Then frmActionMenu.CloseCloneDevice(Me.mDevice.DeviceId, True)
+        If frmActionMenu.dicCloneDevices.TryGetValue(Me.mDevice.DeviceId, frmOpen) AndAlso frmOpen Is Me Then
+            frmActionMenu.CloseCloneDevice(Me.mDevice.DeviceId, True)
+            frmActionMenu.RemoveMenu(Me.mDevice)
+        End If
         MyBase.OnFormClosed(e)
     End Sub
 

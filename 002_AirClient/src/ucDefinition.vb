@@ -67,7 +67,10 @@ Public Class ucDefinition : Inherits skForm
 
     End Sub
     Private Sub SyncUI()
-
+        Me.rdoSmooth.Checked = ComponentMgr.CurrentDefinition = Definition.Smooth
+        Me.rdoHighDefinition.Checked = ComponentMgr.CurrentDefinition = Definition.HighDefinition
+        Me.rdoUltra.Checked = ComponentMgr.CurrentDefinition = Definition.Ultra
+        Me.rdoConceptART.Checked = ComponentMgr.CurrentDefinition = Definition.ConceptART
     End Sub
 
 #End Region

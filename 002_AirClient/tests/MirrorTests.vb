@@ -85,6 +85,24 @@ Public Class MirrorTests
     End Sub
 
     <Fact>
+    Public Sub AnnotateOpensTheDevicesActionMenuWhoseButtonsAnnotateAndCopy()
+        Dim vnc As frmVNC = Me.OpenVNC()
+        vnc.MainMenuStrip.Items(0).PerformClick()
+        Dim frmMenu As frmActionMenu = frmActionMenu.GetActionMenu(Me.mDevice)
+        Assert.True(frmMenu.Visible)
+        Assert.Same(vnc, frmMenu.Owner)
+        CType(Member(frmMenu, "btnScreenshot"), Button).PerformClick()
+        Dim frmNote As frmAnnotation = vnc.OwnedForms.OfType(Of frmAnnotation)().Single()
+        frmNote.Close()
+        Clipboard.Clear()
+        CType(Member(frmMenu, "smiSaveToClip"), ToolStripMenuItem).PerformClick()
+        Assert.True(Clipboard.ContainsImage())
+        vnc.Close()
+        Assert.True(frmMenu.IsDisposed)
+        Assert.Null(frmActionMenu.GetActionMenu(Me.mDevice))
+    End Sub
+
+    <Fact>
     Public Sub GoingOfflineShowsTheHintAndRetryReadsTheScreenAgain()
         Dim vnc As frmVNC = Me.OpenVNC()
         Dim ucHint As ucVNCHintEx = CType(Member(vnc, "ucOffline"), ucVNCHintEx)
@@ -135,6 +153,7 @@ Public Class MirrorTests
         Raise(frm, "OnKeyDown", New KeyEventArgs(Keys.Escape))
         Assert.True(frm.IsDisposed)
         Assert.Equal(New Rectangle(10, 10, 190, 290), Common.AppSettings.ScreenshotRectangle)
+        Assert.Equal(New Rectangle(10, 10, 190, 290), New Common.AppSettings().LastScreenshotRectangle)
         frm = frmAnnotation.ShowAnnotation(vnc)
         Assert.Equal(New Rectangle(10, 10, 190, 290), CType(Member(frm, "NewSelRect"), Rectangle))
         CType(Member(frm, "btnDone"), Button).PerformClick()
@@ -168,6 +187,9 @@ Public Class MirrorTests
         Assert.Equal(Definition.Ultra, ComponentMgr.CurrentDefinition)
         CType(Member(frmDefinition, "rdoSmooth"), RadioButton).PerformClick()
         Assert.Equal(Definition.Smooth, ComponentMgr.CurrentDefinition)
+        frmDefinition.Close()
+        frmDefinition = Tool(vnc, "Definition")
+        Assert.True(CType(Member(frmDefinition, "rdoSmooth"), RadioButton).Checked)
         Assert.Same(Tool(vnc, "Picture settings"), Tool(vnc, "Picture settings"))
         Assert.Same(Tool(vnc, "Screens"), Tool(vnc, "Screens"))
         Assert.Equal(1, Application.OpenForms.OfType(Of ucWinScreens)().Count())
@@ -178,6 +200,11 @@ Public Class MirrorTests
         Dim frm As frmAirMirrorTipOnScreen = CType(Tool(Me.OpenVNC(), "Navigation tip"), frmAirMirrorTipOnScreen)
         Assert.True(frm.Visible)
         Assert.Equal("Navigation", frm.TipText)
+        Assert.Equal(48, frm.TipSize.Height)
+        Using bmp As New Bitmap(frm.TipSize.Width, frm.TipSize.Height), g As Graphics = Graphics.FromImage(bmp)
+            Raise(frm, "OnPaint", New PaintEventArgs(g, New Rectangle(Point.Empty, frm.TipSize)))
+            Assert.Contains(Enumerable.Range(0, bmp.Width).SelectMany(Function(x) Enumerable.Range(0, bmp.Height).Select(Function(y) bmp.GetPixel(x, y).A)), Function(a) a > 0)
+        End Using
         frm.TipSize = New Size(240, 90)
         Assert.Equal(New Size(240, 90), frm.Size)
         frm.Close()
@@ -186,6 +213,20 @@ Public Class MirrorTests
         frm.Show()
         Raise(frm, "OnClick", EventArgs.Empty)
         Assert.False(frm.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub PromptShowsItsTextBelowTheMenuAndHidesOnClickAndOnItsTimer()
+        Dim vnc As frmVNC = Me.OpenVNC()
+        Dim frm As frmPromptMessage = CType(Tool(vnc, "Prompt message"), frmPromptMessage)
+        Assert.True(frm.Visible)
+        Assert.Equal("Remote control is on. Click this bar to hide it.", frm.Text)
+        Assert.True(frm.Top >= vnc.MainMenuStrip.PointToScreen(New Point(0, vnc.MainMenuStrip.Height)).Y)
+        Raise(frm, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Assert.False(frm.Visible)
+        frm = CType(Tool(vnc, "Prompt message"), frmPromptMessage)
+        Assert.True(frm.Visible)
+        Assert.True(WaitFor(Function() Not frm.Visible))
     End Sub
 
     <Fact>
@@ -244,6 +285,11 @@ Public Class MirrorTests
         Raise(pic, "OnMouseEnter", EventArgs.Empty)
         Raise(pic, "OnMouseLeave", EventArgs.Empty)
         Assert.Equal({"enter", "leave"}, lstRaised.ToArray())
+        Raise(pic, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+        Raise(pic, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 40, 30, 0))
+        Assert.True(CBool(Member(view, "hasMoved")))
+        Raise(pic, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 40, 30, 0))
+        Assert.False(CBool(Member(view, "touchDown")))
     End Sub
 
 End Class
