@@ -7,7 +7,7 @@ Public Enum FilePushTaskStatus As Integer
 End Enum
 
 ''' <summary>
-''' One push or delete task in the task lists: its id, state and the file in progress.
+''' One push or delete task in the task lists: its id, state, the file in progress and its paths.
 ''' </summary>
 Public Class FilePushTask
     Public Property Task_ID As String
@@ -17,4 +17,6 @@ Public Class FilePushTask
     Public Property FileName As String
     Public Property ChooseTime As String
     Public Property Scope As String
+    ''' <summary>The paths the task was sent with.</summary>
+    Public Property Paths As New List(Of String)
 End Class

@@ -257,7 +257,11 @@ Public Class frmMsgCenter
 
 
     Public Sub GotoFileTransfer(ByVal device As AirDevice)
-        If device IsNot Nothing Then Call New frmPushFileTaskList(device.DeviceFile).Show(Me)
+        If device Is Nothing Then Return
+        Dim frm As New frmPushFileTaskList(device.DeviceFile)
+        AddHandler frm.OnAddTask, Sub() Call New frmPushFileStartPush(device) With {.TaskID = DateTime.Now.Ticks.ToString()}.Show(frm)
+        AddHandler frm.OnBack, Sub() frm.Close()
+        frm.Show(Me)
     End Sub
     Public Sub GotoCallHistory(ByVal device As AirDevice)
     End Sub

@@ -42,7 +42,8 @@ Public Class frmPushDeleteTaskList
 
 #Region "Events"
     Protected Overrides Sub AddDownloadTaskByItem(ByVal info As FilePushTask, Optional ByVal index As Integer = -1, Optional ByVal blnLoadFronDB As Boolean = False)
-        If info Is Nothing Then Return
+        ' Only the list's own task, the delete being run, shows in the titles.
+        If info Is Nothing OrElse info.Task_ID <> Me.TaskID Then Return
 
         ' The title starts at 0 finished files, while the status line shows the current index out
         ' of FileCount.
@@ -58,8 +59,8 @@ Public Class frmPushDeleteTaskList
 
 
         ' CurFileIndex is the file in progress, so finished files are one fewer. With CurFileIndex
-        ' 3 of 10, the title shows 2 of 10 and the status shows 3 of 10.
-        Me.lblTitle.Text = String.Format(Translations.Strings.ManagePhotoDialog._Deleteing_1_2, task.CurFileIndex - 1, task.FileCount)
+        ' 3 of 10, the title shows 2 of 10 and the status shows 3 of 10; a complete task has all done.
+        Me.lblTitle.Text = String.Format(Translations.Strings.ManagePhotoDialog._Deleteing_1_2, If(task.Status = FilePushTaskStatus.Complete, task.FileCount, task.CurFileIndex - 1), task.FileCount)
         Me.lblStatus.Text = String.Format(Translations.Strings.ManagePhotoDialog._Deleteing_Processing_1_2, task.CurFileIndex, task.FileCount) & " " + DeviceDpi.getInstance().deviceDpi("/")
         Me.lblDoing.Text = task.FileName
 

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' File-picking step of a push or delete task: files added through the path dialog are listed in
-''' the grid; OK collects them into UploadingTasks. Derived forms send the tasks.
+''' the grid; OK collects them into UploadingTasks and raises OnOK. The host or a derived form sends the tasks.
 ''' </summary>
 Public Class frmPushFileSetting
     Inherits frmFilePushBase
@@ -11,6 +11,8 @@ Public Class frmPushFileSetting
     Protected btnSearch As New Button() With {.Text = "Search", .AutoSize = True}
     Protected btnOK As New Button() With {.Text = "OK", .AutoSize = True}
     Private mUploadingTasks As New List(Of AirFileArgs)
+
+    Public Event OnOK As EventHandler
 
     Public Property TargetPath As String = "/"
 
@@ -53,23 +55,52 @@ Public Class frmPushFileSetting
         Me.dgvTask.Columns.Add("colScope", Me.GetLanguage("Scope"))
     End Sub
 
-    ''' <summary>Opens the path dialog; its paths are added to the list on OK.</summary>
+    ''' <summary>Opens the path dialog; its paths are added to the list on OK, and so are those its From Device and From Task give.</summary>
     Protected Overridable Sub btnAddFiles_Click(ByVal sender As Object, e As EventArgs)
         Using frm As New frmAddPathFromText()
-            AddHandler frm.OnOK, Sub(c, args)
-                                     For Each item As AirFileArgs In frm.Paths
-                                         Me.AddDownloadTaskByItem(item)
-                                     Next
-                                     frm.Close()
-                                 End Sub
+            AddHandler frm.OnOK, Sub(c, args) Me.AddPaths(frm)
             AddHandler frm.OnCancel, Sub(c, args) frm.Close()
+            AddHandler frm.OnAddFromDevice, Sub(c, args) Me.AddFromDevice(frm)
+            AddHandler frm.OnAddFromTask, Sub(c, args) Me.AddFromTask(frm)
             frm.ShowDialog(Me)
+        End Using
+    End Sub
+
+    ''' <summary>Adds the dialog's paths to the list and closes it.</summary>
+    Private Sub AddPaths(ByVal frm As IAddPushDeletePathFrm)
+        For Each item As AirFileArgs In frm.Paths
+            Me.AddDownloadTaskByItem(item)
+        Next
+        CType(frm, Form).Close()
+    End Sub
+
+    ''' <summary>The current device's connecting guide: the paths picked on the device are added on OK.</summary>
+    Private Sub AddFromDevice(ByVal owner As Form)
+        Using frm As New frmAddPathFromDeviceConnecting(AppContext.Mainform, AirMore.CurDevice)
+            AddHandler frm.OnOK, Sub(c, args) Me.AddPaths(frm)
+            AddHandler frm.OnCancel, Sub(c, args) frm.Close()
+            frm.ShowDialog(owner)
+        End Using
+    End Sub
+
+    ''' <summary>The current device's task list: the paths of the task chosen there are added.</summary>
+    Private Sub AddFromTask(ByVal owner As Form)
+        Using frm As New frmPushFileTaskList(AirMore.CurDevice.DeviceFile)
+            AddHandler frm.OnSelectTask, Sub(task)
+                                             For Each strPath As String In task.Paths
+                                                 Me.AddDownloadTaskByItem(New AirFileArgs With {.Path = strPath})
+                                             Next
+                                             frm.Close()
+                                         End Sub
+            AddHandler frm.OnBack, Sub(c, args) frm.Close()
+            frm.ShowDialog(owner)
         End Using
     End Sub
 
     ''' <summary>Collects the listed files into UploadingTasks.</summary>
     Protected Overridable Sub btnOK_Click(ByVal sender As Object, e As EventArgs)
         Me.mUploadingTasks = (From r As DataGridViewRow In Me.dgvTask.Rows Where TypeOf r.Tag Is AirFileArgs Select DirectCast(r.Tag, AirFileArgs)).ToList()
+        RaiseEvent OnOK(Me, e)
     End Sub
 
     Protected Overridable Sub AddDownloadTaskByItem(ByVal item As AirFileArgs, Optional ByVal index As Integer = -1, Optional ByVal blnLoadFronDB As Boolean = False)

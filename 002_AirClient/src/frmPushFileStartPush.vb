@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Host of the push/delete wizard: a header with one step control per step (a circle with the step
 ''' mark and the step text). Header slot 0 is the settings step, 1 device selection, 2 the upload.
+''' Opened for a device, it is the push wizard: its settings step fills the window.
 ''' </summary>
 Public Class frmPushFileStartPush
     Inherits frmFilePushBase
@@ -14,6 +15,46 @@ Public Class frmPushFileStartPush
         MyBase.New()
         Me.pnlHeader.Controls.AddRange(New Control() {Me.SelectDeviceControl, Me.SettingControl, Me.uploadingControl})
         Me.Controls.Add(Me.pnlHeader)
+    End Sub
+
+    Private mDevice As AirDevice
+    Private mSetting As frmPushFileSetting
+
+    ''' <summary>The push wizard for a device: the files its setting step lists are sent to it as a FilePush task under TaskID.</summary>
+    Public Sub New(ByVal dev As AirDevice)
+        Me.New()
+        Me.mDevice = dev
+        Me.ClientSize = New Size(600, 323)
+        Me.SetHeaderText(1, Translations.Strings.ManageFileDialog._Select_Device)
+        Me.SetHeaderText(0, Translations.Strings.ManagePhotoDialog._Select_Files)
+        Me.SetHeaderText(2, Translations.Strings.TransferMessage._Push)
+        Me.mSetting = New frmPushFileSetting() With {.TopLevel = False, .Dock = DockStyle.Fill}
+        Me.ShowSetting(Me, Me.mSetting)
+        AddHandler Me.mSetting.OnOK, AddressOf Me.Setting_OnOK
+    End Sub
+
+    ''' <summary>Shows a settings step inside the host window, over its other controls.</summary>
+    Protected Sub ShowSetting(ByVal host As Control, ByVal setting As frmPushFileSetting)
+        host.Controls.Add(setting)
+        setting.BringToFront()
+        setting.Show()
+    End Sub
+
+    ''' <summary>Without files the wizard ends; else the device gets them, reads its task lists again and the wizard closes.</summary>
+    Private Sub Setting_OnOK(ByVal sender As Object, ByVal e As EventArgs)
+        If Me.mSetting.UploadingTasks.Count > 0 Then
+            Me.mDevice.DeviceFile.AddTransTaskList(Me.TaskID, "FilePush", Me.mSetting.UploadingTasks, New AsyncCallback(AddressOf Me.OnPushCallBack), Me.mDevice.DeviceFile)
+        Else
+            Me.Close()
+        End If
+    End Sub
+
+    Private Sub OnPushCallBack(ByVal result As IAsyncResult)
+        DeviceCmd.OnPushCallBack(result)
+        Me.BeginInvoke(New MethodInvoker(Sub()
+                                             Me.mDevice.DeviceFile.FlushTaskList()
+                                             Me.Close()
+                                         End Sub))
     End Sub
 
     ''' <summary>Sets the text of header slot intIndex (0 settings, 1 device selection, 2 upload).</summary>

@@ -79,6 +79,13 @@ Partial Public Class frmPushFileTaskList
     End Sub
 
     ''' <summary>
+    ''' Double-clicking a task chooses it.
+    ''' </summary>
+    Private Sub tbDataGridViewEx1_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles tbDataGridViewEx1.CellDoubleClick
+        If e.RowIndex >= 0 AndAlso TypeOf Me.tbDataGridViewEx1.Rows(e.RowIndex).Tag Is FilePushTask Then RaiseEvent OnSelectTask(CType(Me.tbDataGridViewEx1.Rows(e.RowIndex).Tag, FilePushTask))
+    End Sub
+
+    ''' <summary>
     ''' A task operation has started: refreshes wait until it has had time to finish.
     ''' </summary>
     Private Sub TaskOperationActivation()

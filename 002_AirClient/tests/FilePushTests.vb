@@ -186,11 +186,63 @@ Public Class FilePushTests
         AddHandler frmConfirm.OnPushSuccess, Sub(c, e) blnSuccess = True
         Part(Of Button)(frmConfirm, "btnOK").PerformClick()
         Assert.True(Part(Of Control)(frmConfirm, "pnlUploading").Visible)
-        Assert.True(WaitFor(Function() blnSuccess AndAlso frmWizard.IsDisposed))
+        ' The progress list shows the delete's own task, and all its files once the device reports back.
+        Dim frmProgress As frmPushDeleteTaskList = OpenForm(Of frmPushDeleteTaskList)()
+        Assert.Equal(frmList.TaskID, frmProgress.TaskID)
+        Assert.True(WaitFor(Function() blnSuccess AndAlso Part(Of Control)(frmProgress, "lblTitle").Text = "Deleting 2/2"))
+        Part(Of Button)(frmProgress, "btnBack").PerformClick()
+        Assert.True(WaitFor(Function() frmWizard.IsDisposed))
         Assert.False(File.Exists(Me.Storage("DCIM/a.jpg")))
         Assert.False(File.Exists(Me.Storage("Music/c.mp3")))
         Assert.True(File.Exists(Me.Storage("DCIM/sub/b.jpg")))
         Assert.True(File.Exists(Me.Storage("keep.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub AddTaskPushesTheLocalFilesAndTheListShowsTheTaskCancelClosesIt()
+        Dim strLocal As String = Path.Combine(Me.mStrFolder, "local")
+        Directory.CreateDirectory(strLocal)
+        File.WriteAllText(Path.Combine(strLocal, "one.txt"), "1")
+        File.WriteAllText(Path.Combine(strLocal, "two.txt"), "2")
+        Me.mFrmMain.GotoFileTransfer(Me.Device("d1"))
+        Dim frmList As frmPushFileTaskList = OpenForm(Of frmPushFileTaskList)()
+        Assert.Empty(Rows(frmList))
+
+        Part(Of Button)(frmList, "btnAddTask").PerformClick()
+        Dim frmWizard As frmPushFileStartPush = OpenForm(Of frmPushFileStartPush)()
+        Dim frmSetting As frmPushFileSetting = frmWizard.Controls.OfType(Of frmPushFileSetting)().Single()
+        OnNextWindow(Of frmAddPathFromText)(Sub(frm)
+                                                 Part(Of TextBox)(frm, "txtPath").Text = Path.Combine(strLocal, "one.txt") & vbCrLf & Path.Combine(strLocal, "two.txt")
+                                                 Part(Of Button)(frm, "btnOK").PerformClick()
+                                             End Sub)
+        Part(Of Button)(frmSetting, "btnAddFiles").PerformClick()
+        Part(Of Button)(frmSetting, "btnOK").PerformClick()
+        Assert.True(WaitFor(Function() frmWizard.IsDisposed AndAlso Rows(frmList).Count = 1))
+        Assert.Equal("2", Rows(frmList)(0).Cells("FileCount").Value.ToString())
+        Assert.Equal("1", File.ReadAllText(Me.Storage("one.txt")))
+        Assert.Equal("2", File.ReadAllText(Me.Storage("two.txt")))
+
+        Part(Of Button)(frmList, "btnBack").PerformClick()
+        Assert.True(frmList.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub FromDeviceAndFromTaskAddThePathsTheyGiveToTheList()
+        DeviceHost.Host.AddTaskList("d1", "t1", "FilePush", New List(Of String) From {"/a", "/b"})
+        AirMore.CurDevice = Me.Device("d1")
+        Dim frmSetting As New frmPushFileSetting()
+        frmSetting.Show()
+        ' The device answers the connecting guide with the paths picked on it; a task is chosen by double-click.
+        OnNextWindow(Of frmAddPathFromText)(Sub(frm)
+                                                 OnNextWindow(Of frmAddPathFromDeviceConnecting)(Sub(c) File.WriteAllText(Path.Combine(Me.mStrFolder, "devices", "d1", "picked"), "/DCIM/x.jpg" & vbLf & "/Music" & vbLf))
+                                                 Part(Of Button)(frm, "btnFromDevice").PerformClick()
+                                                 OnNextWindow(Of frmPushFileTaskList)(Sub(c) Raise(Part(Of DataGridView)(c, "tbDataGridViewEx1"), "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0)))
+                                                 Part(Of Button)(frm, "btnFromTask").PerformClick()
+                                                 Part(Of Button)(frm, "btnCancel").PerformClick()
+                                             End Sub)
+        Part(Of Button)(frmSetting, "btnAddFiles").PerformClick()
+        Dim dgv As DataGridView = Part(Of DataGridView)(frmSetting, "dgvTask")
+        Assert.Equal({"/DCIM/x.jpg", "/Music", "/a", "/b"}, dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
     End Sub
 
     <Fact>

@@ -11,6 +11,8 @@
 //   devices/<id>/screen.png   the device's screen, as its remote-control window shows it
 //   devices/<id>/tasks/<task>.txt   task lists sent to the device: type, status, time, count, file
 //                             (last path) lines, an empty line, then one path a line
+//   devices/<id>/picked       paths picked on the phone for the client, one a line; taken (removed)
+//                             by the client's add-from-device guide; an empty file cancels it
 //   pending/<token>           a device waiting to be bound by that QR token (keys as device.txt;
 //                             id=<id> optional, else the token is the id)
 //   usb/<id>                  a USB device plugged in: name, serial, vendor, product, access
@@ -231,6 +233,22 @@ namespace DeviceHost
         {
             return Directory.GetFiles(Dir("devices", id, "tasks"), "*.txt").OrderBy(File.GetCreationTimeUtc)
                 .Select(f => Parse(string.Join("\n", File.ReadLines(f).TakeWhile(l => l != "")), Path.GetFileNameWithoutExtension(f))).ToList();
+        }
+
+        /// <summary>The paths of one of the device's task lists, in the order sent.</summary>
+        public static List<string> GetTaskPaths(string id, string taskId)
+        {
+            return File.ReadLines(Path.Combine(Dir("devices", id, "tasks"), taskId + ".txt")).SkipWhile(l => l != "").Skip(1).ToList();
+        }
+
+        /// <summary>The paths picked on the phone for the client (devices/id/picked), taken once: the file is removed; null while there is none.</summary>
+        public static List<string> TakePickedPaths(string id)
+        {
+            string file = Path.Combine(Dir("devices", id), "picked");
+            if (!File.Exists(file)) return null;
+            List<string> paths = File.ReadAllLines(file).Select(l => l.Trim()).Where(l => l != "").ToList();
+            File.Delete(file);
+            return paths;
         }
 
         public static void DeleteTask(string id, string taskId)

@@ -196,7 +196,7 @@ Namespace Global.quameVik.Android
                 [Enum].TryParse(r("status"), True, status)
                 Dim intCount As Integer = 0
                 Integer.TryParse(r("count"), intCount)
-                lstTasks.Add(New Global.AirClient.FilePushTask With {.Task_ID = r.Id, .Status = status, .FileCount = intCount, .CurFileIndex = intCount, .FileName = r("file"), .ChooseTime = r("time"), .Scope = r("type")})
+                lstTasks.Add(New Global.AirClient.FilePushTask With {.Task_ID = r.Id, .Status = status, .FileCount = intCount, .CurFileIndex = intCount, .FileName = r("file"), .ChooseTime = r("time"), .Scope = r("type"), .Paths = Host.GetTaskPaths(Me.mDevice.DeviceId, r.Id)})
             Next
             RaiseEvent TaskListChanged(Me, New AirEventArgs(Of List(Of Global.AirClient.FilePushTask))(lstTasks, Me.mDevice))
         End Sub
@@ -212,6 +212,13 @@ Namespace Global.quameVik.Android
                 ' No file browser on this system.
             End Try
         End Sub
+
+        ''' <summary>
+        ''' The paths picked on the device for this computer, taken once; Nothing while none are picked.
+        ''' </summary>
+        Public Function TakePickedPaths() As List(Of String)
+            Return Host.TakePickedPaths(Me.mDevice.DeviceId)
+        End Function
 
         Public ReadOnly Property DeviceNickName As String Implements IAirFilePush.DeviceNickName
             Get
