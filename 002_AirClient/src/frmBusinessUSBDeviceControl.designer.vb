@@ -48,7 +48,6 @@ Partial Class frmBusinessUSBDeviceControl
         Me.btnclose.ScaleWidth = 37
         Me.btnclose.Size = New System.Drawing.Size(37, 20)
         Me.btnclose.TabIndex = 6
-        Me.btnclose.Visible = False
         '
         'frmBusinessUSBDeviceControl
         '

@@ -35,12 +35,21 @@ Public Class frmBusinessUSBDeviceControl
         ' Replaces the shared map with an empty one, so the most recently initialized form decides
         ' which device entries exist.
         ObjList = New Dictionary(Of String, frmUSBDevice)
-        btnclose.Dock = DockStyle.Right Or DockStyle.Top
+        btnclose.Anchor = AnchorStyles.Right Or AnchorStyles.Top
         btnclose.BringToFront()
+        ' The host reported the devices plugged in before this window opened; list them now.
+        For Each dev As UsbDevice In USBDeviceHandle.GetDevices()
+            Me.AddDevice(dev, Me.Device)
+        Next
     End Sub
 
     Protected Overrides Sub SetInterface()
         Me.Text = Me.Language.T("业务操作")
+        btnclose.Image = IMGClose
+    End Sub
+
+    Private Sub btnclose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnclose.Click
+        Me.Close()
     End Sub
 
     Private Sub ShowPrivilegesFailureMessage()

@@ -8,8 +8,9 @@ Public Class frmUSBDebugGuide
     Private Shared mGuideForm As New frmUSBDebugGuide
 
     Public Shared Sub ShowGuide()
-        Dim dfrm As New frmUSBDebugGuide
-        dfrm.ShowDialog()
+        Using dfrm As New frmUSBDebugGuide
+            dfrm.ShowDialog()
+        End Using
     End Sub
 
     Protected Overrides Sub InitControls()
@@ -28,8 +29,8 @@ Public Class frmUSBDebugGuide
     End Sub
 
     Private Sub btnclose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnclose.Click
-        ' Hide ends the ShowDialog call made in ShowGuide.
-        Me.Hide()
+        ' Closing ends the ShowDialog call made in ShowGuide, which then disposes the guide.
+        Me.Close()
     End Sub
 
     Private Sub btnPreviousPage_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPreviousPage.Click

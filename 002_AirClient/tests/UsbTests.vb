@@ -134,13 +134,35 @@ Public Class UsbTests
     End Sub
 
     <Fact>
-    Public Sub DebugGuidePagesUpAndDownAndCloseEndsIt()
+    Public Sub DevicesPluggedInBeforeOpeningAreListedWhenItOpens()
+        Me.Plug("b1", "")
+        Me.Plug("b2", "")
+        ' The host reports them before the window listens.
+        Threading.Thread.Sleep(1500)
+        Dim grid As DataGridView = Find(Of DataGridView)(Me.OpenUsbWindow())
+        Assert.Equal({"Phone b1", "Phone b2"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).OrderBy(Function(s) s).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub CloseButtonClosesTheWindow()
+        Dim frm = Me.OpenUsbWindow()
+        Dim btn As Button = Find(Of Button)(frm, "btnclose")
+        Assert.True(btn.Visible)
+        btn.PerformClick()
+        Assert.True(frm.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub DebugGuidePagesUpAndDownAndCloseEndsItAndGivesTheWindowsBack()
+        Dim frmUsb = Me.OpenUsbWindow()
+        Dim guide As frmUSBDebugGuide = Nothing
         Dim lstY As New List(Of Integer)
         Dim tmr As New Timer() With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
                                  Dim frm = Application.OpenForms.OfType(Of frmUSBDebugGuide)().FirstOrDefault(Function(f) f.Visible)
                                  If frm Is Nothing Then Return
                                  tmr.Stop()
+                                 guide = frm
                                  Dim pnl As Panel = Find(Of FlowLayoutPanel)(frm, "pnlPicGuides")
                                  For Each strButton As String In {"btnNextPage", "btnNextPage", "btnPreviousPage"}
                                      Find(Of Button)(frm, strButton).PerformClick()
@@ -152,6 +174,10 @@ Public Class UsbTests
         frmUSBDebugGuide.ShowGuide()
         tmr.Dispose()
         Assert.Equal({-250, -500, -250}, lstY.ToArray())
+        Assert.True(guide.IsDisposed)
+        ' The modal loop disables the other windows natively (Mono's XplatUI) and must enable them again.
+        Dim xplat As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
+        Assert.True(CBool(xplat.GetMethod("IsEnabled", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, {frmUsb.Handle})))
     End Sub
 
 End Class

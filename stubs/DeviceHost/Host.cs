@@ -130,6 +130,9 @@ namespace DeviceHost
 
         public static List<DeviceRecord> GetNearbyDevices() { return List("nearby"); }
 
+        /// <summary>The USB devices plugged in now.</summary>
+        public static List<DeviceRecord> GetUsbDevices() { return List("usb"); }
+
         public static List<byte[]> GetBanners()
         {
             return Directory.GetFiles(Dir("store")).OrderBy(f => f).Select(File.ReadAllBytes).ToList();

@@ -96,6 +96,13 @@ Namespace Global.quameVik.Android
             Return dev
         End Function
 
+        ''' <summary>
+        ''' The devices plugged in now, as the host lists them.
+        ''' </summary>
+        Public Shared Function GetDevices() As List(Of UsbDevice)
+            Return Host.GetUsbDevices().Select(AddressOf GetDevice).ToList()
+        End Function
+
         Private Shared Sub Host_UsbChanged(ByVal record As DeviceRecord, ByVal blnPlugged As Boolean)
             Dim dev As UsbDevice = GetDevice(record)
             If Not blnPlugged Then mDictDevices.Remove(record.Id)
