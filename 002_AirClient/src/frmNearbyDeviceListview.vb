@@ -19,6 +19,10 @@ Partial Public Class frmNearbyDeviceListview
 	Dim WithEvents mTip As frmNearbyTip
 	Dim WithEvents mGuide As ucNearbyBottom
 	Dim blnIsPromptShow As Boolean
+	''' <summary>
+	''' The ids the list showed after the last report; Nothing until the first report fills it.
+	''' </summary>
+	Dim mLstListedIds As List(Of String)
 	Dim blnIsGuideShow As Boolean
 	Dim blnIsBonjourInstalling As Boolean
 
@@ -84,6 +88,7 @@ Partial Public Class frmNearbyDeviceListview
 		RemoveHandler mAirClient.NearbyDevices.OnNeighborMessageUnRead, AddressOf OnNeighborMessageUnRead
 		RemoveHandler mAirClient.NearbyDevices.OnNeighborMessageInfoChanged, AddressOf OnNeighborMessageInfoChanged
 		RemoveHandler mAirClient.NearbyDevices.OnNearbyDevicesErrorOccur, AddressOf OnNearbyDevicesErrorOccur
+		If mTip IsNot Nothing Then mTip.Close()
 
 		MyBase.BeforeFormClose(pblnCancelClose)
 	End Sub
@@ -98,6 +103,8 @@ Partial Public Class frmNearbyDeviceListview
 		Me.WindowState = FormWindowState.Normal
 		Me.Activate()
 		Me.Show()
+		' Where no window manager runs, Activate does not raise the window; BringToFront does.
+		Me.BringToFront()
 	End Sub
 
 	Private Sub StartGuideTimer()
@@ -161,7 +168,11 @@ Partial Public Class frmNearbyDeviceListview
 			Return
 		End If
 		lvw.SetObjects(e.Devices)
+		OnFlush()
 		SetGuidePanelVisible()
+		' The first report after opening only fills the list; a device that comes later is newly found.
+		If mLstListedIds IsNot Nothing AndAlso e.Devices.Any(Function(d) Not mLstListedIds.Contains(d.DeviceId)) Then OnItemAdded()
+		mLstListedIds = e.Devices.Select(Function(d) d.DeviceId).ToList()
 	End Sub
 
 	Private Sub OnNeighborMessageUnRead(c As Object, e As AirUnreadMsgArgs)
@@ -177,6 +188,20 @@ Partial Public Class frmNearbyDeviceListview
 	''' 最多当有手机发现的时候，才弹出手机管家
 	''' </summary>
 	Protected Overrides Sub OnItemAdded()
+		If blnIsPromptShow Then Return
+		Dim device As AirDevice = lvw.Objects.Cast(Of AirDevice)().Last(Function(d) Not mLstListedIds.Contains(d.DeviceId))
+		blnIsPromptShow = True
+		mTip = New frmNearbyTip()
+		mTip.lblTip.Text = String.Format(GetString("Nearby.DeviceFound"), device.DeviceName)
+		mTip.Show()
+	End Sub
+
+	Private Sub mTip_Click(c As Object, e As EventArgs) Handles mTip.Click
+		ShowMe()
+	End Sub
+
+	Private Sub mTip_FormClosed(c As Object, e As FormClosedEventArgs) Handles mTip.FormClosed
+		blnIsPromptShow = False
 	End Sub
 
 #End Region
@@ -215,6 +240,16 @@ Partial Public Class frmNearbyDeviceListview
 
 	Protected Overrides Sub OnRefresh()
 		mAirClient.NearbyDevices.Refresh()
+	End Sub
+
+	''' <summary>
+	''' Orders the devices by the text of the SortKey column, once a column was clicked.
+	''' </summary>
+	Protected Overrides Sub OnFlush()
+		MyBase.OnFlush()
+		If SortKey < 0 Then Return
+		Dim col As OLVColumn = DirectCast(lvw.Columns(SortKey), OLVColumn)
+		lvw.SetObjects(lvw.Objects.Cast(Of Object)().OrderBy(Function(o) col.GetStringValue(o)).ToList())
 	End Sub
 #End Region
 
@@ -268,8 +303,8 @@ Partial Public Class frmNearbyDeviceListview
 	''' <param name="e"></param>
 	''' <remarks></remarks>
 	Protected Overrides Sub lvw_BeforeSorting(sender As Object, e As BeforeSortingEventArgs)
-		' Cancels ObjectListView's built-in sort; only the clicked column's index is kept in
-		' SortKey.
+		' Cancels ObjectListView's built-in sort; the clicked column's index is kept in SortKey,
+		' and the flush orders the list by it.
 		e.Canceled = True
 
 		' SortKey is written only when a different column is clicked, not on a repeat click of
@@ -277,6 +312,7 @@ Partial Public Class frmNearbyDeviceListview
 		If e.ColumnToSort.Index <> SortKey Then
 			SortKey = e.ColumnToSort.Index
 		End If
+		OnFlush()
 	End Sub
 
 	Protected Overrides Sub OnClickViewList()

@@ -27,7 +27,19 @@ Public Class frmNearbyNoDeviceGuide
 
     End Sub
 
+    Protected Overrides Sub SetInterface()
+        Me.lblMain.Text = LanguageInterface.Instance.GetString("linkToGetHelpUs")
+        ' Mono's LinkLabel draws its text only when it is aligned top-left.
+        Me.lblMain.TextAlign = ContentAlignment.TopLeft
+    End Sub
+
+    Private Sub frmNearbyNoDeviceGuide_Shown(c As Object, e As EventArgs) Handles Me.Shown
+        Me._triangle = New frmNearbyNoDeviceGuideTriangle(False)
+        Me._triangle.Show(Me)
+    End Sub
+
     Private Sub frmNearbyNoDeviceGuide_Disposed(c As Object, e As EventArgs) Handles Me.Disposed
+        If Me._triangle IsNot Nothing Then Me._triangle.Close()
     End Sub
 
     Private Sub frmNearbyNoDeviceGuide_Resize(ByVal c As Object, ByVal e As System.EventArgs)

@@ -5,6 +5,7 @@ Partial Class frmNearbyNoDeviceGuideTriangle
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer

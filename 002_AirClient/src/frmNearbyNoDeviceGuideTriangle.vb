@@ -16,6 +16,11 @@ Public Class frmNearbyNoDeviceGuideTriangle
     End Sub
 
 
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        MyBase.OnLoad(e)
+        Me.CalculationWindow()
+    End Sub
+
     '窗体关闭
     Protected Overrides Sub OnClosing(ByVal e As System.ComponentModel.CancelEventArgs)
         MyBase.OnClosing(e)
@@ -52,9 +57,9 @@ Public Class frmNearbyNoDeviceGuideTriangle
         ' gives 16 by 27.
         Dim showHeight As Integer = CInt(8 * unitInfo.Width)
         Dim showWidth As Integer = CInt(13.5 * unitInfo.Width)
-        ' Placed left of the parent, overlapping it by one unit. Me.Parent must be set before this
-        ' runs.
-        Me.DesktopLocation = New Point(Me.Parent.Location.X - showWidth + unitInfo.Width, Me.Parent.Location.Y + showHeight)
+        ' Placed left of the owner (the guide), overlapping it by one unit. Me.Owner must be set
+        ' before this runs.
+        Me.DesktopLocation = New Point(Me.Owner.Location.X - showWidth + unitInfo.Width, Me.Owner.Location.Y + showHeight)
         Me.ClientSize = New Size(showWidth, showHeight)
     End Sub
 

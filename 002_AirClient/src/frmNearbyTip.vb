@@ -12,6 +12,7 @@ Public Class frmNearbyTip
 		AddHandler Me.lblTip.Click, Sub(sender As Object, args As EventArgs) OnClick(args)
 
 		AddHandler btnclose.Click, AddressOf btnClose_Click
+		btnclose.Image = frmPngBase.DrawGlyph("close", 16)
 	End Sub
 
 	Private Sub btnClose_Click(c As Object, e As EventArgs)

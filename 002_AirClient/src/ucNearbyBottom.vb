@@ -31,6 +31,13 @@ c As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         Me.mNoDeviceGuide.Focus()
     End Sub
 
+    ''' <summary>
+    ''' The panel goes when the nearby list closes, and takes the guide with it.
+    ''' </summary>
+    Private Sub ucNearbyBottom_Disposed(ByVal c As Object, ByVal e As EventArgs) Handles Me.Disposed
+        If Me.mNoDeviceGuide IsNot Nothing Then Me.mNoDeviceGuide.Close()
+    End Sub
+
     Private Sub picScan_Click(ByVal c As Object, ByVal e As System.EventArgs)
         RaiseEvent OnClickSearching(Me)
     End Sub

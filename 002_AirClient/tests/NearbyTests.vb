@@ -22,8 +22,8 @@ Public Class NearbyTests
         Directory.Delete(Me.mStrFolder, True)
     End Sub
 
-    Private Sub AddNearby(ByVal strId As String, ByVal strName As String)
-        File.WriteAllText(Path.Combine(Me.mStrFolder, "nearby", strId), "name=" & strName & vbLf & "platform=Android" & vbLf & "online=true")
+    Private Sub AddNearby(ByVal strId As String, ByVal strName As String, Optional ByVal strPlatform As String = "Android")
+        File.WriteAllText(Path.Combine(Me.mStrFolder, "nearby", strId), "name=" & strName & vbLf & "platform=" & strPlatform & vbLf & "online=true")
     End Sub
 
     Private Shared Function Field(Of T)(ByVal obj As Object, ByVal strName As String) As T
@@ -32,6 +32,12 @@ Public Class NearbyTests
 
     Private Shared Function Names(ByVal lvw As ListView) As String
         Return String.Join(",", lvw.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).OrderBy(Function(s) s))
+    End Function
+
+    Private Function OpenList(ByRef frm As frmNearbyDeviceListview) As ObjectListView
+        frm = New frmNearbyDeviceListview(Me.mUser)
+        frm.Show()
+        Return Field(Of ObjectListView)(frm, "lvw")
     End Function
 
     <Fact>
@@ -82,6 +88,20 @@ Public Class NearbyTests
     End Sub
 
     <Fact>
+    Public Sub HeaderClickOrdersTheRowsByThatColumn()
+        Me.AddNearby("a", "Zed")
+        Me.AddNearby("b", "Apple", "iOS")
+        Me.AddNearby("c", "Moto")
+        Dim frm As frmNearbyDeviceListview = Nothing
+        Dim lvw As ObjectListView = Me.OpenList(frm)
+        Assert.True(WaitFor(Function() lvw.Items.Count = 3))
+        Raise(lvw, "OnColumnClick", New ColumnClickEventArgs(0))
+        Assert.Equal("Apple,Moto,Zed", String.Join(",", lvw.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text)))
+        Raise(lvw, "OnColumnClick", New ColumnClickEventArgs(1))
+        Assert.Equal("Moto,Zed,Apple", String.Join(",", lvw.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text)))
+    End Sub
+
+    <Fact>
     Public Sub GuideLinkOpensOneGuideEvenAfterItWasClosedAndScanSearches()
         Dim uc As New ucNearbyBottom()
         Dim lnk As LinkLabel = uc.Controls.OfType(Of LinkLabel)().First()
@@ -98,6 +118,46 @@ Public Class NearbyTests
 
         Raise(uc.Controls.OfType(Of PictureBox)().First(), "OnClick", EventArgs.Empty)
         Assert.Equal(1, intSearches)
+    End Sub
+
+    <Fact>
+    Public Sub GuideShowsItsTextWithItsTriangleAndBothCloseWithTheList()
+        Dim frm As New frmNearbyDeviceListview(Me.mUser)
+        frm.Show()
+        Dim lnk As LinkLabel = Find(Of ucNearbyBottom)(frm).Controls.OfType(Of LinkLabel)().First()
+        Raise(lnk, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
+        Dim guide = Application.OpenForms.OfType(Of frmNearbyNoDeviceGuide)().Single()
+        Assert.Equal("No device found nearby? Get help", Find(Of LinkLabel)(guide, "lblMain").Text)
+        Assert.True(WaitFor(Function() Application.OpenForms.OfType(Of frmNearbyNoDeviceGuideTriangle)().Any(Function(f) f.Visible)))
+        Dim triangle = Application.OpenForms.OfType(Of frmNearbyNoDeviceGuideTriangle)().Single()
+        Assert.Equal(guide.Left + 1, triangle.Right)
+
+        frm.Close()
+        Assert.True(guide.IsDisposed)
+        Assert.True(triangle.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub NewlyFoundDeviceShowsOneTipWhoseClickBringsTheListBack()
+        Me.AddNearby("a", "Alpha")
+        Dim frm As frmNearbyDeviceListview = Nothing
+        Dim lvw As ObjectListView = Me.OpenList(frm)
+        Assert.True(WaitFor(Function() Names(lvw) = "Alpha"))
+        Assert.Empty(Application.OpenForms.OfType(Of frmNearbyTip)())
+
+        Me.AddNearby("n3", "Gamma")
+        Assert.True(WaitFor(Function() Application.OpenForms.OfType(Of frmNearbyTip)().Any()))
+        Dim tip = Application.OpenForms.OfType(Of frmNearbyTip)().Single()
+        Assert.Equal("Found Gamma nearby", Find(Of LinkLabel)(tip).Text)
+        Me.AddNearby("n4", "Delta")
+        Assert.True(WaitFor(Function() Names(lvw) = "Alpha,Delta,Gamma"))
+        Assert.Single(Application.OpenForms.OfType(Of frmNearbyTip)())
+
+        frm.Hide()
+        Raise(Find(Of LinkLabel)(tip), "OnClick", EventArgs.Empty)
+        Assert.True(frm.Visible)
+        Find(Of Button)(tip, "btnclose").PerformClick()
+        Assert.True(tip.IsDisposed)
     End Sub
 
     <Fact>

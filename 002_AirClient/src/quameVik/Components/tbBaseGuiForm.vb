@@ -47,6 +47,8 @@ Namespace Global.quameVik.Components
         End Sub
 
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+            ' A transparent window has no skin image here, so it is shown white (as frmPngBase does).
+            If Me.BackColor = Color.Transparent Then Me.BackColor = Color.White
             Me.InitCustomComponents()
             MyBase.OnLoad(e)
         End Sub
