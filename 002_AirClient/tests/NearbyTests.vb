@@ -161,6 +161,17 @@ Public Class NearbyTests
     End Sub
 
     <Fact>
+    Public Sub OpenedWithNoDeviceNearTheFirstDeviceFoundShowsTheTip()
+        Dim frm As frmNearbyDeviceListview = Nothing
+        Me.OpenList(frm)
+        ' The opening report, of an empty list, comes one tick after opening.
+        Assert.True(WaitFor(Function() GetType(frmNearbyDeviceListview).GetField("mLstListedIds", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm) IsNot Nothing))
+        Me.AddNearby("a", "Alpha")
+        Assert.True(WaitFor(Function() Application.OpenForms.OfType(Of frmNearbyTip)().Any()))
+        Assert.Equal("Found Alpha nearby", Find(Of LinkLabel)(Application.OpenForms.OfType(Of frmNearbyTip)().Single()).Text)
+    End Sub
+
+    <Fact>
     Public Sub TipLabelClickIsAFormClick()
         Dim frm As New frmNearbyTip()
         frm.Show()

@@ -45,7 +45,7 @@ Namespace Global.quameVik.Android
                 Dim lstRecords As List(Of DeviceRecord) = Host.GetNearbyDevices()
                 Dim strList As String = String.Join("|", lstRecords.Select(Function(r) r.Id & ":" & String.Join(",", r.Values)))
                 SyncLock Me
-                    If Not blnForce AndAlso strList = Me.mStrLastList Then Return
+                    If Not blnForce AndAlso String.Equals(strList, Me.mStrLastList) Then Return
                     Me.mStrLastList = strList
                 End SyncLock
                 lstDevices = lstRecords.Select(Function(r) New AirDevice(r)).ToList()
