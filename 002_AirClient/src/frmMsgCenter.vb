@@ -276,6 +276,7 @@ Public Class frmMsgCenter
 
     Public Sub ExitApp() Implements IApplication.ExitApp
         RaiseEvent OnCloseMainForm(Me, EventArgs.Empty)
+        Me.mTray.Dispose()
         Application.Exit()
     End Sub
 

@@ -72,6 +72,20 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub LeavingAfterATrayBalloonDisposesTheTrayIcon()
+        Dim frmTray As frmLogin = DirectCast(GetType(frmMsgCenter).GetField("mTray", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Me.mFrm), frmLogin)
+        Dim niTray As NotifyIcon = DirectCast(GetType(frmLogin).GetProperty("niTray", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frmTray), NotifyIcon)
+        Directory.CreateDirectory(Path.Combine(Me.mStrFolder, "messages"))
+        File.WriteAllText(Path.Combine(Me.mStrFolder, "messages", "m1"), "type=Notification" & vbLf & "count=3")
+        Assert.True(WaitFor(Function() niTray.Visible))
+        ' The icon goes on the program's own way out, so no finaliser is left to fail once the program exits.
+        Dim blnDisposed As Boolean = False
+        AddHandler niTray.Disposed, Sub() blnDisposed = True
+        Find(Of tbButton)(Me.mFrm, "btnclose").PerformClick()
+        Assert.True(blnDisposed)
+    End Sub
+
+    <Fact>
     Public Sub SettingsClickIsLoggedForAnAndroidDevice()
         Dim strLog As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Logs", "Event.log")
         If File.Exists(strLog) Then File.Delete(strLog)

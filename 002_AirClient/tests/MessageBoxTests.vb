@@ -156,11 +156,6 @@ Public Class MessageBoxTests
             frm.ShowBalloonTip("Your device is connected.")
             Assert.Equal("Your device is connected.", niTray.BalloonTipText)
             Assert.True(niTray.Visible)
-            ' The icon goes with the form, so no finaliser is left to fail once the program exits.
-            Dim blnDisposed As Boolean = False
-            AddHandler niTray.Disposed, Sub() blnDisposed = True
-            frm.Dispose()
-            Assert.True(blnDisposed)
         End Using
     End Sub
 
