@@ -61,6 +61,17 @@ Public Class UsbTests
 
         File.Delete(Path.Combine(Me.mStrFolder, "usb", "p1"))
         Assert.True(WaitFor(Function() grid.Rows.Count = 0 AndAlso win.IsDisposed))
+
+        ' A closed USB window takes no more USB events (an Invoke on it would end the host's thread).
+        Dim exUnhandled As Object = Nothing
+        Dim hdl As UnhandledExceptionEventHandler = Sub(s, e) exUnhandled = e.ExceptionObject
+        AddHandler AppDomain.CurrentDomain.UnhandledException, hdl
+        frm.Close()
+        Me.Plug("p2", "debug=false")
+        WaitFor(Function() exUnhandled IsNot Nothing OrElse Windows().Count > 0, 2.5)
+        RemoveHandler AppDomain.CurrentDomain.UnhandledException, hdl
+        Assert.Null(exUnhandled)
+        Assert.Empty(Windows())
     End Sub
 
     <Fact>
