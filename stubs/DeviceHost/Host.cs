@@ -130,10 +130,9 @@ namespace DeviceHost
             return Directory.GetDirectories(Dir("devices")).Select(d => Read(Path.Combine(d, "device.txt"), Path.GetFileName(d))).ToList();
         }
 
-        public static List<DeviceRecord> GetNearbyDevices() { return List("nearby"); }
-
-        /// <summary>The USB devices plugged in now.</summary>
         public static List<DeviceRecord> GetUsbDevices() { return List("usb"); }
+
+        public static List<DeviceRecord> GetNearbyDevices() { return List("nearby"); }
 
         public static List<byte[]> GetBanners()
         {
