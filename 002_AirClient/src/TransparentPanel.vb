@@ -6,7 +6,10 @@ Public Class TransparentPanel
 
     Protected Overrides ReadOnly Property CreateParams() As CreateParams
         Get
-            Return Nothing
+            ' WS_EX_TRANSPARENT: the windows behind the panel paint first, so they show through.
+            Dim cp As CreateParams = MyBase.CreateParams
+            cp.ExStyle = cp.ExStyle Or &H20
+            Return cp
         End Get
     End Property
 

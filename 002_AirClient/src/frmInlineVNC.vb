@@ -23,6 +23,7 @@ Public Class frmInlineVNC
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        MyBase.OnLoad(e)
     End Sub
 
 

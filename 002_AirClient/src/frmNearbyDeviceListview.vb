@@ -80,17 +80,17 @@ Partial Public Class frmNearbyDeviceListview
 	End Sub
 
 	''' <summary>
-	''' Handlers are removed before the base decides on pblnCancelClose, so they stay removed
-	''' even if the close is cancelled.
+	''' The base decides on pblnCancelClose first; a cancelled close keeps the handlers, so the open
+	''' form goes on following the nearby devices.
 	''' </summary>
 	Protected Overrides Sub BeforeFormClose(ByRef pblnCancelClose As Boolean)
+		MyBase.BeforeFormClose(pblnCancelClose)
+		If pblnCancelClose Then Return
 		RemoveHandler mAirClient.NearbyDevices.OnNearbyDevicesChanged, AddressOf OnNearbyDeviceChanged
 		RemoveHandler mAirClient.NearbyDevices.OnNeighborMessageUnRead, AddressOf OnNeighborMessageUnRead
 		RemoveHandler mAirClient.NearbyDevices.OnNeighborMessageInfoChanged, AddressOf OnNeighborMessageInfoChanged
 		RemoveHandler mAirClient.NearbyDevices.OnNearbyDevicesErrorOccur, AddressOf OnNearbyDevicesErrorOccur
 		If mTip IsNot Nothing Then mTip.Close()
-
-		MyBase.BeforeFormClose(pblnCancelClose)
 	End Sub
 
 	Protected Overrides Sub SetInterface()

@@ -15,10 +15,10 @@ Partial Public Class frmNeighborInfo
 
 	Public Property InfoType As NeighborInfoType
 		Get
-
+			Return mInfoType
 		End Get
 		Set(value As NeighborInfoType)
-
+			mInfoType = value
 		End Set
 	End Property
 
@@ -35,7 +35,8 @@ Partial Public Class frmNeighborInfo
        Public Sub New(type As NeighborInfoType, blnIsInFloating As Boolean)
            '此调用是 Windows 窗体设计器所必需的。
            InitializeComponent()
-
+           mInfoType = type
+           Me.blnIsInFloating = blnIsInFloating
        End Sub
 
 	Private Sub ResetInterface(c As NeighborInfoType)

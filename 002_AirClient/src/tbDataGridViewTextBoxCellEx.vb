@@ -25,8 +25,8 @@ Public Class tbDataGridViewTextBoxCellEx
         ' horizontal margin 5 and vertical margin 4 gives a 90x22 area starting 5 px right and 4
         ' px down.
         Dim paddedBounds As New Rectangle(cellBounds.Left + Me.tbHorizonMargin, cellBounds.Top + Me.tbVerticalMargin, cellBounds.Width - Me.tbHorizonMargin * 2, cellBounds.Height - Me.tbVerticalMargin * 2)
-        ' No text is drawn when the cell has no value.
-        If Me.Value IsNot Nothing Then
+        ' No text is drawn when the cell has no value; the grid hands in the value to paint.
+        If value IsNot Nothing Then
 
             g.DrawText(value.ToString(), Me.tbFont, Me.tbForeColor, cl:=Me.GetCanUseBounds(paddedBounds, g), ha:=Me.tbHoriAlignment, va:=VerticalAlignment.Center)
 

@@ -532,6 +532,12 @@ Public Class tbMessageBox
                 End If
             End If
 
+            ' The close handler is attached before the dialog shows, so a modal dialog's close
+            ' reaches it too.
+            If OnCloseHandler IsNot Nothing Then
+                AddHandler myMessage.Closed, OnCloseHandler
+            End If
+
             ' ShowDialog blocks until the dialog closes. Show returns at once, so for a modeless
             ' dialog the result and checkbox state read below are their values at the moment of
             ' showing.
@@ -541,17 +547,13 @@ Public Class tbMessageBox
                 DirectCast(myMessage, Form).Show(TryCast(owner, IWin32Window))
             End If
 
-            ' For a modeless dialog this runs before the user can close it, because both happen on
-            ' the UI thread.
-            If OnCloseHandler IsNot Nothing Then
-                AddHandler myMessage.Closed, OnCloseHandler
-            End If
-
             DoShow = CType(myMessage.DialogResult, DialogResult)
 
             ' Writes the checkbox state back to the caller's variable. It is False when there is
             ' no checkbox.
             blnChecked = CType(myMessage.IsChecked, Boolean)
+            ' A modal dialog is done with once its result is read.
+            If blnIsShowDialog Then myMessage.Dispose()
 
 
         Catch ex As Exception

@@ -60,7 +60,9 @@ Public Class ucImeMirrorSelect
         btnCamera.SendToBack()
         picCamera.SendToBack()
         btnCamera.BackColor = Color.Transparent
-        AddHandler _app.AIRDeviceOnlineStatusChanged, AddressOf OnDeviceOnlineStatusChanged
+        If _app IsNot Nothing Then
+            AddHandler _app.AIRDeviceOnlineStatusChanged, AddressOf OnDeviceOnlineStatusChanged
+        End If
     End Sub
 
     Private Sub _Init()
@@ -116,6 +118,11 @@ Public Class ucImeMirrorSelect
 
 #Region "nedialog"
     Private Sub ucMirror_Disposed(c As Object, e As EventArgs) Handles Me.Disposed
+        ' The application outlives the card, so its handlers go with the card.
+        If _app IsNot Nothing Then
+            RemoveHandler _app.DeviceChanged, AddressOf _app_DeviceChanged
+            RemoveHandler _app.AIRDeviceOnlineStatusChanged, AddressOf OnDeviceOnlineStatusChanged
+        End If
     End Sub
 
 #End Region

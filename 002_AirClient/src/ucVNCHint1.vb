@@ -123,11 +123,13 @@ Public Class ucVNCHint1
 
     Public Property HintTextAlign As HorizontalAlignment
         Get
-            Return Me.lblHint.TextAlign
+            ' The label's column: the left ones are &H111 and the right ones &H444.
+            Return If((Me.lblHint.TextAlign And &H111) <> 0, HorizontalAlignment.Left, If((Me.lblHint.TextAlign And &H444) <> 0, HorizontalAlignment.Right, HorizontalAlignment.Center))
         End Get
 
         Set(value As HorizontalAlignment)
-            Me.lblHint.TextAlign = value
+            ' Left, Right and Center in the label's middle row.
+            Me.lblHint.TextAlign = {Drawing.ContentAlignment.MiddleLeft, Drawing.ContentAlignment.MiddleRight, Drawing.ContentAlignment.MiddleCenter}(value)
         End Set
 
     End Property
@@ -136,12 +138,12 @@ Public Class ucVNCHint1
     ''' Writes the same label property as HintTextAlign, so the last setter wins. This one takes the
     ''' full vertical and horizontal alignment.
     ''' </summary>
-    Public Property HintTextAllAlign As ContentAlignment
+    Public Property HintTextAllAlign As Drawing.ContentAlignment
         Get
             Return Me.lblHint.TextAlign
         End Get
 
-        Set(value As ContentAlignment)
+        Set(value As Drawing.ContentAlignment)
             Me.lblHint.TextAlign = value
         End Set
     End Property

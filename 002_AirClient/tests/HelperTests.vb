@@ -66,6 +66,15 @@ Public Class HelperTests
     End Sub
 
     <Fact>
+    Public Sub TransparentPanelShowsOnAForm()
+        Using frm As New Form(), pnl As New TransparentPanel()
+            frm.Controls.Add(pnl)
+            frm.Show()
+            Assert.True(pnl.IsHandleCreated)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PaletteIsOpaqueAndListImagesLoadWithTheirOwnCollapsedCopy()
         Dim lstColors = GetType(ColorHelper).GetFields().Where(Function(f) f.FieldType Is GetType(Color)).Select(Function(f) CType(f.GetValue(Nothing), Color)).ToList()
         Assert.All(lstColors, Sub(c) Assert.Equal(255, CInt(c.A)))

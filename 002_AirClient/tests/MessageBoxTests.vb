@@ -64,6 +64,11 @@ Public Class MessageBoxTests
         Assert.Equal(DialogResult.OK, lstResults.Single())
         Assert.Equal(DialogResult.Cancel, result)
         Assert.False(blnChecked)
+        ' A modal box passes its close to the caller's handler.
+        Dim blnClosed As Boolean = False
+        WhenShown(Of tbMessageBox)(Sub(frm) Find(Of Button)(frm, "btnClose").PerformClick())
+        tbMessageBox.Show(Nothing, "Saved.", "", MessageBoxButtons.OK, tbMessageBoxIcon.None, MessageBoxDefaultButton.Button1, "", blnChecked, Nothing, Nothing, True, Sub() blnClosed = True)
+        Assert.True(blnClosed)
     End Sub
 
     <Fact>

@@ -244,6 +244,20 @@ Public Class MirrorTests
         Assert.Equal(1, intChanged)
         Assert.Equal(ImeMirrorSelectType.AirIME, uc.SelectedType)
         Assert.True(frm.IsDisposed)
+        ' The disposed card has left the application's events.
+        Dim dlg As [Delegate] = CType(GetType(frmMsgCenter).GetField("AIRDeviceOnlineStatusChangedEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Me.mMain), [Delegate])
+        Assert.True(dlg Is Nothing OrElse Not dlg.GetInvocationList().Any(Function(d) d.Target Is uc))
+    End Sub
+
+    <Fact>
+    Public Sub InlineWindowRaisesLoadAndItsCloseDisposesIt()
+        Dim frm As New frmInlineVNC(Me.mDevice, Nothing, Me.mMain)
+        Dim blnLoaded As Boolean = False
+        AddHandler frm.Load, Sub() blnLoaded = True
+        frm.Show()
+        Assert.True(blnLoaded)
+        CType(Member(frm, "btnClose"), Button).PerformClick()
+        Assert.True(frm.IsDisposed)
     End Sub
 
     <Fact>
@@ -271,6 +285,10 @@ Public Class MirrorTests
             CType(Member(uc1, "btnRetry"), Button).PerformClick()
             CType(Member(uc1, "btnGotoScreenShot"), Button).PerformClick()
             Assert.Equal({"ex retry", "ex select", "1 retry btnRetry"}, lstRaised.ToArray())
+            uc1.HintTextAlign = HorizontalAlignment.Left
+            Assert.Equal(ContentAlignment.MiddleLeft, CType(Member(uc1, "lblHint"), Label).TextAlign)
+            uc1.HintTextAlign = HorizontalAlignment.Right
+            Assert.Equal(HorizontalAlignment.Right, uc1.HintTextAlign)
         End Using
     End Sub
 

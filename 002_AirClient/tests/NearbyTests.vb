@@ -118,6 +118,9 @@ Public Class NearbyTests
 
         Raise(uc.Controls.OfType(Of PictureBox)().First(), "OnClick", EventArgs.Empty)
         Assert.Equal(1, intSearches)
+        Using frmInfo As New frmNeighborInfo(NeighborInfoType.NoFriend, True)
+            Assert.Equal(NeighborInfoType.NoFriend, frmInfo.InfoType)
+        End Using
     End Sub
 
     <Fact>
