@@ -27,7 +27,9 @@ Public Class RectangleElement
     End Sub
 
     Public Overrides Sub Draw(ByVal g As Graphics)
-        g.DrawRectangle(New Pen(Me.mColor, Me.mWidth), Me.rect)
+        Using p As New Pen(Me.mColor, Me.mWidth)
+            g.DrawRectangle(p, Me.rect)
+        End Using
     End Sub
 End Class
 
@@ -45,7 +47,9 @@ Public Class CircleElement
 
     Public Overrides Sub Draw(ByVal g As Graphics)
         ' The ellipse is inscribed in the stored rectangle.
-        g.DrawEllipse(New Pen(Me.mColor, Me.mWidth), Me.cir)
+        Using p As New Pen(Me.mColor, Me.mWidth)
+            g.DrawEllipse(p, Me.cir)
+        End Using
     End Sub
 End Class
 
@@ -66,9 +70,10 @@ Public Class ArrowElement
     ''' 15).
     ''' </summary>
     Public Overrides Sub Draw(ByVal g As Graphics)
-        Dim p As Pen = New Pen(Me.mColor, Me.mWidth)
-        p.EndCap = LineCap.ArrowAnchor
-        g.DrawLine(p, Me.arr.X, Me.arr.Y, Me.arr.Right, Me.arr.Bottom)
+        Using p As Pen = New Pen(Me.mColor, Me.mWidth)
+            p.EndCap = LineCap.ArrowAnchor
+            g.DrawLine(p, Me.arr.X, Me.arr.Y, Me.arr.Right, Me.arr.Bottom)
+        End Using
     End Sub
 End Class
 
@@ -89,7 +94,9 @@ Public Class TextElement
 
     Public Overrides Sub Draw(ByVal g As Graphics)
         ' Text uses its own fixed 17-point serif font and only the top-left of the rectangle.
-        g.DrawString(Me.mText, Me.tmpFont, New SolidBrush(Me.mColor), Me.rectf.X, Me.rectf.Y)
+        Using b As New SolidBrush(Me.mColor)
+            g.DrawString(Me.mText, Me.tmpFont, b, Me.rectf.X, Me.rectf.Y)
+        End Using
     End Sub
 End Class
 
@@ -109,6 +116,8 @@ Public Class PathElement
     Public Overrides Sub Draw(ByVal g As Graphics)
         ' This smoothing mode stays set on the shared Graphics for elements drawn after it.
         g.SmoothingMode = SmoothingMode.AntiAlias
-        g.DrawPath(New Pen(Me.mColor, Me.mWidth), Me.myGraphicsPath)
+        Using p As New Pen(Me.mColor, Me.mWidth)
+            g.DrawPath(p, Me.myGraphicsPath)
+        End Using
     End Sub
 End Class

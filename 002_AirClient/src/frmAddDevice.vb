@@ -71,7 +71,7 @@ Public Class frmAddDevice
 #Region "Add Device"
     ''' <summary>
     ''' Mouse capture is released on the browser and its parent first, so the parent window, not the
-    ''' browser, gets the &amp;HA1 message built below.
+    ''' browser, gets the &amp;HA1 message built below, a press on the caption (2), which drags it.
     ''' </summary>
     Private Sub wbAddDevice_MouseDown(c As Object, e As MouseEventArgs) Handles wbAddDevice.MouseDown
         Dim c1 As Control = c
@@ -81,7 +81,7 @@ Public Class frmAddDevice
             c2.Capture = False
         End If
         '发送一个窗口消息
-        Dim m As Message = Message.Create(c2.Handle, &HA1, 0, 0)
+        Dim m As Message = Message.Create(c2.Handle, &HA1, 2, 0)
         CurrentDefWndproc(m)
 
     End Sub

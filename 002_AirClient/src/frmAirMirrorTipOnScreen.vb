@@ -65,11 +65,15 @@ Public Class frmAirMirrorTipOnScreen
         ' Must follow InitializeComponent so the style changes apply to the fully set-up form.
         SetPenetrate()
     End Sub
-    Protected Overrides Sub OnClosing(e As CancelEventArgs)
-        ' Closing is cancelled and the form is hidden instead, so the same instance can be shown
-        ' again; CloseTip does the same.
-        e.Cancel = True
-        Me.Visible = False
+    Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
+        ' A close by the user is cancelled and the form is hidden instead, so the same instance can
+        ' be shown again; CloseTip does the same. The owner's closing and the application's exit
+        ' go ahead.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Visible = False
+        End If
+        MyBase.OnFormClosing(e)
     End Sub
     ''' <summary>
     ''' &amp;HFFFFFFEC is the Integer -20, the index GetWindowLong and SetWindowLong use for the

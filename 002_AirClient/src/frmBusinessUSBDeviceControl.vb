@@ -33,7 +33,8 @@ Public Class frmBusinessUSBDeviceControl
         AddHandler USBDeviceHandle.UsbStateChanged, AddressOf Me.OnUsbStateChanged
         AddHandler USBDeviceHandle.OnAndroidNeedEnableUsbDebug, AddressOf Me.OnAndroidDeviceNeedEnableUsbDebug
         ' Replaces the shared map with an empty one, so the most recently initialized form decides
-        ' which device entries exist.
+        ' which device entries exist; the device windows of the old map are disposed first.
+        ClearAllWindow()
         ObjList = New Dictionary(Of String, frmUSBDevice)
         btnclose.Anchor = AnchorStyles.Right Or AnchorStyles.Top
         btnclose.BringToFront()
@@ -108,10 +109,12 @@ Public Class frmBusinessUSBDeviceControl
 
     ''' <summary>
     ''' Invoke is synchronous and the dialog is modal, so the thread raising the event waits until
-    ''' the user closes the dialog.
+    ''' the user closes the dialog. Events that arrive before the window handle exists are dropped.
     ''' </summary>
     Public Sub OnAndroidDeviceNeedEnableUsbDebug(ByVal sender As Object, ByVal e As AndroidUsbEventArgs)
-        Me.Invoke(New EventHandler(Of AndroidUsbEventArgs)(AddressOf OnAndroidDeviceNeedEnableUsbDebugInvoke), sender, e)
+        If Me.IsHandleCreated Then
+            Me.Invoke(New EventHandler(Of AndroidUsbEventArgs)(AddressOf OnAndroidDeviceNeedEnableUsbDebugInvoke), sender, e)
+        End If
     End Sub
 
     Private Sub OnAndroidDeviceNeedEnableUsbDebugInvoke(c As Object, e As AndroidUsbEventArgs)

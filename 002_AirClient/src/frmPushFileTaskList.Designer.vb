@@ -288,6 +288,7 @@ Partial Class frmPushFileTaskList
         Me.pnlTaskHost.ResumeLayout(False)
         Me.pnlTaskTop.ResumeLayout(False)
         Me.pnlTaskBottom.ResumeLayout(False)
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picAddFileTitle, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picOperation, System.ComponentModel.ISupportInitialize).EndInit()
         Me.pnlTools.ResumeLayout(False)

@@ -18,6 +18,7 @@ Public Class tbDataGridShowMoreViewRow
         Dim currentPageActiveColor As Color = ColorTranslator.FromHtml("#F9F9F9")
         Dim backColorBrush As New SolidBrush(currentPageActiveColor)
         graphics.FillRectangle(backColorBrush, rowBounds)
+        backColorBrush.Dispose()
         Dim showMoreString As String = Lang.T("Clickto_show_more")
 
         ' Height is measured on the "show more" text only, and the loading text reuses it, so both
@@ -36,6 +37,7 @@ Public Class tbDataGridShowMoreViewRow
         End If
 
         graphics.DrawString(showMoreString, If(Me.DefaultCellStyle.Font, Me.DataGridView.Font), fontBrush, fontPoint)
+        fontBrush.Dispose()
     End Sub
     Public Sub SetLoading()
         Me.IsLoading = True

@@ -101,6 +101,7 @@ Public Class ucAdvertisement
         If _designedPictures IsNot Nothing Then
             For Each oldDot As tbRadioButton In _designedPictures
                 Me.pnlDot.Controls.Remove(oldDot)
+                oldDot.Dispose()
             Next
             _designedPictures = Nothing
         End If
@@ -153,9 +154,11 @@ Public Class ucAdvertisement
         If currentIndex <> index Then
             currentIndex = index
             If Not picMain.Image Is Nothing Then
-                ' The old image is disposed before it is replaced. picMain holds a resized copy
+                ' The old image is disposed and cleared before it is replaced, so a banner that
+                ' cannot be read leaves no disposed image to paint. picMain holds a resized copy
                 ' made below, so nothing else shares it.
                 picMain.Image.Dispose()
+                picMain.Image = Nothing
             End If
 
             Dim img As Image
@@ -174,8 +177,10 @@ Public Class ucAdvertisement
                 ' Sizes are clamped, never enlarged. For example, an 800x240 image in the 378x290
                 ' panel asks for 378x240.
                 Me.picMain.Image = img.Resize(Math.Min(Me.pnlMain.Width, img.Width), Math.Min(Me.pnlMain.Height, img.Height), True)
-                ' A second resized copy, blurred, fills the panel background behind the banner.
-                Me.pnlMain.BackgroundImage = img.Resize(Math.Min(Me.pnlMain.Width, img.Width), Math.Min(Me.pnlMain.Height, img.Height), True).GaussianBlur(10)
+                ' The resized copy, blurred, fills the panel background behind the banner; the
+                ' source stays in the image cache.
+                If Me.pnlMain.BackgroundImage IsNot Nothing Then Me.pnlMain.BackgroundImage.Dispose()
+                Me.pnlMain.BackgroundImage = Me.picMain.Image.GaussianBlur(10)
             End If
         End If
     End Sub

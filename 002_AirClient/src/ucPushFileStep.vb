@@ -30,7 +30,7 @@ Public Class ucPushFileStep
         l1LeftS2 = lblStep1.Left + lblStep1.PreferredWidth - lblStep1.Width
         l1LeftS3 = lblStep1.Left + lblStep1.PreferredWidth - lblStep1.Width
         l2LeftS2 = lblStep2.Left + lblStep2.PreferredWidth - lblStep2.Width
-        l2LeftS3 = lblStep3.Left + lblStep3.PreferredWidth - lblStep3.Width
+        l2LeftS3 = lblStep2.Left + lblStep2.PreferredWidth - lblStep2.Width
         ' Step 2 starts where step 1's text would end if it outgrew its box. For example, Left 23,
         ' PreferredWidth 250 and Width 205 give 68.
         lblStep2.Left = Math.Max(l1LeftS2, l1LeftS3)

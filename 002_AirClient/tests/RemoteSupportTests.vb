@@ -240,6 +240,10 @@ Public Class RemoteSupportTests
             Raise(lnk, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(lnk.Links(0)))
             Assert.Equal("http://www.product.example", Clipboard.GetText())
 
+            ' A banner that cannot be read leaves no picture, rather than the disposed one.
+            uc.RefreshAd(New List(Of AirStoreConfig) From {New AirStoreConfig With {.type = "banner", .data = {1, 2, 3}}})
+            Assert.Null(picMain.Image)
+
             ' No banners: no dots and no picture.
             uc.RefreshAd(New List(Of AirStoreConfig))
             Assert.Empty(pnlDot.Controls)

@@ -118,6 +118,10 @@ Public Class UsbTests
         Dim win As frmDeviceConnect = Windows()(0)
         Assert.True(WaitFor(Function() Find(Of frmUSBConnectFailGuide)(win).Visible))
         Assert.Equal(USBConnectState.NeedEnableUSBDebug, win.ConnectState)
+        ' A window whose handle does not exist yet drops the event.
+        Using frmNew As New frmBusinessUSBDeviceControl(Nothing)
+            frmNew.OnAndroidDeviceNeedEnableUsbDebug(Nothing, New AndroidUsbEventArgs())
+        End Using
     End Sub
 
     <Fact>
