@@ -74,7 +74,10 @@ Public Class frmAnnotation
 
   Private Sub CommitText()
     If TypeOf CurElement Is TextElement Then
-      Dim size As SizeF = Me.CreateGraphics().MeasureString(m_DlgText.Text, m_DlgText.Font)
+      Dim size As SizeF
+      Using g As Graphics = Me.CreateGraphics()
+        size = g.MeasureString(m_DlgText.Text, m_DlgText.Font)
+      End Using
       ' Width is padded by 5 percent, so text measured 200 wide gets a box 210 wide. Height is not
       ' padded. TextElement draws only at the box's top-left corner.
       Dim rect As Rectangle = New Rectangle(CInt(m_DlgText.Left), CInt(m_DlgText.Top), CInt(size.Width + size.Width * 0.05), CInt(size.Height))
@@ -100,6 +103,7 @@ Public Class frmAnnotation
       Dim filePath As String = dlg.FileName
       Dim bmp As Image = GetScreenshotImage(Me.VNC)
       bmp.Save(filePath)
+      bmp.Dispose()
       Me.Close()
     End If
   End Sub
@@ -300,6 +304,7 @@ Public Class frmAnnotation
       Dim filename As String = dlg.FileName
       Dim bmp As Bitmap = CType(GetScreenshotImage(Me.VNC), Bitmap)
       bmp.Save(filename)
+      bmp.Dispose()
     End If
     ' The form closes whether or not the dialog was confirmed.
     Me.Close()

@@ -6,15 +6,18 @@ Public Class frmConnectFailedGuide
 
     Public Event OnRetry As EventHandler
 
+    Private _canRetry As Boolean
+
     ''' <summary>
-    ''' Reading gives True whatever was set. Setting only shows or hides btnRetry, which starts
-    ''' hidden.
+    ''' Reading gives what was set, False at first. Setting also shows or hides btnRetry, which
+    ''' starts hidden.
     ''' </summary>
     Public Property CanRetry As Boolean
         Get
-            Return True
+            Return _canRetry
         End Get
         Set(value As Boolean)
+            _canRetry = value
             btnRetry.Visible = value
         End Set
     End Property

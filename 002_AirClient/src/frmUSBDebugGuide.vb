@@ -40,6 +40,8 @@ Public Class frmUSBDebugGuide
                 ' hence the negation; a read Y of -500 sets 250, one 250-pixel page up.
                 pnlPicGuides.AutoScrollPosition = New Point(0, -pnlPicGuides.AutoScrollPosition.Y - 250)
             End SyncLock
+            ' Setting the position raises no Scroll event, so the buttons are checked here.
+            CalcButtonVisible()
         End If
     End Sub
 
@@ -48,6 +50,7 @@ Public Class frmUSBDebugGuide
             SyncLock Me
                 pnlPicGuides.AutoScrollPosition = New Point(0, -pnlPicGuides.AutoScrollPosition.Y + 250)
             End SyncLock
+            CalcButtonVisible()
         End If
     End Sub
 

@@ -120,6 +120,7 @@ Public Class frmVerificationMobile
             Return frm.ShowDialog(frmOwner)
         Finally
             App.IsVerificationMobileOpened = False
+            frm.Dispose()
         End Try
     End Function
 

@@ -115,5 +115,10 @@ Public Class frmWinChat : Inherits tbBaseGuiForm
     End Sub
 
     Private Sub frmWinSOSChat_FormClosing(c As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' The chat and the application outlive this form, so the handlers of InitControls go with it.
+        If e.Cancel Then Return
+        RemoveHandler mChat.SOSChatClosed, AddressOf OnChatClosing
+        RemoveHandler runtime.OnDeviceDisconnected, AddressOf OnCurrentDeviceDisconnected
+        RemoveHandler runtime.Alert.OnUserTipInfoReceived, AddressOf OnTipInfoReceived
     End Sub
 End Class
