@@ -121,16 +121,19 @@ namespace quameVik.CoreCefSharp
         int LastHeight = 0;
         int LastWidth = 0;
         /// <summary>
-        /// Only active when IsResized is set. A zero width or height on the parent or on this
+        /// Without IsResized only the base handler runs. With it, a zero width or height on the parent or on this
         /// control is replaced by the last non-zero size; example: a resize to 0x300 after 800x600
-        /// sets it back to 800x600. The base handler runs only while visible.
+        /// sets it back to 800x600. The base handler then runs only while visible.
         /// </summary>
         protected override void OnSizeChanged(EventArgs e)
         {
             try
             {
                 if (!IsResized)
+                {
+                    base.OnSizeChanged(e);
                     return;
+                }
 
                 if (this.Parent != null)
                 {

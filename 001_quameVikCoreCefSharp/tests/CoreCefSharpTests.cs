@@ -197,6 +197,9 @@ namespace quameVik.CoreCefSharp.Tests
             ctl.Size = new System.Drawing.Size(800, 600);
             ctl.Width = 0;
             Assert.Equal(new System.Drawing.Size(800, 600), ctl.Size);
+            var plain = new CefWebBrowser(0, 0);
+            plain.Size = new System.Drawing.Size(640, 480);
+            Assert.Equal(plain.ClientSize, plain.Browser.Size);
         }
 
         [Fact]
