@@ -100,7 +100,9 @@ namespace quameVik.CoreCefSharp {
                 browser.CloseDevTools();
                 break;
             case MenuItemConsts.CopyLinkAddress:
-                Clipboard.SetText(parameters.LinkUrl);
+                // The engine calls this off the UI thread; the clipboard needs the control's STA UI thread.
+                var linkUrl = parameters.LinkUrl;
+                ((Control)chromiumWebBrowser).InvokeOnUiThreadIfRequired(() => Clipboard.SetText(linkUrl));
                 break;
             default:
                 // Custom ids are looked up in the table built for the last menu. The call is

@@ -228,6 +228,11 @@ namespace quameVik.CoreCefSharp.Tests
             var model = new Model();
             ctl.Browser.MenuHandler.OnBeforeContextMenu(ctl.Browser, null, null, new Params { LinkUrl = "https://a.com" }, model);
             Assert.Equal(new[] { "132 View source", "-", "26501 Show Devlopment Tools", "26502 Close Devlopment Tools", "-", "26506 Copy link" }, model.Items);
+            var copy = new Thread(() => ctl.Browser.MenuHandler.OnContextMenuCommand(ctl.Browser, null, null, new Params { LinkUrl = "https://a.com/copy" }, (CefMenuCommand)26506, CefEventFlags.None));
+            copy.SetApartmentState(ApartmentState.MTA);
+            copy.Start();
+            copy.Join();
+            PumpUntil(() => Clipboard.GetText() == "https://a.com/copy");
             ctl.ContextMenuStrip = null;
             ctl.Browser.MenuHandler.OnBeforeContextMenu(ctl.Browser, null, null, new Params(), model);
             Assert.Empty(model.Items);
