@@ -70,15 +70,13 @@ namespace quameVik.CoreCefSharp
 
 
 		/// <summary>
-		/// Base disposal is skipped when no browser was created, so a failed constructor never
-		/// reaches it.
+		/// Logs when no browser was created; the base disposal runs either way.
 		/// </summary>
 		protected override void Dispose(bool disposing)
 		{
 			if (m_browser == null)
 			{
 				LogContext.Log("ChromeWebBrowser is null?!", "BrowserTabUserControl's Dispose");
-				return;
 			}
 			base.Dispose(disposing);
 		}

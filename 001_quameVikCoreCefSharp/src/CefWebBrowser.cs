@@ -104,7 +104,6 @@ namespace quameVik.CoreCefSharp
             if (m_browser == null)
             {
                 LogContext.Log("ChromeWebBrowser is null?!", "CefWebBrowser's Dispose");
-                return;
             }
             base.Dispose(disposing);
         }
