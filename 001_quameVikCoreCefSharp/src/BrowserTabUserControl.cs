@@ -62,6 +62,7 @@ namespace quameVik.CoreCefSharp
 				}
 				catch (Exception ex)
 				{
+					ResumeLayout(false);
 					LogContext.Log(ex,"ctor", "BrowserTabUserControl");
 				}
 			}

@@ -93,6 +93,7 @@ namespace quameVik.CoreCefSharp
                 }
                 catch (Exception ex)
                 {
+                    ResumeLayout(false);
                     LogContext.Log(ex,"ctor", "CefWebBrowser");
                 }
                 LogContext.LogTimeDifference(dtNow, "CefWebBrowser>>>InitialWebBrowser");
