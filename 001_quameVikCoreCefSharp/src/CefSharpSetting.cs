@@ -210,8 +210,8 @@ namespace quameVik.CoreCefSharp
                 MessageBox.Show(errorDescription, browserSubprocessPath, MessageBoxButtons.OK, MessageBoxIcon.Error);
                 return;
             }
-            Cef.Initialize(settings, performDependencyCheck: true, browserProcessHandler: null);
             Cef.EnableHighDPISupport();
+            Cef.Initialize(settings, performDependencyCheck: true, browserProcessHandler: null);
         }
         /// <summary>
         /// Returns true only when the engine is initialized after this call; on failure it shows a
