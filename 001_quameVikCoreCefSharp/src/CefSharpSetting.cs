@@ -427,7 +427,7 @@ namespace quameVik.CoreCefSharp
                 }
                 LogContext.SetLogFileName(Path.Combine(appPath, $@"CefSharp\CefSharp.Log.{DateTime.Now:yyyyMMdd}.log"));
                 LogContext.Log(settings.BrowserSubprocessPath, "InitializeSettings");
-                string default_user_data_path = Path.Combine(appPath, @"CefSharp\User Data\WidevineCdm\4.10.2710.0");
+                string default_user_data_path = Path.Combine(appPath, @"CefSharp\User Data");
                 CreateCefSharpCachPath(cachepath, default_user_data_path);
                 settings.CachePath = cachepath;
                 settings.UserDataPath = default_user_data_path;
