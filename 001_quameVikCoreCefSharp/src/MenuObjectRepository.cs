@@ -34,7 +34,7 @@ namespace quameVik.CoreCefSharp {
 
             var type = value.GetType();
             if (type.IsPrimitive || type.BaseType.Namespace.StartsWith("System.")) {
-                ArgumentValidation.OrThrowIfNull(type, "Primitive class");
+                throw new ArgumentException("Primitive class", "value");
             }
 
             AnalyseObjectForBinding(CreateObject(name, value), true, false);
