@@ -41,12 +41,13 @@ namespace quameVik.CoreCefSharp {
         }
 
         public bool UnRegister(string name) {
+            var removed = false;
             foreach (var item in objects) {
                 if (string.Equals(item.Value.Name, name, StringComparison.OrdinalIgnoreCase)) {
-                    objects.TryRemove(item.Key, out var trio);
+                    removed |= objects.TryRemove(item.Key, out var trio);
                 }
             }
-            return false;
+            return removed;
         }
 
         public void UnRegisterAll() {
