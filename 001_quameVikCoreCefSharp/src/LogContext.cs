@@ -49,11 +49,13 @@ namespace quameVik.CoreCefSharp {
         /// day's file.
         /// </summary>
         public static void Close() {
-            if (m_writer != null) {
-                WriteFileStream("End to write log on " + GetTimiZoneString() + "\r\n");
+            lock (m_lock) {
+                if (m_writer != null) {
+                    WriteFileStream("End to write log on " + GetTimiZoneString() + "\r\n");
 
-                m_writer.Close();
-                m_writer = null;
+                    m_writer.Close();
+                    m_writer = null;
+                }
             }
         }
 
