@@ -62,6 +62,7 @@ namespace quameVik.CoreCefSharp
 				}
 				catch (Exception ex)
 				{
+					ResumeLayout(false);
 					LogContext.Log(ex,"ctor", "BrowserTabUserControl");
 				}
 			}
@@ -70,15 +71,13 @@ namespace quameVik.CoreCefSharp
 
 
 		/// <summary>
-		/// Base disposal is skipped when no browser was created, so a failed constructor never
-		/// reaches it.
+		/// Logs when no browser was created; the base disposal runs either way.
 		/// </summary>
 		protected override void Dispose(bool disposing)
 		{
 			if (m_browser == null)
 			{
 				LogContext.Log("ChromeWebBrowser is null?!", "BrowserTabUserControl's Dispose");
-				return;
 			}
 			base.Dispose(disposing);
 		}

@@ -34,19 +34,20 @@ namespace quameVik.CoreCefSharp {
 
             var type = value.GetType();
             if (type.IsPrimitive || type.BaseType.Namespace.StartsWith("System.")) {
-                ArgumentValidation.OrThrowIfNull(type, "Primitive class");
+                throw new ArgumentException("Primitive class", "value");
             }
 
             AnalyseObjectForBinding(CreateObject(name, value), true, false);
         }
 
         public bool UnRegister(string name) {
+            var removed = false;
             foreach (var item in objects) {
                 if (string.Equals(item.Value.Name, name, StringComparison.OrdinalIgnoreCase)) {
-                    objects.TryRemove(item.Key, out var trio);
+                    removed |= objects.TryRemove(item.Key, out var trio);
                 }
             }
-            return false;
+            return removed;
         }
 
         public void UnRegisterAll() {
