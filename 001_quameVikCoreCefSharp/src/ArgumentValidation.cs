@@ -13,6 +13,3 @@ namespace quameVik.CoreCefSharp {
         }
     }
 }
-
-// MenuObjectRepository imports this namespace though it uses none of its types.
-namespace Microsoft.Win32.Security { }

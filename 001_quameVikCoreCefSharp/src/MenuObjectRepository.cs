@@ -10,7 +10,6 @@ using System.Collections.Generic;
 using CefSharp;
 using CefSharp.WinForms;
 using CefSharp.Internals;
-using Microsoft.Win32.Security;
 using quameVik.CoreCefSharp.Binding;
 
 namespace quameVik.CoreCefSharp {
@@ -44,7 +43,7 @@ namespace quameVik.CoreCefSharp {
             var removed = false;
             foreach (var item in objects) {
                 if (string.Equals(item.Value.Name, name, StringComparison.OrdinalIgnoreCase)) {
-                    removed |= objects.TryRemove(item.Key, out var trio);
+                    removed |= objects.TryRemove(item.Key, out _);
                 }
             }
             return removed;
@@ -75,7 +74,6 @@ namespace quameVik.CoreCefSharp {
                     // optional parameters take their defaults. For a three-parameter method, [a]
                     // becomes [a, Missing, Missing]. An empty array invokes nothing.
                     if (parameters is object[] parameterList) {
-                        parameterList = (object[])parameters;
                         if (parameterList.Length > 0) {
                             missingCount = method.ParameterCount - parameterList.Length;
                             if (missingCount > 0) {
@@ -137,7 +135,7 @@ namespace quameVik.CoreCefSharp {
         /// Creates a CefSharp Bound Object for the provided MethodInfo
         /// </summary>
         /// <param name="methodInfo">Method to be Bound</param>
-        private static ExternalMenuMethod CreateExternalObject(MethodInfo methodInfo) {
+        private static ExternalMenuMethod CreateExternalMenuMethod(MethodInfo methodInfo) {
             var extMethod = new ExternalMenuMethod {
                 MethodName = methodInfo.Name,
                 Function = methodInfo.Invoke,
@@ -173,8 +171,7 @@ namespace quameVik.CoreCefSharp {
                         continue;
                     }
                     //Analyse object methods for binding
-                    var externalObject = CreateExternalObject(methodInfo);
-                    menuObject.Methods.Add(externalObject);
+                    menuObject.Methods.Add(CreateExternalMenuMethod(methodInfo));
                 }
             }
 
