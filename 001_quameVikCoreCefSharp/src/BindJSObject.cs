@@ -17,35 +17,33 @@ namespace quameVik.CoreCefSharp
 
         public void JS4CSharp(string methodName, params string[] args)
         {
-            var t1 = System.DateTime.Now;
+            var start = System.DateTime.Now;
             // Wait limit in milliseconds. The do-while always sleeps at least once, and it ends
             // only after more than 10 ms have passed.
-            var c1 = System.Convert.ToInt64(10.0);
-            var con = false;
-            // If reading the thread state throws, con stays false and messages are still pumped.
+            long waitMilliseconds = 10;
+            var isBackground = false;
+            // If reading the thread state throws, isBackground stays false and messages are still pumped.
             try
             {
-                con = System.Threading.Thread.CurrentThread.IsBackground;
+                isBackground = System.Threading.Thread.CurrentThread.IsBackground;
             }
             catch
             {
             }
 
-            System.DateTime t2;
-            System.TimeSpan t3;
+            System.TimeSpan elapsed;
             do
             {
                 // Messages are pumped only on a foreground thread, such as the UI thread, so the
                 // window stays responsive. Background threads just sleep.
-                if (!con)
+                if (!isBackground)
                 {
                     System.Windows.Forms.Application.DoEvents();
                 }
 
                 System.Threading.Thread.Sleep(10);
-                t2 = System.DateTime.Now;
-                t3 = t2.Subtract(t1);
-            } while (t3.TotalMilliseconds <= c1);
+                elapsed = System.DateTime.Now.Subtract(start);
+            } while (elapsed.TotalMilliseconds <= waitMilliseconds);
         }
 
         public string Hello(string name)
