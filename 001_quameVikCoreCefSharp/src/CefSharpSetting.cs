@@ -223,8 +223,6 @@ namespace quameVik.CoreCefSharp
         {
             try
             {
-                var sev = severity;
-
                 m_shutdownOnExit = shutdownOnExit;
                 // Starts monitoring this process by its id before any paths are checked.
                 ParentProcessMonitor.StartMonitorTask(System.Diagnostics.Process.GetCurrentProcess().Id);
@@ -292,20 +290,20 @@ namespace quameVik.CoreCefSharp
                 {
                     
                     Cef.EnableWaitForBrowsersToClose();
-                    var unused_path = parentPath + @"\CEF\User Data";
+                    var cef_user_data_path = parentPath + @"\CEF\User Data";
                     var user_data_path = parentPath + @"\User Data";
                     var cachepath = parentPath + "\\Cache";
                     Cache_Path = cachepath;
                     CreateCefSharpCachPath(cachepath, user_data_path); //创建CefSharpCachPath及下级目录
-                    CreateCefUserDataPath(unused_path);  //Cef的User Data目录，可以不需要创建，除非Cef浏览器在单独运行
-                    CreateCefUserDataPath(unused_path + "\\WidevineCdm\\4.10.2710.0");
+                    CreateCefUserDataPath(cef_user_data_path);  //Cef的User Data目录，可以不需要创建，除非Cef浏览器在单独运行
+                    CreateCefUserDataPath(cef_user_data_path + "\\WidevineCdm\\4.10.2710.0");
 
                     var debug_log_path = String.Format("{0}\\Cef\\Cef.Debug.{1:yyyyMMdd}.log", parentPath, LogContext.ConvertToEast8Time(DateTime.Now));
                     var settings = new CefSharp.WinForms.CefSettings
                     {
                         BrowserSubprocessPath = subprocessPath,
                         UncaughtExceptionStackSize = 10,
-                        LogSeverity = sev,
+                        LogSeverity = severity,
                         LogFile = debug_log_path,
                             CachePath = cachepath,
                         UserDataPath = user_data_path,	//设置为空，将使用默认目录 USERPROFILE%\Local Settings\Application Data\CefSharp\User Data | HOME またはHOMEDRIVE\HOMEPATH \CefSharp\User Data 多用户模式设为 ALLUSERSPROFILE。

@@ -72,8 +72,7 @@ namespace quameVik.CoreCefSharp
                         m_browser = new ChromeWebBrowser(dstWidth, dstHeight, new CefSharp.RequestContext(m_requestContext));
                     else
                     {
-                        var s = addr_url.FormatUrl();
-                        m_browser = new ChromeWebBrowser(s, dstWidth, dstHeight, new CefSharp.RequestContext(m_requestContext));
+                        m_browser = new ChromeWebBrowser(addr_url.FormatUrl(), dstWidth, dstHeight, new CefSharp.RequestContext(m_requestContext));
                     }
                     Browser = m_browser;
                     InitialCustomHandler();

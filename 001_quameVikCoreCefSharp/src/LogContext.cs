@@ -34,12 +34,12 @@ namespace quameVik.CoreCefSharp {
         /// GetBytes never emits the byte-order mark, so appended lines carry none. Each line is
         /// flushed at once, and write errors are dropped.
         /// </summary>
-        private static void WriteFileStream(string fs) {
+        private static void WriteFileStream(string text) {
             try {
                 UTF8Encoding utf8 = new UTF8Encoding(true);
 
-                byte[] m_draw_bytes = utf8.GetBytes(fs + "\r\n");
-                m_writer.Write(m_draw_bytes, 0, m_draw_bytes.Length);
+                byte[] bytes = utf8.GetBytes(text + "\r\n");
+                m_writer.Write(bytes, 0, bytes.Length);
                 m_writer.Flush();
             } catch {
             }
@@ -69,7 +69,7 @@ namespace quameVik.CoreCefSharp {
         /// </summary>
         public static void LogTimeDifference(DateTime dt, string funcname) {
             var new_dt = DateTime.Now.ConvertToEast8Time();
-            string timeDifferenceMsg = string.Format(">>>Time Difference={0}s", new_dt.Subtract(dt).TotalSeconds.ToString($"0.0000#"));
+            string timeDifferenceMsg = string.Format(">>>Time Difference={0}s", new_dt.Subtract(dt).TotalSeconds.ToString("0.0000#"));
             Log(timeDifferenceMsg, funcname, "");
         }
         public static void Log(string msg, string funname, string filename) {
