@@ -33,7 +33,7 @@ namespace quameVik.CoreCefSharp {
         public string ErrorText { get; private set; }
 
         /// <summary>
-        /// Arguments run code, text, URL, the reverse of the property order above. Values are
+        /// Arguments run code, text, URL, not the property order above. Values are
         /// stored as given, so ErrorText and FailedUrl may be null.
         /// </summary>
         public LoadErrorEventArgs(CefErrorCode errorCode, string errorText, string failedUrl) {

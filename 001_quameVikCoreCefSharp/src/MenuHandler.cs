@@ -46,7 +46,7 @@ namespace quameVik.CoreCefSharp {
                     // Ids go up by one per added item, and separators and items without text use
                     // no id. Three items with text get 26508, 26509 and 26510.
                     var id = MenuItemConsts.UserMenuItem; //user menu item first id, 26508
-                    var method = cwb.MenuObjectRepository?.MenuMethods?.Clone();
+                    var unclaimedMethods = cwb.MenuObjectRepository?.MenuMethods?.Clone();
                     foreach (ToolStripItem item in _contextMenuStrip.Items) {
                         if (item is ToolStripSeparator) {
                             model.AddSeparator();
@@ -55,17 +55,17 @@ namespace quameVik.CoreCefSharp {
                                 continue;
                             }
                             model.AddItem((CefMenuCommand)id, item.Text);
-                            if (method != null) {
+                            if (unclaimedMethods != null) {
                                 // Pairs the nth added item with the nth entry as MenuMethods
-                                // enumerates. Each pass claims the first entry still in method and
+                                // enumerates. Each pass claims the first entry still in unclaimedMethods and
                                 // removes it. Items past the last entry get an id but no command.
-                                foreach (var t in cwb.MenuObjectRepository.MenuMethods) {
+                                foreach (var menuMethod in cwb.MenuObjectRepository.MenuMethods) {
                                     if (!_menuCommands.ContainsKey(id)) {
-                                        if (method.ContainsKey(t.Key)) {
-                                            _menuCommands.Add(id, t);
+                                        if (unclaimedMethods.ContainsKey(menuMethod.Key)) {
+                                            _menuCommands.Add(id, menuMethod);
                                         }
 
-                                        method.Remove(t.Key);
+                                        unclaimedMethods.Remove(menuMethod.Key);
                                     }
                                 }
                             }

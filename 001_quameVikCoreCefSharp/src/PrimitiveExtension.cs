@@ -67,12 +67,12 @@ namespace quameVik.CoreCefSharp {
             return s.StartsWith(startString, System.StringComparison.OrdinalIgnoreCase);
         }
 
-        public static bool EndsWithIgnoreCase(this string s, string startString) {
+        public static bool EndsWithIgnoreCase(this string s, string endString) {
             if (s == null || s.Length == 0) {
                 return false;
             }
 
-            return s.EndsWith(startString, System.StringComparison.OrdinalIgnoreCase);
+            return s.EndsWith(endString, System.StringComparison.OrdinalIgnoreCase);
         }
         #endregion
 
