@@ -102,7 +102,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L1_InitializedSettingsPreparesFoldersAndStartsTheEngineOnce()
+        public void InitializedSettingsPreparesFoldersAndStartsTheEngineOnce()
         {
             Assert.True(Engine.Ready);
             Assert.True(Cef.IsInitialized);
@@ -115,7 +115,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L1_MissingEngineFilesFailAndALogFolderNamedCefSharpIsUsedAsGiven()
+        public void MissingEngineFilesFailAndALogFolderNamedCefSharpIsUsedAsGiven()
         {
             Assert.True(Engine.Ready);
             var engine = Path.Combine(Engine.Root, "engine");
@@ -132,7 +132,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L1_ShutdownClosesTheLogAndDeletesDebugLog()
+        public void ShutdownClosesTheLogAndDeletesDebugLog()
         {
             Assert.True(Engine.Ready);
             var debugLog = Path.Combine(Engine.Folder, "debug.log");
@@ -145,7 +145,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L2_LoadRaisesTheEventsInTheEnginesOrder()
+        public void LoadRaisesTheEventsInTheEnginesOrder()
         {
             var page = Page("a.html", "<p>A</p>");
             var ctl = Tab();
@@ -156,7 +156,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L2_CancelledNavigationAndFailedLoadRaiseLoadError()
+        public void CancelledNavigationAndFailedLoadRaiseLoadError()
         {
             var ctl = Tab();
             var log = Record(ctl);
@@ -172,7 +172,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L2_BackAndForwardFollowTheHistory()
+        public void BackAndForwardFollowTheHistory()
         {
             Assert.True(Engine.Ready);
             string a = Page("h1.html", "1"), b = Page("h2.html", "2");
@@ -190,7 +190,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L2_ResizedControlKeepsItsLastNonZeroSize()
+        public void ResizedControlKeepsItsLastNonZeroSize()
         {
             Assert.True(Engine.Ready);
             var ctl = new CefWebBrowser(0, 0) { IsResized = true };
@@ -203,7 +203,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L3_MenuMirrorsTheStripAndItemNCallsTheNthMethod()
+        public void MenuMirrorsTheStripAndItemNCallsTheNthMethod()
         {
             var ctl = Tab();
             var target = new MenuTarget();
@@ -221,7 +221,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L3_EmptyStripGivesTheDefaultMenuAndNoStripNoMenu()
+        public void EmptyStripGivesTheDefaultMenuAndNoStripNoMenu()
         {
             var ctl = Tab();
             ctl.ContextMenuStrip = new ContextMenuStrip();
@@ -239,7 +239,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public async System.Threading.Tasks.Task L3_RepositoryCallsOnlyPlainMethodsOfTheLastRegisteredObject()
+        public async System.Threading.Tasks.Task RepositoryCallsOnlyPlainMethodsOfTheLastRegisteredObject()
         {
             var repo = new MenuObjectRepository();
             await Assert.ThrowsAsync<ArgumentNullException>(() => repo.TryCallMethodAsync("Close", null));
@@ -253,7 +253,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L4_PageMessagesReachOnSendMessageAndItsEvent()
+        public void PageMessagesReachOnSendMessageAndItsEvent()
         {
             var page = Page("m.html", "<script>cbJsObj.SendMessage('hi'); jsObj.SendMessage_(\"there\");</script>");
             var ctl = Tab();
@@ -265,7 +265,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L5_PopupLoadsInTheSameBrowser()
+        public void PopupLoadsInTheSameBrowser()
         {
             var page = Page("p.html", "popup");
             var ctl = Tab();
@@ -277,7 +277,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L5_OtherWindowPopupsAreCancelledOrAllowedAndDialogsKeepTheDefault()
+        public void OtherWindowPopupsAreCancelledOrAllowedAndDialogsKeepTheDefault()
         {
             Assert.True(Engine.Ready);
             var noJavascriptAccess = false;
@@ -292,7 +292,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L6_LogWritesDatedTabSeparatedLinesBetweenBanners()
+        public void LogWritesDatedTabSeparatedLinesBetweenBanners()
         {
             Assert.True(Engine.Ready);
             LogContext.Close();
@@ -310,7 +310,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L7_PrimitiveExtensions()
+        public void PrimitiveExtensions()
         {
             Assert.True(" \t".IsEmpty());
             Assert.True("Hello World".ContainIgnoreCase("WORLD"));
@@ -325,7 +325,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L7_EdgeCasesOfTheHelpers()
+        public void EdgeCasesOfTheHelpers()
         {
             Assert.False("abc".ContainIgnoreCase(""));
             Assert.False(((string)null).EqualsIgnoreCase(null));
@@ -340,7 +340,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L8_IndentedJsonWriterPutsOneTokenALine()
+        public void IndentedJsonWriterPutsOneTokenALine()
         {
             var writer = new IndentedJsonWriter { IndentString = "  " };
             writer.WriteBeginObject();
@@ -358,7 +358,7 @@ namespace quameVik.CoreCefSharp.Tests
         }
 
         [Fact]
-        public void L8_JsonWriterRules()
+        public void JsonWriterRules()
         {
             var writer = new JsonWriter();
             writer.WriteBeginArray();
