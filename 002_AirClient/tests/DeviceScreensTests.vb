@@ -1,5 +1,5 @@
 ''' <summary>
-''' A2-A4: adding a device by its QR token, the remote-support device page and editing a device,
+''' Adding a device by its QR token, the remote-support device page and editing a device,
 ''' through the main window over a DeviceHost data folder of the test's own.
 ''' </summary>
 <Collection("DeviceHost")>

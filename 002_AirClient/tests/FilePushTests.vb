@@ -1,5 +1,5 @@
 ''' <summary>
-''' A7-A10: the path dialogs, the target-device dialog, deleting files on a device through the
+''' The path dialogs, the target-device dialog, deleting files on a device through the
 ''' delete wizard, and the push task list, over a DeviceHost data folder of their own.
 ''' </summary>
 <Collection("DeviceHost")>

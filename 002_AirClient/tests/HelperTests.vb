@@ -1,5 +1,5 @@
 ''' <summary>
-''' A20: the program's string helpers.
+''' The program's string helpers.
 ''' </summary>
 Public Class HelperTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' A1, A15, A19: the main window the start opens, over a DeviceHost folder with two devices.
+''' The main window the start opens, over a DeviceHost folder with two devices.
 ''' </summary>
 <Collection("DeviceHost")>
 Public Class MainWindowTests

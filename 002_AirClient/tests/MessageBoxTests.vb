@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' A6 message boxes, A17 phone verification, A18 guides and small windows.
+''' Message boxes, phone verification, guides and small windows.
 ''' </summary>
 Public Class MessageBoxTests
 

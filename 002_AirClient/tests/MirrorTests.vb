@@ -1,5 +1,5 @@
 ''' <summary>
-''' A5, A14: the remote-control window the main window opens for a device, its annotation and its
+''' The remote-control window the main window opens for a device, its annotation and its
 ''' mirror tools, over a DeviceHost folder with one device and its screen image.
 ''' </summary>
 <Collection("DeviceHost")>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' A13: the nearby-device list over the DeviceHost's nearby/ files, its bottom guide and the tip.
+''' The nearby-device list over the DeviceHost's nearby/ files, its bottom guide and the tip.
 ''' </summary>
 <Collection("DeviceHost")>
 Public Class NearbyTests

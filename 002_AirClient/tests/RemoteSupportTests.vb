@@ -1,5 +1,5 @@
 ''' <summary>
-''' A12 remote support and A16 advertisement, through the main window over a DeviceHost data folder
+''' Remote support and advertisement, through the main window over a DeviceHost data folder
 ''' of the test's own.
 ''' </summary>
 <Collection("DeviceHost")>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' A19: the device-list rows, the grid's events and the text cell, painted in a grid of one column.
+''' The device-list rows, the grid's events and the text cell, painted in a grid of one column.
 ''' </summary>
 Public Class RowsTests
 

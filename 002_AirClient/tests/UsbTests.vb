@@ -1,5 +1,5 @@
 ''' <summary>
-''' A11: the USB window over the DeviceHost's usb/ files, the connection windows and the guides.
+''' The USB window over the DeviceHost's usb/ files, the connection windows and the guides.
 ''' </summary>
 <Collection("DeviceHost")>
 Public Class UsbTests
