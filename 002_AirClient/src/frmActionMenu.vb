@@ -182,123 +182,123 @@ Public Class frmActionMenu
 
     Public Event AMNormal As EventHandler
 
-    Private Sub btnScreenshot_Click(ByVal c As Object, ByVal e As EventArgs) Handles btnScreenshot.Click
+    Private Sub btnScreenshot_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnScreenshot.Click
         RaiseEvent ScreenshotClick(Me, e)
     End Sub
 
-    Private Sub ClickSaveAs(ByVal c As Object, ByVal e As EventArgs) Handles smiSaveAs.Click
+    Private Sub ClickSaveAs(ByVal sender As Object, ByVal e As EventArgs) Handles smiSaveAs.Click
         RaiseEvent SaveAsClick(Me, e)
     End Sub
 
-    Private Sub ClickOpenFolder(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub ClickOpenFolder(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub ClickSaveToClip(ByVal c As Object, ByVal e As EventArgs) Handles smiSaveToClip.Click
+    Private Sub ClickSaveToClip(ByVal sender As Object, ByVal e As EventArgs) Handles smiSaveToClip.Click
         RaiseEvent SaveToClip(Me, e)
     End Sub
 
 
-    Private Sub btnVideo_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnVideo_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub btnClipboard_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnClipboard_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
-    Private Sub btnDefinition_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnDefinition_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
-    Private Sub btnRotate_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnRotate_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
-    Private Sub btnRestart_Click(ByVal c As Object, ByVal e As EventArgs)
-
-
-    End Sub
-
-    Private Sub btnVolumeUp_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnRestart_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub btnVolumnDown_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnVolumeUp_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub btnZoomIn_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnVolumnDown_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub btnZoomOut_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnZoomIn_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub btnUp_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnZoomOut_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub btnDown_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnUp_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub btnLock_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnDown_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub btnAR_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnLock_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub btnFileManagement_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnAR_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub btnListening_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnFileManagement_Click(ByVal sender As Object, ByVal e As EventArgs)
+
+
+    End Sub
+
+    Private Sub btnListening_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
 
-    Private Sub btnVoIP_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnVoIP_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub btnQuality_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnQuality_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
-    Private Sub tsmiHD_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub tsmiHD_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
-    Private Sub tsmiSD_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub tsmiSD_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
-    Private Sub tsmiLD_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub tsmiLD_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
-    Private Sub btnSafeMode_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnSafeMode_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
-    Private Sub btnVolumn_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnVolumn_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
@@ -313,12 +313,12 @@ Public Class frmActionMenu
     End Sub
 
 
-    Private Sub btnRotateTouch_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnRotateTouch_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
 
-    Private Sub frmActionMenu_Load(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub frmActionMenu_Load(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
@@ -342,7 +342,7 @@ Public Class frmActionMenu
 
     End Sub
 
-    Private Sub btnFit_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnFit_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
@@ -360,15 +360,15 @@ Public Class frmActionMenu
 
     End Sub
 
-    Private Sub btnNew_Click(c As Object, e As EventArgs)
+    Private Sub btnNew_Click(sender As Object, e As EventArgs)
 
     End Sub
 
-    Private Sub btnKiosk_Click(c As Object, e As EventArgs)
+    Private Sub btnKiosk_Click(sender As Object, e As EventArgs)
 
     End Sub
 
-    Private Sub frmActionMenu_FormClosing(c As Object, e As EventArgs)
+    Private Sub frmActionMenu_FormClosing(sender As Object, e As EventArgs)
 
     End Sub
 

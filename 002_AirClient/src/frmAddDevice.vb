@@ -73,8 +73,8 @@ Public Class frmAddDevice
     ''' Mouse capture is released on the browser and its parent first, so the parent window, not the
     ''' browser, gets the &amp;HA1 message built below, a press on the caption (2), which drags it.
     ''' </summary>
-    Private Sub wbAddDevice_MouseDown(c As Object, e As MouseEventArgs) Handles wbAddDevice.MouseDown
-        Dim c1 As Control = c
+    Private Sub wbAddDevice_MouseDown(sender As Object, e As MouseEventArgs) Handles wbAddDevice.MouseDown
+        Dim c1 As Control = sender
         c1.Capture = False
         Dim c2 As Control = c1.Parent
         If c2 IsNot Nothing Then
@@ -86,7 +86,7 @@ Public Class frmAddDevice
 
     End Sub
 
-    Private Sub wbAddDevice_Navigated(c As Object, e As WebNavigatedEventArgs) Handles wbAddDevice.Navigated
+    Private Sub wbAddDevice_Navigated(sender As Object, e As WebNavigatedEventArgs) Handles wbAddDevice.Navigated
 
     End Sub
 
@@ -95,7 +95,7 @@ Public Class frmAddDevice
     ''' prefix. With the prefix followed by "abc", the message is "Msg_QRCodeToken", LF, CR, "abc",
     ''' LF, "QRCode". Cancelling keeps the browser from loading the code address.
     ''' </summary>
-    Private Sub wbAddDevice_Navigating(c As Object, e As WebNavigatingEventArgs) Handles wbAddDevice.Navigating
+    Private Sub wbAddDevice_Navigating(sender As Object, e As WebNavigatingEventArgs) Handles wbAddDevice.Navigating
         Dim strUrl As String = e.Url
         If strUrl.StartsWith(WEB_ADDDEVICE_CODE_HOST) Then
             frmMain.HandleMsg("Msg_QRCodeToken" & ChrW(10) & ChrW(13) &
@@ -105,17 +105,17 @@ Public Class frmAddDevice
         End If
     End Sub
 
-    Private Sub wbAddDevice_OnFrameLoadEnd(c As Object, e As String) Handles wbAddDevice.OnFrameLoadEnd
+    Private Sub wbAddDevice_OnFrameLoadEnd(sender As Object, e As String) Handles wbAddDevice.OnFrameLoadEnd
     End Sub
 
-    Private Sub wbAddDevice_OnLoadError(c As Object, e As LoadErrorEventArgs) Handles wbAddDevice.OnLoadError
+    Private Sub wbAddDevice_OnLoadError(sender As Object, e As LoadErrorEventArgs) Handles wbAddDevice.OnLoadError
     End Sub
 
-    Private Sub frmAddDevice_FormClosed(c As Object, e As EventArgs) Handles MyBase.FormClosed
+    Private Sub frmAddDevice_FormClosed(sender As Object, e As EventArgs) Handles MyBase.FormClosed
         instance = Nothing
     End Sub
 
-    Private Sub frmAddDevice_Closing(c As Object, e As CancelEventArgs) Handles MyBase.Closing
+    Private Sub frmAddDevice_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
     End Sub
 
     Public Shared Sub UpdateCode(webBrowser As BrowserTabUserControl, code As String)

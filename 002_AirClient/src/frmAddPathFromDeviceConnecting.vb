@@ -23,12 +23,12 @@ Public Class frmAddPathFromDeviceConnecting
         UcPushFileStep1.Initialize(application, dev)
     End Sub
 
-    Private Sub UcPushFileStep1_OnOK(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub UcPushFileStep1_OnOK(ByVal sender As Object, ByVal e As EventArgs)
         ' Re-raised with Me as sender, so callers see this form rather than the step control.
         RaiseEvent OnOK(Me, e)
     End Sub
 
-    Private Sub UcPushFileStep1_OnCancel(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub UcPushFileStep1_OnCancel(ByVal sender As Object, ByVal e As EventArgs)
         RaiseEvent OnCancel(Me, e)
     End Sub
 
@@ -66,7 +66,7 @@ Public Class frmAddPathFromDeviceConnecting
         Me.pnlTaskHost.Height = 504
     End Sub
 
-    Private Sub OnStepChanged(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub OnStepChanged(ByVal sender As Object, ByVal e As EventArgs)
     End Sub
 
 End Class

@@ -171,7 +171,7 @@ Public Class frmAddPathFromDeviceSelectedDevice
         Return lvw
     End Function
 
-    Private Sub lvwDevice_MouseMove(ByVal c As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lvwDevice_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
 
     End Sub
 
@@ -184,8 +184,8 @@ Public Class frmAddPathFromDeviceSelectedDevice
     End Function
 
 
-    Private Sub lvwDevice_MouseClick(ByVal c As ListView, ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim lvw As ListView = c
+    Private Sub lvwDevice_MouseClick(ByVal sender As ListView, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Dim lvw As ListView = sender
         Dim item As ListViewItem = lvw.GetItemAt(e.X, e.Y)
         If item Is Nothing Then Return
 
@@ -284,7 +284,7 @@ Public Class frmAddPathFromDeviceSelectedDevice
         Return Nothing
     End Function
 
-    Private Sub lvw_DrawItem(ByVal c As Object, ByVal e As System.Windows.Forms.DrawListViewItemEventArgs)
+    Private Sub lvw_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawListViewItemEventArgs)
         Dim b As Brush = Nothing
 
     End Sub
@@ -302,7 +302,7 @@ Public Class frmAddPathFromDeviceSelectedDevice
     Protected Overridable Sub OnItemAdded()
     End Sub
 
-    Private Sub CreateItemControl(c As ObjectListView, e As OLVListItem, g As AirDevice)
+    Private Sub CreateItemControl(lvw As ObjectListView, item As OLVListItem, dev As AirDevice)
     End Sub
 
     Protected Function GetButtonExtent(rectItemBound As Rectangle, intMargin As Integer) As Rectangle
@@ -348,19 +348,19 @@ Public Class frmAddPathFromDeviceSelectedDevice
     ''' <summary>
     ''' Shows only the rows with a cell that contains the text, in any case.
     ''' </summary>
-    Private Sub FindOLVText(ByVal c As ObjectListView, ByVal e As String)
-        Me.SetSearchText(e)
-        c.ModelFilter = New ModelFilter(Function(o) c.Columns.OfType(Of OLVColumn)().Any(Function(col) col.GetStringValue(o).IndexOf(Me.mSearchText, StringComparison.CurrentCultureIgnoreCase) >= 0))
+    Private Sub FindOLVText(ByVal lvw As ObjectListView, ByVal strText As String)
+        Me.SetSearchText(strText)
+        lvw.ModelFilter = New ModelFilter(Function(o) lvw.Columns.OfType(Of OLVColumn)().Any(Function(col) col.GetStringValue(o).IndexOf(Me.mSearchText, StringComparison.CurrentCultureIgnoreCase) >= 0))
     End Sub
 
-    Private Sub FindOLVText(ByVal c As ObjectListView, ByVal e As String, ByVal g As Integer)
+    Private Sub FindOLVText(ByVal lvw As ObjectListView, ByVal strText As String, ByVal g As Integer)
     End Sub
 
-    Private Sub SetSearchText(ByVal c As String)
-        Me.mSearchText = c
+    Private Sub SetSearchText(ByVal strText As String)
+        Me.mSearchText = strText
     End Sub
 
-    Private Function MatchContact(ByVal c As Contact, ByVal e As String) As Boolean
+    Private Function MatchContact(ByVal contact As Contact, ByVal strText As String) As Boolean
         Return True
     End Function
 
@@ -372,7 +372,7 @@ Public Class frmAddPathFromDeviceSelectedDevice
 
     Private Class DeviceComparer
 
-        Public Function Compare(ByVal c As AirDevice, ByVal e As AirDevice) As Integer
+        Public Function Compare(ByVal x As AirDevice, ByVal y As AirDevice) As Integer
             Return 0
         End Function
 

@@ -76,21 +76,21 @@ Public Class frmAddPathFromText
         rdbCurrent.Text = AuxLang.GetString(AuxLang.Strings.onlyCurrent)
     End Sub
 
-    Private Sub btnOK_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs)
         ' The button only raises the event with this form as sender. Closing the form and reading
         ' Paths is left to the handler.
         RaiseEvent OnOK(Me, e)
     End Sub
 
-    Private Sub btnCancel_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
         RaiseEvent OnCancel(Me, e)
     End Sub
 
-    Private Sub onBtnFromDeviceClick(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub onBtnFromDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
         RaiseEvent OnAddFromDevice(Me, e)
     End Sub
 
-    Private Sub onBtnFromTaskClick(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub onBtnFromTaskClick(ByVal sender As Object, ByVal e As EventArgs)
         RaiseEvent OnAddFromTask(Me, e)
     End Sub
 End Class

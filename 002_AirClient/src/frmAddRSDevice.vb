@@ -16,7 +16,7 @@ Public Class frmAddRSDevice
         InitCustomComponents()
     End Sub
 
-    Private Sub frmAddRSDevice_DeviceConnected(c As Object, e As AirEventArgs) Handles Me.DeviceConnected
+    Private Sub frmAddRSDevice_DeviceConnected(sender As Object, e As AirEventArgs) Handles Me.DeviceConnected
         If e.Device Is Nothing Then Return
     End Sub
 
@@ -34,7 +34,7 @@ Public Class frmAddRSDevice
     ''' Clearing the shared reference on Closing makes the next GetInstance build a fresh form, even
     ''' before this one is disposed.
     ''' </summary>
-    Private Sub frmAddRSDevice_Closing(c As Object, e As ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub frmAddRSDevice_Closing(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.Closing
         If oWindow IsNot Nothing Then
             oWindow.Icon = Nothing
         End If
@@ -82,7 +82,7 @@ Public Class frmAddRSDevice
 
     End Function
 
-    Private Sub BtnClose_Click(c As Object, e As EventArgs) Handles btnClose.Click
+    Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
 
@@ -105,7 +105,7 @@ Public Class frmAddRSDevice
         Next
     End Sub
 
-    Private Sub wbAddDevice_Navigated(c As Object, e As WebNavigatedEventArgs) Handles wbAddDevice.Navigated
+    Private Sub wbAddDevice_Navigated(sender As Object, e As WebNavigatedEventArgs) Handles wbAddDevice.Navigated
     End Sub
 
     Private Sub InitDeviceQueryPage()

@@ -289,7 +289,7 @@ Public Class frmAnnotation
     End If
   End Sub
 
-  Private Sub SaveScreenshot_Click(ByVal c As Object, ByVal e As EventArgs)
+  Private Sub SaveScreenshot_Click(ByVal sender As Object, ByVal e As EventArgs)
     If Me.rdbText.Checked Then
       If Me.CurElement IsNot Nothing Then
         Me.CurElement = Nothing
@@ -322,10 +322,10 @@ Public Class frmAnnotation
     End Get
   End Property
 
-  Private Sub ChangeTextColor(ByVal c As Object, ByVal e As EventArgs)
+  Private Sub ChangeTextColor(ByVal sender As Object, ByVal e As EventArgs)
   End Sub
 
-  Private Sub ChangeDefaultColor(ByVal c As Object, ByVal e As EventArgs)
+  Private Sub ChangeDefaultColor(ByVal sender As Object, ByVal e As EventArgs)
   End Sub
 
   Public Shared Function GetScreenshotImage(parent As frmVNC) As Image
@@ -342,19 +342,19 @@ Public Class frmAnnotation
 
 #End Region
 
-  Private Sub rdbArrow_Click(ByVal c As Object, ByVal e As EventArgs)
+  Private Sub rdbArrow_Click(ByVal sender As Object, ByVal e As EventArgs)
     CommitText()
   End Sub
 
-  Private Sub rdbCircle_Click(ByVal c As Object, ByVal e As EventArgs)
+  Private Sub rdbCircle_Click(ByVal sender As Object, ByVal e As EventArgs)
     CommitText()
   End Sub
 
-  Private Sub rdbText_Click(ByVal c As Object, ByVal e As EventArgs)
+  Private Sub rdbText_Click(ByVal sender As Object, ByVal e As EventArgs)
     CommitText()
   End Sub
 
-  Private Sub DlgText_MouseDown(ByVal c As Object, e As MouseEventArgs)
+  Private Sub DlgText_MouseDown(ByVal sender As Object, e As MouseEventArgs)
   End Sub
 
 End Class

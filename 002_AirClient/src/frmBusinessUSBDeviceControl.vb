@@ -104,7 +104,7 @@ Public Class frmBusinessUSBDeviceControl
         End If
     End Sub
 
-    Private Sub driver_UsbDriverEventNew(ByVal c As Object, ByVal e As UsbDriverEventArgs)
+    Private Sub driver_UsbDriverEventNew(ByVal sender As Object, ByVal e As UsbDriverEventArgs)
     End Sub
 
     ''' <summary>
@@ -117,7 +117,7 @@ Public Class frmBusinessUSBDeviceControl
         End If
     End Sub
 
-    Private Sub OnAndroidDeviceNeedEnableUsbDebugInvoke(c As Object, e As AndroidUsbEventArgs)
+    Private Sub OnAndroidDeviceNeedEnableUsbDebugInvoke(sender As Object, e As AndroidUsbEventArgs)
         Using frm = New frmEnableAndroidUsbDebug(Me.Device)
             frm.Owner = Me
             frm.Dev = e.UsbDevice
@@ -168,10 +168,10 @@ Public Class frmBusinessUSBDeviceControl
         End If
     End Sub
 
-    Private Sub UsbGetDeviceInfo_ConnectEnd(c As Object, e As EventArgs)
+    Private Sub UsbGetDeviceInfo_ConnectEnd(sender As Object, e As EventArgs)
         Log("Step2: Connect End")
         ' The sender must be a frmDeviceConnect; any other sender makes the cast throw.
-        Dim frm = DirectCast(DirectCast(c, frmUSBDevice), frmDeviceConnect)
+        Dim frm = DirectCast(DirectCast(sender, frmUSBDevice), frmDeviceConnect)
         For Each dr As tbDataGridViewRow In Me.vTabListView1.tbDataGridView1.Rows
             If DirectCast(dr.Tag, UsbDevice).DeviceId = frm.DeviceID Then
                 DirectCast(dr.Cells(3), tbDataGridViewComboBoxCell).IsRecommended = True
@@ -236,20 +236,20 @@ Public Class frmBusinessUSBDeviceControl
         Return drvOfUsbDevice
     End Function
 
-    Private Sub SetUsbConnectState(ByVal c As UsbDevice, ByVal e As USBConnectState)
+    Private Sub SetUsbConnectState(ByVal dev As UsbDevice, ByVal state As USBConnectState)
         If Me.IsHandleCreated Then
-            SetUsbConnectState(c, e, Nothing)
+            SetUsbConnectState(dev, state, Nothing)
         End If
     End Sub
 
-    Private Sub SetUsbConnectState(ByVal c As UsbDevice, ByVal e As USBConnectState, ByVal g As UsbDriverEventArgs)
-        Dim dr As tbDataGridViewRow = Me.GetDataRowByDeviceID(c.DeviceId)
+    Private Sub SetUsbConnectState(ByVal dev As UsbDevice, ByVal state As USBConnectState, ByVal driverArgs As UsbDriverEventArgs)
+        Dim dr As tbDataGridViewRow = Me.GetDataRowByDeviceID(dev.DeviceId)
         If dr Is Nothing Then
-            dr = New tbDataGridViewRow() With {.Tag = c}
-            dr.CreateCells(Me.dataGridViewSync, c.Name, c.IDSerial)
+            dr = New tbDataGridViewRow() With {.Tag = dev}
+            dr.CreateCells(Me.dataGridViewSync, dev.Name, dev.IDSerial)
             Me.dataGridViewSync.Rows.Add(dr)
         End If
-        dr.Cells(2).Value = Me.Language.T("USBConnectState." & e.ToString())
+        dr.Cells(2).Value = Me.Language.T("USBConnectState." & state.ToString())
     End Sub
 #End Region
 
@@ -262,7 +262,7 @@ Public Class frmBusinessUSBDeviceControl
         USBDriverDownloadHelper.DoBackgroundWork()
     End Sub
 
-    Private Sub HdbInstall(ByVal c As UsbDriverEventArgs)
+    Private Sub HdbInstall(ByVal e As UsbDriverEventArgs)
     End Sub
 
     Public Sub ShowProgress(ByVal args As UsbDriverEventArgs)
@@ -284,7 +284,7 @@ Public Class frmBusinessUSBDeviceControl
     ''' <summary>
     ''' The map is shared, so closing any instance disposes the device forms of all instances.
     ''' </summary>
-    Private Sub frmBusinessUSB_FormClosed(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub frmBusinessUSB_FormClosed(ByVal sender As Object, ByVal e As EventArgs)
         frmBusinessUSBDeviceControl.ClearAllWindow()
     End Sub
 

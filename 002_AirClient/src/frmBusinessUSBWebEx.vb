@@ -28,11 +28,11 @@ Public Class frmBusinessUSBWebEx
 
     End Sub
 
-    Private Sub btnClose_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnClose_Click(ByVal sender As Object, ByVal e As EventArgs)
         Me.Close()
     End Sub
 
-    Private Sub btnMini_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnMini_Click(ByVal sender As Object, ByVal e As EventArgs)
         Me.WindowState = FormWindowState.Minimized
     End Sub
 End Class

@@ -57,7 +57,7 @@ Public Class frmConnectFailedGuide
     ''' The link is marked visited first so it recolours. LinkData is handed to the shell, which
     ''' opens it with its default handler.
     ''' </summary>
-    Private Sub VisitURL(ByVal c As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lblHowAuthContent.LinkClicked
+    Private Sub VisitURL(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lblHowAuthContent.LinkClicked
         e.Link.Visited = True
         Process.Start(e.Link.LinkData.ToString())
     End Sub
@@ -65,7 +65,7 @@ Public Class frmConnectFailedGuide
     Private Sub frmConnectFailedGuide_Disposed()
     End Sub
 
-    Private Sub btnOpenCamera_Click(c As Object, e As EventArgs) Handles btnRetry.Click
+    Private Sub btnOpenCamera_Click(sender As Object, e As EventArgs) Handles btnRetry.Click
         RaiseEvent OnRetry(Me, EventArgs.Empty)
     End Sub
 

@@ -73,18 +73,18 @@ Public Class frmEditDevice
     End Sub
 
 
-    Private Sub BtnClose_Click(c As Object, e As MouseEventArgs) Handles btnClose.MouseClick
+    Private Sub BtnClose_Click(sender As Object, e As MouseEventArgs) Handles btnClose.MouseClick
 
         Me.Close()
 
     End Sub
 
-    Private Sub btnCancel_Click(c As Object, e As MouseEventArgs) Handles btnCancel.MouseClick
+    Private Sub btnCancel_Click(sender As Object, e As MouseEventArgs) Handles btnCancel.MouseClick
 
         Me.Close()
     End Sub
 
-    Private Sub btnOK_Click(c As Object, e As EventArgs) Handles btnOk.Click
+    Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOk.Click
         Try
             ' The check uses the trimmed name. On rejection a message is shown, DialogResult stays
             ' unset and the window stays open.
@@ -106,7 +106,7 @@ Public Class frmEditDevice
         End Try
     End Sub
 
-    Private Sub Lbl_TextChanged(c As Object, e As EventArgs)
+    Private Sub Lbl_TextChanged(sender As Object, e As EventArgs)
         Me.FixTextBoxBackColor()
     End Sub
 
@@ -122,10 +122,10 @@ Public Class frmEditDevice
 
     End Sub
 
-    Private Sub frmEditDevice_KeyPress(c As Object, e As KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmEditDevice_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = Chr(Keys.Return) Then
             'OK
-            Me.btnOk_Click(c, Nothing)
+            Me.btnOk_Click(sender, Nothing)
             e.Handled = True
             Return
         End If
@@ -139,7 +139,7 @@ Public Class frmEditDevice
         End If
 
         If e.KeyChar = Chr(Keys.Escape) Then
-            Me.btnClose_Click(c, Nothing)
+            Me.btnClose_Click(sender, Nothing)
             e.Handled = True
             Return
         End If

@@ -54,7 +54,7 @@ Public Class frmEmoji
         Me.SetEmojiButtonBackColor(emojiGroup)
     End Sub
 
-    Private Sub emojiPanels_EmojiSelected(c As Object, e As AirEventArgs(Of Integer))
+    Private Sub emojiPanels_EmojiSelected(sender As Object, e As AirEventArgs(Of Integer))
         RaiseEvent EmojiSelected(Me, New AirEventArgs(Of String)(Char.ConvertFromUtf32(e.Value)))
         If Me.cbAutoClose.Checked Then Me.Hide()
     End Sub
@@ -66,31 +66,31 @@ Public Class frmEmoji
     End Sub
 
 
-    Private Sub btnNature_Click(c As Object, e As EventArgs) Handles btnNature.Click
+    Private Sub btnNature_Click(sender As Object, e As EventArgs) Handles btnNature.Click
         Me.SetEmojiGroupLayout(EmojiGroupType.Nature)
     End Sub
 
-    Private Sub btnPeople_Click(c As Object, e As EventArgs) Handles btnPeople.Click
+    Private Sub btnPeople_Click(sender As Object, e As EventArgs) Handles btnPeople.Click
         Me.SetEmojiGroupLayout(EmojiGroupType.People)
     End Sub
 
-    Private Sub btnObjects_Click(c As Object, e As EventArgs) Handles btnObjects.Click
+    Private Sub btnObjects_Click(sender As Object, e As EventArgs) Handles btnObjects.Click
         Me.SetEmojiGroupLayout(EmojiGroupType.ObjectsSymbols)
     End Sub
 
-    Private Sub btnTravel_Click(c As Object, e As EventArgs) Handles btnTravel.Click
+    Private Sub btnTravel_Click(sender As Object, e As EventArgs) Handles btnTravel.Click
         Me.SetEmojiGroupLayout(EmojiGroupType.TravelAndPlaces)
     End Sub
 
-    Private Sub btnActivity_Click(c As Object, e As EventArgs) Handles btnActivity.Click
+    Private Sub btnActivity_Click(sender As Object, e As EventArgs) Handles btnActivity.Click
         Me.SetEmojiGroupLayout(EmojiGroupType.Activity)
     End Sub
 
-    Private Sub btnCelebration_Click(c As Object, e As EventArgs) Handles btnCelebration.Click
+    Private Sub btnCelebration_Click(sender As Object, e As EventArgs) Handles btnCelebration.Click
         Me.SetEmojiGroupLayout(EmojiGroupType.Celebration)
     End Sub
 
-    Private Sub btnFood_Click(c As Object, e As EventArgs) Handles btnFood.Click
+    Private Sub btnFood_Click(sender As Object, e As EventArgs) Handles btnFood.Click
         Me.SetEmojiGroupLayout(EmojiGroupType.FoodAndDrink)
     End Sub
 

@@ -50,7 +50,7 @@ Public Class frmInlineVNC
 
     End Sub
 
-    Private Sub ConnectErrorHandler(ByVal c As Object, ByVal e As quameVik.Android.AirEventArgs(Of ConnectVncErrorType))
+    Private Sub ConnectErrorHandler(ByVal sender As Object, ByVal e As quameVik.Android.AirEventArgs(Of ConnectVncErrorType))
 
     End Sub
 
@@ -58,27 +58,27 @@ Public Class frmInlineVNC
 
     End Sub
 
-    Private Sub pnlMainShow(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub pnlMainShow(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
-    Private Sub pnlMainHide(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub pnlMainHide(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
-    Private Sub PictureBox1_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
-    Private Sub frmAirMirror_FormClosed(ByVal c As Object, ByVal e As FormClosedEventArgs)
+    Private Sub frmAirMirror_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
 
     End Sub
 
-    Private Sub Tb_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub Tb_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
-    Private Sub m_OnParentLocationChanged(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub m_OnParentLocationChanged(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 
@@ -118,7 +118,7 @@ Public Class frmInlineVNC
     Private Sub OnCloseMe() Implements IAirMirrorHost.OnCloseMe
     End Sub
 
-    Private Sub EventAirMirrorConnectOK(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub EventAirMirrorConnectOK(ByVal sender As Object, ByVal e As EventArgs)
 
 
     End Sub
@@ -127,7 +127,7 @@ Public Class frmInlineVNC
 
     End Sub
 
-    Private Sub EventAirMirroConnectStatusChanged(ByVal c As Object, ByVal e As quameVik.Android.AirEventArgs)
+    Private Sub EventAirMirroConnectStatusChanged(ByVal sender As Object, ByVal e As quameVik.Android.AirEventArgs)
 
     End Sub
 
@@ -185,7 +185,7 @@ Public Class frmInlineVNC
     End Sub
 
     '窗口移动
-    Private Sub frmAirMirror_locationchanged(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub frmAirMirror_locationchanged(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 

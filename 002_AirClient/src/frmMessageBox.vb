@@ -19,18 +19,18 @@ Public Class frmMessageBox : Inherits frmPngBase
 #Region "事件"
 
 
-        Private Sub OnCloseButtonClick(c As Object, e As EventArgs) Handles btnClose.Click
+        Private Sub OnCloseButtonClick(sender As Object, e As EventArgs) Handles btnClose.Click
             ' Dispose skips FormClosing and FormClosed, so nothing can cancel this path.
             ' OnCloseClick uses Close, which raises both events.
             Me.Dispose()
         End Sub
 
-        Private Sub OnMinimizeButtonClick(c As Object, e As EventArgs) Handles btnMini.Click
+        Private Sub OnMinimizeButtonClick(sender As Object, e As EventArgs) Handles btnMini.Click
             ' Minimizes whatever tbMinimizeBox holds.
             Me.WindowState = FormWindowState.Minimized
         End Sub
 
-        Private Sub OnCloseClick(c As Object, e As EventArgs)
+        Private Sub OnCloseClick(sender As Object, e As EventArgs)
             Me.Close()
         End Sub
 
@@ -39,16 +39,16 @@ Public Class frmMessageBox : Inherits frmPngBase
             Me.Dispose()
         End Sub
 
-        Private Sub OnTopMouseDown(c As Object, e As MouseEventArgs) Handles pnlTop.MouseDown
-            Me.frm_MouseDown(c, e)
+        Private Sub OnTopMouseDown(sender As Object, e As MouseEventArgs) Handles pnlTop.MouseDown
+            Me.frm_MouseDown(sender, e)
         End Sub
 
-        Private Sub OnMouseClose(c As Object, e As MouseEventArgs)
+        Private Sub OnMouseClose(sender As Object, e As MouseEventArgs)
             Me.Dispose()
         End Sub
 
-        Private Sub OnTopMouseMove(c As Object, e As MouseEventArgs) Handles pnlTop.MouseMove
-            Me.frm_MouseMove(c, e)
+        Private Sub OnTopMouseMove(sender As Object, e As MouseEventArgs) Handles pnlTop.MouseMove
+            Me.frm_MouseMove(sender, e)
         End Sub
 
 #End Region

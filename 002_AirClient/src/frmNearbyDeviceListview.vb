@@ -58,7 +58,7 @@ Partial Public Class frmNearbyDeviceListview
 		mGuide.Visible = lvw.Items.Count = 0
 	End Sub
 
-	Private Sub mGuide_OnClickSearching(c As ucNearbyBottom) Handles mGuide.OnClickSearching
+	Private Sub mGuide_OnClickSearching(sender As ucNearbyBottom) Handles mGuide.OnClickSearching
 		OnRefresh()
 	End Sub
 
@@ -110,7 +110,7 @@ Partial Public Class frmNearbyDeviceListview
 	Private Sub StartGuideTimer()
 	End Sub
 
-	Private Sub OnOnvisibleTimerElapsed(c As Object, e As ElapsedEventArgs)
+	Private Sub OnOnvisibleTimerElapsed(sender As Object, e As ElapsedEventArgs)
 	End Sub
 
 	''' <summary>
@@ -138,16 +138,16 @@ Partial Public Class frmNearbyDeviceListview
 	''' <summary>
 	''' 打开手机客户端指引界面
 	''' </summary>
-	Private Sub OnInstallerExited(c As Object, e As EventArgs)
+	Private Sub OnInstallerExited(sender As Object, e As EventArgs)
 	End Sub
 
 	''' <summary>
 	''' 显示二维码
 	''' </summary>
-	''' <param name="c"></param>
+	''' <param name="sender"></param>
 	''' <param name="e"></param>
 	''' <remarks></remarks>
-	Private Sub ShowQRCode(c As Object, e As EventArgs)
+	Private Sub ShowQRCode(sender As Object, e As EventArgs)
 	End Sub
 #End Region
 
@@ -162,9 +162,9 @@ Partial Public Class frmNearbyDeviceListview
 
 #Region "VM 中的事件"
 
-	Private Sub OnNearbyDeviceChanged(c As Object, e As AirNearbyDevicesChangedEventArgs)
+	Private Sub OnNearbyDeviceChanged(sender As Object, e As AirNearbyDevicesChangedEventArgs)
 		If Me.InvokeRequired Then
-			Me.BeginInvoke(New EventHandler(Of AirNearbyDevicesChangedEventArgs)(AddressOf OnNearbyDeviceChanged), c, e)
+			Me.BeginInvoke(New EventHandler(Of AirNearbyDevicesChangedEventArgs)(AddressOf OnNearbyDeviceChanged), sender, e)
 			Return
 		End If
 		lvw.SetObjects(e.Devices)
@@ -175,13 +175,13 @@ Partial Public Class frmNearbyDeviceListview
 		mLstListedIds = e.Devices.Select(Function(d) d.DeviceId).ToList()
 	End Sub
 
-	Private Sub OnNeighborMessageUnRead(c As Object, e As AirUnreadMsgArgs)
+	Private Sub OnNeighborMessageUnRead(sender As Object, e As AirUnreadMsgArgs)
 	End Sub
 
-	Private Sub OnNeighborMessageInfoChanged(c As Object, e As AirUnreadMsgArgs)
+	Private Sub OnNeighborMessageInfoChanged(sender As Object, e As AirUnreadMsgArgs)
 	End Sub
 
-	Private Sub OnNearbyDevicesErrorOccur(c As Object, e As AirNearbyDevicesErrorEventArgs)
+	Private Sub OnNearbyDevicesErrorOccur(sender As Object, e As AirNearbyDevicesErrorEventArgs)
 	End Sub
 
 	''' <summary>
@@ -196,20 +196,20 @@ Partial Public Class frmNearbyDeviceListview
 		mTip.Show()
 	End Sub
 
-	Private Sub mTip_Click(c As Object, e As EventArgs) Handles mTip.Click
+	Private Sub mTip_Click(sender As Object, e As EventArgs) Handles mTip.Click
 		ShowMe()
 	End Sub
 
-	Private Sub mTip_FormClosed(c As Object, e As FormClosedEventArgs) Handles mTip.FormClosed
+	Private Sub mTip_FormClosed(sender As Object, e As FormClosedEventArgs) Handles mTip.FormClosed
 		blnIsPromptShow = False
 	End Sub
 
 #End Region
 #Region "搜索条"
-	Private Sub LocationOnSearch(c As Object, e As EventArgs)
+	Private Sub LocationOnSearch(sender As Object, e As EventArgs)
 	End Sub
 
-	Private Sub btnSearch_Click(c As Object, e As EventArgs)
+	Private Sub btnSearch_Click(sender As Object, e As EventArgs)
 	End Sub
 
 	''' <summary>
@@ -219,7 +219,7 @@ Partial Public Class frmNearbyDeviceListview
 	Private Sub AdjustLocationOnSearch(c As Boolean)
 	End Sub
 
-	Private Sub lblCleanSearch_Click(c As Object, e As EventArgs)
+	Private Sub lblCleanSearch_Click(sender As Object, e As EventArgs)
 	End Sub
 
 #End Region
@@ -321,14 +321,14 @@ Partial Public Class frmNearbyDeviceListview
 		OnFlush()
 	End Sub
 
-	Private Sub lvw_Scroll(c As Object, e As ScrollEventArgs)
+	Private Sub lvw_Scroll(sender As Object, e As ScrollEventArgs)
 	End Sub
 
 #End Region
 
 #End Region
 
-	Private Sub OntxtNicknameTextChanged(c As Object, e As EventArgs)
+	Private Sub OntxtNicknameTextChanged(sender As Object, e As EventArgs)
 	End Sub
 
 	''' <summary>

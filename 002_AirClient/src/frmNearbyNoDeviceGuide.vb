@@ -18,7 +18,7 @@ Public Class frmNearbyNoDeviceGuide
     ''' Any exception from Process.Start is swallowed, so a failed launch leaves the form open and
     ''' shows no message.
     ''' </summary>
-    Private Sub LaunchBrowser(ByVal c As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LaunchBrowser(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         Try
             Dim url As String = ""
             Process.Start(url)
@@ -33,16 +33,16 @@ Public Class frmNearbyNoDeviceGuide
         Me.lblMain.TextAlign = ContentAlignment.TopLeft
     End Sub
 
-    Private Sub frmNearbyNoDeviceGuide_Shown(c As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmNearbyNoDeviceGuide_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Me._triangle = New frmNearbyNoDeviceGuideTriangle(False)
         Me._triangle.Show(Me)
     End Sub
 
-    Private Sub frmNearbyNoDeviceGuide_Disposed(c As Object, e As EventArgs) Handles Me.Disposed
+    Private Sub frmNearbyNoDeviceGuide_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         If Me._triangle IsNot Nothing Then Me._triangle.Close()
     End Sub
 
-    Private Sub frmNearbyNoDeviceGuide_Resize(ByVal c As Object, ByVal e As System.EventArgs)
+    Private Sub frmNearbyNoDeviceGuide_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
 End Class

@@ -15,7 +15,7 @@ Public Class frmNearbyTip
 		btnclose.Image = frmPngBase.DrawGlyph("close", 16)
 	End Sub
 
-	Private Sub btnClose_Click(c As Object, e As EventArgs)
+	Private Sub btnClose_Click(sender As Object, e As EventArgs)
 		Me.Close()
 	End Sub
 End Class

@@ -25,12 +25,12 @@ Public Class frmNearbyTransferListHome
 
     End Sub
 
-    Private Sub LaunchBrowser(ByVal c As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LaunchBrowser(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
     End Sub
 
-    Private Sub frmNearbyTransferListHome_Disposed(c As Object, e As EventArgs) Handles Me.Disposed
+    Private Sub frmNearbyTransferListHome_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
     End Sub
 
-    Private Sub frmNearbyTransferListHome_Shown(c As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmNearbyTransferListHome_Shown(sender As Object, e As EventArgs) Handles Me.Shown
     End Sub
 End Class

@@ -42,16 +42,16 @@ Partial Public Class frmNeighborInfo
 	Private Sub ResetInterface(c As NeighborInfoType)
 	End Sub
 
-	Private Sub btnClose_Click(c As Object, e As EventArgs)
+	Private Sub btnClose_Click(sender As Object, e As EventArgs)
 	End Sub
 
-	Private Sub OnCloseTimerTick(c As Object, e As EventArgs)
+	Private Sub OnCloseTimerTick(sender As Object, e As EventArgs)
 	End Sub
 
-	Private Sub lblHowToStart_Click(c As Object, e As EventArgs)
+	Private Sub lblHowToStart_Click(sender As Object, e As EventArgs)
 	End Sub
 
-	Private Sub lblLinkClicked(c As Object, e As LinkLabelLinkClickedEventArgs)
+	Private Sub lblLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
 	End Sub
 
 End Class

@@ -103,7 +103,7 @@ Public Class frmPromptMessage
         Me.Invalidate()
     End Sub
 
-    Private Sub frmPromptMessage_Paint(c As Object, e As PaintEventArgs) Handles Me.Paint
+    Private Sub frmPromptMessage_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         TextRenderer.DrawText(e.Graphics, Me.Text, Me.Font, Me.ClientRectangle, Color.Black, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
     End Sub
 
@@ -127,12 +127,12 @@ Public Class frmPromptMessage
     ''' Neither this nor timHide_Tick has a Handles clause, so each runs only if attached with
     ''' AddHandler.
     ''' </summary>
-    Private Sub PromptMessage_MouseClick(c As Object, e As MouseEventArgs)
+    Private Sub PromptMessage_MouseClick(sender As Object, e As MouseEventArgs)
         RaiseEvent ClickPromptMessage(Me, e)
         HidePromptMessage()
     End Sub
 
-    Private Sub timHide_Tick(c As Object, e As EventArgs)
+    Private Sub timHide_Tick(sender As Object, e As EventArgs)
         HidePromptMessage()
     End Sub
 #End Region

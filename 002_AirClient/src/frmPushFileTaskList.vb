@@ -87,7 +87,7 @@ Public Class frmPushFileTaskList
     ''' 创建新任务类型
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub outtabCreateTask_Click(c As Object, e As EventArgs)
+    Private Sub outtabCreateTask_Click(sender As Object, e As EventArgs)
         RaiseEvent OnAddTask(Me, New EventArgs)
     End Sub
 
@@ -108,11 +108,11 @@ Public Class frmPushFileTaskList
     End Sub
 
 
-    Private Sub btnRefresh_Click(c As Object, e As EventArgs)
+    Private Sub btnRefresh_Click(sender As Object, e As EventArgs)
         Me.FilePush.FlushTaskList()
     End Sub
 
-    Private Sub btnDeleteTask_Click(c As Object, e As EventArgs)
+    Private Sub btnDeleteTask_Click(sender As Object, e As EventArgs)
         ' Only rows whose first cell is a check box and is ticked count as selected, so column 0
         ' must stay the check-box column.
         Dim listRow = (From p As DataGridViewRow In Me.tbDataGridViewEx1.Rows Where TypeOf p.Cells(0) Is tbDataGridViewCheckBoxCell AndAlso CBool(p.Cells(0).Value)).ToList()
@@ -210,11 +210,11 @@ Public Class frmPushFileTaskList
         ' This stores the total task count passed in, not the number of rows shown.
         Me.mTaskCount = intTotalTaskCount
     End Sub
-    Private Sub tbCheckBox1_ValueChanged(c As Object, e As EventArgs)
+    Private Sub tbCheckBox1_ValueChanged(sender As Object, e As EventArgs)
         SelectAllTasks(Me.chkSelectAll.Value)
     End Sub
 
-    Private Sub tbDataGridViewEx1_CellContentClick(c As Object, e As DataGridViewCellEventArgs)
+    Private Sub tbDataGridViewEx1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
         If e.ColumnIndex = 0 AndAlso e.RowIndex >= 0 Then
             Dim cell = Me.tbDataGridViewEx1.Rows(e.RowIndex).Cells(0)
             If TypeOf cell Is tbDataGridViewCheckBoxCell Then
@@ -231,7 +231,7 @@ Public Class frmPushFileTaskList
         Me.ClearSelection()
     End Sub
 
-    Private Sub BtnBack_Click(c As Object, e As EventArgs)
+    Private Sub BtnBack_Click(sender As Object, e As EventArgs)
         RaiseEvent OnBack(Me, New EventArgs)
     End Sub
     ''' <summary>
@@ -246,7 +246,7 @@ Public Class frmPushFileTaskList
             End If
         Next
     End Sub
-    Private Sub BtnOpenLocation_Click(c As Object, e As EventArgs)
+    Private Sub BtnOpenLocation_Click(sender As Object, e As EventArgs)
         Me.FilePush.LoadLocalFolder()
     End Sub
 

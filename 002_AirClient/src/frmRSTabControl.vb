@@ -51,10 +51,10 @@ Partial Public Class frmRSTabControl
     Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
     End Sub
 
-    Private Sub Dev_Opened(c As Object, e As AirEventArgs)
+    Private Sub Dev_Opened(sender As Object, e As AirEventArgs)
 
     End Sub
-    Private Sub Dev_Closing(c As Object, e As AirEventArgs)
+    Private Sub Dev_Closing(sender As Object, e As AirEventArgs)
 
     End Sub
 
@@ -62,18 +62,18 @@ Partial Public Class frmRSTabControl
     End Sub
 
 
-    Private Sub Dev_IsOnlineChanged(c As Object, e As AirDeviceOnlineStatusArgs)
+    Private Sub Dev_IsOnlineChanged(sender As Object, e As AirDeviceOnlineStatusArgs)
     End Sub
 
 
-    Private Sub Dev_DeviceStateChanged(c As Object, e As EventArgs)
+    Private Sub Dev_DeviceStateChanged(sender As Object, e As EventArgs)
     End Sub
 
 
     Private Sub ButtonTick()
     End Sub
 
-    Private Sub Dev_Problem(c As Object, e As EventArgs)
+    Private Sub Dev_Problem(sender As Object, e As EventArgs)
 
 
     End Sub
@@ -92,10 +92,10 @@ Partial Public Class frmRSTabControl
 
     End Sub
 
-    Private Sub Control_Click(c As Object, e As EventArgs)
+    Private Sub Control_Click(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub wifiSetting_Click(c As Object, e As EventArgs)
+    Private Sub wifiSetting_Click(sender As Object, e As EventArgs)
 
     End Sub
 

@@ -4,7 +4,7 @@ Public Class frmSOSGuide
     ''' <summary>
     ''' Passes the dialog itself so handlers know which instance was skipped.
     ''' </summary>
-    Public Event OnSkip(c As frmSOSGuide)
+    Public Event OnSkip(sender As frmSOSGuide)
 
     Public Sub New()
 
@@ -26,7 +26,7 @@ Public Class frmSOSGuide
         ' The start button raises OnSkip, so starting and skipping take the same path.
         AddHandler btnStart.Click, AddressOf btnSkip_Click
     End Sub
-    Private Sub btnSkip_Click(c As Object, e As EventArgs)
+    Private Sub btnSkip_Click(sender As Object, e As EventArgs)
         RaiseEvent OnSkip(Me)
     End Sub
 

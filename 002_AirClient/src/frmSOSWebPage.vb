@@ -107,29 +107,29 @@ Public Class frmSOSWebPage
 
     End Sub
 
-    Private Sub SendFeedback(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub SendFeedback(ByVal sender As Object, ByVal e As EventArgs)
     End Sub
 
     ''' <summary>
     ''' These Handles clauses depend on the WithEvents button fields in the designer file; renaming
     ''' a button there breaks them.
     ''' </summary>
-    Private Sub btnForward_Click(c As Object, e As EventArgs) Handles btnForward.Click
+    Private Sub btnForward_Click(sender As Object, e As EventArgs) Handles btnForward.Click
         wbFeedback.Forward()
     End Sub
 
-    Private Sub btnBack_Click(c As Object, e As EventArgs) Handles btnBack.Click
+    Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
         wbFeedback.Back()
     End Sub
 
-    Private Sub btnRefresh_Click(c As Object, e As EventArgs) Handles btnRefresh.Click
+    Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
         wbFeedback.LoadUrl(wbFeedback.Browser.Address)
     End Sub
 
     ''' <summary>
     ''' ResizeEnd fires once when the user finishes resizing, not at each step of the drag.
     ''' </summary>
-    Private Sub frmSOSWebPage_ResizeEnd(c As Object, e As EventArgs) Handles Me.ResizeEnd
+    Private Sub frmSOSWebPage_ResizeEnd(sender As Object, e As EventArgs) Handles Me.ResizeEnd
     End Sub
 
 End Class

@@ -63,7 +63,7 @@ Public Class frmUSBConnectFailGuide
         Me.pbHint.Left = (Me.Width - Me.pbHint.Width) / 2 + 4
     End Sub
 
-    Private Sub pbHint_MouseClick(ByVal c As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbHint.MouseClick
+    Private Sub pbHint_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbHint.MouseClick
         ' Each click opens another window, and the field keeps only the latest one.
         Me.HowAuthorizeForm = New frmUSBHowAuthorization()
         Me.HowAuthorizeForm.Text = LanguageItem.GetLangString("AirDroid.Files.USBConnectFailGuide.HowToAuthorize").Replace("%app_name%", APP_NAME)

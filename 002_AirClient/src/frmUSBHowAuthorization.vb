@@ -22,7 +22,7 @@ Public Class frmUSBHowAuthorization
     Private Sub Listen()
 
     End Sub
-    Private Sub pbSetting_MouseClick(ByVal c As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub pbSetting_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Listen()
 
     End Sub

@@ -31,13 +31,13 @@ Public Class frmVerificationMobile
 
 #Region "条属性选择"
 
-    Private Sub btnVerification_Click(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub btnVerification_Click(ByVal sender As Object, ByVal e As EventArgs)
         ' Retry means reconnect and No means refresh state; callers act on the DialogResult.
         Me.DialogResult = DialogResult.Retry
         Me.Close()
     End Sub
 
-    Private Sub btnCancel_Click(ByVal c As Object, e As EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As Object, e As EventArgs)
         Me.DialogResult = DialogResult.No
         Me.Close()
     End Sub
@@ -50,15 +50,15 @@ Public Class frmVerificationMobile
         ChangeCursor(Cursors.Arrow)
     End Sub
 
-    Private Sub lklSwitchAccount_Click(c As Object, e As skItemInfo)
+    Private Sub lklSwitchAccount_Click(sender As Object, e As skItemInfo)
         Me.Close()
     End Sub
 
-    Private Sub lklSkipTut_Click(c As Object, e As skItemInfo)
+    Private Sub lklSkipTut_Click(sender As Object, e As skItemInfo)
         Me.Close()
     End Sub
 
-    Private Sub btnOk_Click(c As Object, e As EventArgs)
+    Private Sub btnOk_Click(sender As Object, e As EventArgs)
         Me.Close()
         ' The owner must be a frmMainSigninBase, otherwise TryCast yields Nothing and the call
         ' throws.

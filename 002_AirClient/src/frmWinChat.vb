@@ -47,17 +47,17 @@ Public Class frmWinChat : Inherits tbBaseGuiForm
         MyBase.OnShown(e)
     End Sub
 
-    Private Sub OnChatClosing(ByVal c As Object, ByVal e As Boolean)
+    Private Sub OnChatClosing(ByVal sender As Object, ByVal e As Boolean)
         ' Closes only when the chat has no session left and the event argument is True.
         If mChat.sos Is Nothing AndAlso e = True Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub btnCloseChat_Click(c As Object, e As EventArgs)
+    Private Sub btnCloseChat_Click(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub btnGiveUp_Click(c As Object, e As EventArgs) Handles btnCloseChat.Click
+    Private Sub btnGiveUp_Click(sender As Object, e As EventArgs) Handles btnCloseChat.Click
         ' Needs mChat.sos to be set; the session is left before its messages are cleared and the
         ' form closes.
         mChat.sos.Leave()
@@ -65,20 +65,20 @@ Public Class frmWinChat : Inherits tbBaseGuiForm
         Me.CloseForm()
     End Sub
 
-    Private Sub btnTop_Click(c As Object, e As EventArgs) Handles btnTop.Click
+    Private Sub btnTop_Click(sender As Object, e As EventArgs) Handles btnTop.Click
         ' Each click flips the pin state.
         Me.TopMost = Not Me.TopMost
     End Sub
 
-    Friend Sub OnDeviceClosing(ByVal c As Object, ByVal e As AirEventArgs)
+    Friend Sub OnDeviceClosing(ByVal sender As Object, ByVal e As AirEventArgs)
         Me.CloseForm()
     End Sub
 
-    Friend Sub OnTipInfoReceived(ByVal c As Object, ByVal e As AirEventArgs(Of TipInfo))
+    Friend Sub OnTipInfoReceived(ByVal sender As Object, ByVal e As AirEventArgs(Of TipInfo))
         Return
     End Sub
 
-    Friend Sub OnCurrentDeviceDisconnected(ByVal c As Object, ByVal e As AirEventArgs)
+    Friend Sub OnCurrentDeviceDisconnected(ByVal sender As Object, ByVal e As AirEventArgs)
         Me.Close()
     End Sub
 
@@ -87,16 +87,16 @@ Public Class frmWinChat : Inherits tbBaseGuiForm
     End Sub
 #End Region
 
-    Private Sub WinChat_MouseHover(c As Object, e As MouseEventArgs)
+    Private Sub WinChat_MouseHover(sender As Object, e As MouseEventArgs)
 
     End Sub
 
-    Private Sub frmWinChat_MouseDown(c As Object, e As MouseEventArgs) Handles Me.MouseDown, pnlTitle.MouseDown, lblTitle.MouseDown
+    Private Sub frmWinChat_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown, pnlTitle.MouseDown, lblTitle.MouseDown
         ' Client coordinates of the press; MouseMove uses this as the drag anchor.
         mMouseDownPoint = e.Location
     End Sub
 
-    Private Sub frmSOSChat_MouseMove(c As Object, e As MouseEventArgs) Handles Me.MouseMove, pnlTitle.MouseMove, lblTitle.MouseMove
+    Private Sub frmSOSChat_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove, pnlTitle.MouseMove, lblTitle.MouseMove
         Try
             If e.Button = MouseButtons.Left Then
                 ' Moves the form by how far the cursor has moved from the press point, so the
@@ -108,13 +108,13 @@ Public Class frmWinChat : Inherits tbBaseGuiForm
         End Try
     End Sub
 
-    Private Sub WinChat_Shown(ByVal c As Object, ByVal e As EventArgs)
+    Private Sub WinChat_Shown(ByVal sender As Object, ByVal e As EventArgs)
     End Sub
 
-    Private Sub msg_Clicked(c As Object, e As EventArgs)
+    Private Sub msg_Clicked(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub frmWinSOSChat_FormClosing(c As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmWinSOSChat_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' The chat and the application outlive this form, so the handlers of InitControls go with it.
         If e.Cancel Then Return
         RemoveHandler mChat.SOSChatClosed, AddressOf OnChatClosing

@@ -476,7 +476,7 @@ Public Class tbDataGridViewContactRow : Inherits tbProcessRow
     End Sub
 
 
-    Private Sub OnCellButtonClick(c As Object, e As CellButtonEventArgs)
+    Private Sub OnCellButtonClick(sender As Object, e As CellButtonEventArgs)
 
     End Sub
 
@@ -489,7 +489,7 @@ Public Class tbDataGridViewContactRow : Inherits tbProcessRow
         Return "Device Connect Start"
     End Function
 
-    Private Sub OnOpenDeviceClick(c As Object, e As EventArgs)
+    Private Sub OnOpenDeviceClick(sender As Object, e As EventArgs)
 
         ' Goes through AppContext instead of the grid, so AppContext.Mainform must exist
         ' before any click arrives. The sender and args are not read.
@@ -536,7 +536,7 @@ Public Class tbDataGridViewContactRow : Inherits tbProcessRow
 
     End Sub
 
-    Private Sub OnRefreshClick(c As Object, e As EventArgs)
+    Private Sub OnRefreshClick(sender As Object, e As EventArgs)
 
     End Sub
 

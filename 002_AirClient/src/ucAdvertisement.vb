@@ -38,8 +38,8 @@ Public Class ucAdvertisement
         AddHandler Me.lnkCopy.LinkClicked, AddressOf lnkCopyClick
     End Sub
 
-    Private Sub dot_CheckedChanged(c As Object, e As EventArgs)
-        Dim dot = CType(c, tbRadioButton)
+    Private Sub dot_CheckedChanged(sender As Object, e As EventArgs)
+        Dim dot = CType(sender, tbRadioButton)
         If dot.Checked Then
             ' Each dot is named "dot" plus its index, and the index is parsed back out of that
             ' name here and found again by name in the timer and button handlers, so renaming dots
@@ -87,7 +87,7 @@ Public Class ucAdvertisement
         Me.pnlMain.Visible = False
     End Sub
 
-    Private Sub lnkClick(c As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkClick(sender As Object, e As LinkLabelLinkClickedEventArgs)
         ' Back is raised before the browser is started.
         RaiseEvent Back(Me, New EventArgs)
         System.Diagnostics.Process.Start(e.Link.LinkData)
@@ -141,7 +141,7 @@ Public Class ucAdvertisement
         End If
     End Sub
 
-    Private Sub aniTimer_Tick(c As Object, e As EventArgs) Handles tmrSwitch.Tick
+    Private Sub aniTimer_Tick(sender As Object, e As EventArgs) Handles tmrSwitch.Tick
         If tmrSwitch.Enabled Then
             currentIndex = currentIndex + 1
             If (currentIndex < 0) OrElse (currentIndex > _designedPictures.Count - 1) Then currentIndex = 0
@@ -194,7 +194,7 @@ Public Class ucAdvertisement
         System.Diagnostics.Process.Start("http://www.product.example")
     End Sub
 
-    Private Sub btnPre_Click(c As Object, e As EventArgs) Handles btnPre.Click
+    Private Sub btnPre_Click(sender As Object, e As EventArgs) Handles btnPre.Click
         ' Stopping and restarting resets the 8-second countdown, so an automatic switch does not
         ' follow right after a manual one.
         Me.tmrSwitch.Stop()
@@ -205,7 +205,7 @@ Public Class ucAdvertisement
         Me.tmrSwitch.Start()
     End Sub
 
-    Private Sub btnNext_Click(c As Object, e As EventArgs) Handles btnNext.Click
+    Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click
         Me.tmrSwitch.Stop()
         currentIndex = currentIndex + 1
         ' Stepping past the last banner wraps to the first.
@@ -214,36 +214,36 @@ Public Class ucAdvertisement
         Me.tmrSwitch.Start()
     End Sub
 
-    Private Sub pnlMain_MouseEnter(c As Object, e As MouseEventArgs)
+    Private Sub pnlMain_MouseEnter(sender As Object, e As MouseEventArgs)
         Me.picBigQR.Image = picQRCode.Image
         showQrCode(True)
     End Sub
 
-    Private Sub pnlMain_MouseLeave(c As Object, e As MouseEventArgs)
+    Private Sub pnlMain_MouseLeave(sender As Object, e As MouseEventArgs)
 
     End Sub
 
-    Private Sub lnkHowClick(c As Object, e As EventArgs)
+    Private Sub lnkHowClick(sender As Object, e As EventArgs)
         showDown()
     End Sub
 
-    Private Sub lnkCopyClick(c As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkCopyClick(sender As Object, e As LinkLabelLinkClickedEventArgs)
         Clipboard.SetText(e.Link.LinkData)
     End Sub
 
-    Private Sub Down_Click(c As Object, e As EventArgs) Handles picDown.Click
+    Private Sub Down_Click(sender As Object, e As EventArgs) Handles picDown.Click
         RaiseEvent Back(Me, e)
     End Sub
 
-    Private Sub Link_MouseEnter(c As Object, e As EventArgs)
+    Private Sub Link_MouseEnter(sender As Object, e As EventArgs)
         pnlMain.Focus()
     End Sub
 
-    Private Sub Connect_Click(c As Object, e As EventArgs)
+    Private Sub Connect_Click(sender As Object, e As EventArgs)
 
     End Sub
 
-    Private Sub mouseLocation_Tick(c As Object, e As EventArgs) Handles tmrMouseLocation.Tick
+    Private Sub mouseLocation_Tick(sender As Object, e As EventArgs) Handles tmrMouseLocation.Tick
         ' The test runs against the cursor's screen position, so hovering over child controls
         ' still counts as inside. Arrows appear only when there is more than one banner.
         If pnlMain.ClientRectangle.Contains(pnlMain.PointToClient(MousePosition)) Then

@@ -54,7 +54,7 @@ Public Class ucAirMirrorSwitchQuality
         End Set
     End Property
 
-    Private Sub btnOk_Click(c As Object, e As EventArgs) Handles btnOK.Click
+    Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         ' With nothing checked, _quality keeps its previous value.
         If rdbLD.Checked Then
             Me._quality = ScreenshotDefinition.LD
@@ -67,7 +67,7 @@ Public Class ucAirMirrorSwitchQuality
         RaiseEvent OnOK(Me, Nothing)
     End Sub
 
-    Private Sub btnCancel_Click(c As Object, e As EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Me.Quality = Me._quality
         RaiseEvent OnCancel(Me, Nothing)
     End Sub

@@ -78,26 +78,26 @@ Public Class ucDefinition : Inherits skForm
 
 #Region "画面质量"
 
-    Private Sub Definition_Changed(c As Object, e As EventArgs)
+    Private Sub Definition_Changed(sender As Object, e As EventArgs)
 
     End Sub
 
-    Private Sub rdoConceptART_Click(c As Object, e As EventArgs)
+    Private Sub rdoConceptART_Click(sender As Object, e As EventArgs)
 
         ComponentMgr.SwitchDefinition(Definition.ConceptART)
 
     End Sub
-    Private Sub rdoUltra_Click(c As Object, e As EventArgs)
+    Private Sub rdoUltra_Click(sender As Object, e As EventArgs)
 
         ComponentMgr.SwitchDefinition(Definition.Ultra)
 
     End Sub
-    Private Sub rdoHighDefinition_Click(c As Object, e As EventArgs)
+    Private Sub rdoHighDefinition_Click(sender As Object, e As EventArgs)
 
         ComponentMgr.SwitchDefinition(Definition.HighDefinition)
 
     End Sub
-    Private Sub rdoSmooth_Click(c As Object, e As EventArgs)
+    Private Sub rdoSmooth_Click(sender As Object, e As EventArgs)
 
         ComponentMgr.SwitchDefinition(Definition.Smooth)
 

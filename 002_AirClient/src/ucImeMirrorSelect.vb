@@ -83,23 +83,23 @@ Public Class ucImeMirrorSelect
     Private Sub _LoadCustomColor()
     End Sub
 
-    Private Sub ucMirror_MouseMove(c As Object, e As EventArgs)
+    Private Sub ucMirror_MouseMove(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub btnAirMirror_MouseLeave(c As Object, e As EventArgs) Handles btnScreenShot.MouseLeave, btnMirror.MouseLeave, btnIme.MouseLeave, btnCamera.MouseLeave
+    Private Sub btnAirMirror_MouseLeave(sender As Object, e As EventArgs) Handles btnScreenShot.MouseLeave, btnMirror.MouseLeave, btnIme.MouseLeave, btnCamera.MouseLeave
     End Sub
 
-    Private Sub btnAirMirror_Click(c As Object, e As EventArgs) Handles btnScreenShot.Click, btnMirror.Click, btnIme.Click, btnCamera.Click
+    Private Sub btnAirMirror_Click(sender As Object, e As EventArgs) Handles btnScreenShot.Click, btnMirror.Click, btnIme.Click, btnCamera.Click
     End Sub
 
-    Private Sub _app_DeviceChanged(c As Object, e As quameVik.Android.AirEventArgs)
+    Private Sub _app_DeviceChanged(sender As Object, e As quameVik.Android.AirEventArgs)
         _LoadCustomColor()
     End Sub
 
     Private Sub _LoadOnlineStatus()
     End Sub
 
-    Private Sub OnDeviceOnlineStatusChanged(c As Object, e As quameVik.Android.AirDeviceOnlineStatusArgs)
+    Private Sub OnDeviceOnlineStatusChanged(sender As Object, e As quameVik.Android.AirDeviceOnlineStatusArgs)
         ' The expired-device warning shows while the device is offline and hides once it is
         ' online.
         pnlExpired.Visible = Not e.OnlineStatus
@@ -110,14 +110,14 @@ Public Class ucImeMirrorSelect
     End Function
 
     'camera
-    Private Sub btnOpenCamera_Click(c As Object, e As EventArgs) Handles btnCamera.Click
+    Private Sub btnOpenCamera_Click(sender As Object, e As EventArgs) Handles btnCamera.Click
     End Sub
 
-    Private Sub btnOpenScreenshot_Click(c As Object, e As EventArgs) Handles btnScreenShot.Click
+    Private Sub btnOpenScreenshot_Click(sender As Object, e As EventArgs) Handles btnScreenShot.Click
     End Sub
 
 #Region "nedialog"
-    Private Sub ucMirror_Disposed(c As Object, e As EventArgs) Handles Me.Disposed
+    Private Sub ucMirror_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         ' The application outlives the card, so its handlers go with the card.
         If _app IsNot Nothing Then
             RemoveHandler _app.DeviceChanged, AddressOf _app_DeviceChanged

@@ -3,7 +3,7 @@
 ''' label asks the host to search again.
 ''' </summary>
 Public Class ucNearbyBottom
-    Public Event OnClickSearching(ByVal c As ucNearbyBottom)
+    Public Event OnClickSearching(ByVal sender As ucNearbyBottom)
 
     Private mNoDeviceGuide As frmNearbyNoDeviceGuide
 
@@ -20,7 +20,7 @@ Public Class ucNearbyBottom
     End Sub
 
     Private Sub lblSearchGuide_LinkClicked(
-c As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         ' The guide form is created once and reused, so repeated clicks bring back the same window
         ' instead of opening new ones.
         If IsNothing(Me.mNoDeviceGuide) = True OrElse Me.mNoDeviceGuide.IsDisposed Then
@@ -34,15 +34,15 @@ c As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
     ''' <summary>
     ''' The panel goes when the nearby list closes, and takes the guide with it.
     ''' </summary>
-    Private Sub ucNearbyBottom_Disposed(ByVal c As Object, ByVal e As EventArgs) Handles Me.Disposed
+    Private Sub ucNearbyBottom_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
         If Me.mNoDeviceGuide IsNot Nothing Then Me.mNoDeviceGuide.Close()
     End Sub
 
-    Private Sub picScan_Click(ByVal c As Object, ByVal e As System.EventArgs)
+    Private Sub picScan_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         RaiseEvent OnClickSearching(Me)
     End Sub
 
-    Private Sub lblSearching_Click(ByVal c As Object, ByVal e As System.EventArgs)
+    Private Sub lblSearching_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         RaiseEvent OnClickSearching(Me)
     End Sub
 End Class

@@ -57,7 +57,7 @@ Public Class ucPageControl
         RaiseEvent OnPageChanged(Me.mCurrentPageIndex)
     End Sub
 
-    Private Sub btnPre_Click(ByVal c As Object, ByVal e As EventArgs) Handles btnPre.Click
+    Private Sub btnPre_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPre.Click
         ' Pages are 1-based, so the previous button does nothing on page 1.
         If Me.mCurrentPageIndex > 1 Then
             Me.CurrentPage = Me.mCurrentPageIndex - 1
@@ -65,7 +65,7 @@ Public Class ucPageControl
         End If
     End Sub
 
-    Private Sub btnNext_Click(ByVal c As Object, ByVal e As EventArgs) Handles btnNext.Click
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNext.Click
         ' While TotalPageCount is 0 or 1, the next button never advances.
         If Me.mCurrentPageIndex < Me.TotalPageCount Then
             Me.CurrentPage = Me.mCurrentPageIndex + 1

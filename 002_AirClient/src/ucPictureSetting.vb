@@ -77,31 +77,31 @@ Public Class ucPictureSetting : Inherits skForm
 
 
 #Region "画面设定"
-    Private Sub rdoAutoscale_Click(c As Object, e As EventArgs)
+    Private Sub rdoAutoscale_Click(sender As Object, e As EventArgs)
 
     End Sub
 
-    Private Sub rdoOriginalProportion_Click(c As Object, e As EventArgs)
+    Private Sub rdoOriginalProportion_Click(sender As Object, e As EventArgs)
 
     End Sub
 
-    Private Sub rdoHideWallpaper_Click(c As Object, e As EventArgs)
+    Private Sub rdoHideWallpaper_Click(sender As Object, e As EventArgs)
 
     End Sub
 
-    Private Sub rdoShowRemoteCursor_Click(c As Object, e As EventArgs)
+    Private Sub rdoShowRemoteCursor_Click(sender As Object, e As EventArgs)
 
     End Sub
 
-    Private Sub btnDefinition_Click(c As Object, e As EventArgs)
+    Private Sub btnDefinition_Click(sender As Object, e As EventArgs)
 
     End Sub
 
-    Private Sub Definition_OnWinDefinition(c As Object, e As EventArgs)
+    Private Sub Definition_OnWinDefinition(sender As Object, e As EventArgs)
 
     End Sub
 
-    Private Sub Definition_VisibleChanged(c As Object, e As EventArgs)
+    Private Sub Definition_VisibleChanged(sender As Object, e As EventArgs)
 
     End Sub
 

@@ -112,7 +112,7 @@ Public Class ucVNCHint1
         End Set
     End Property
 
-    Private Sub OnHintLinkClicked(c As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub OnHintLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
         Try
 
         Catch ex As Exception
@@ -423,33 +423,33 @@ Public Class ucVNCHint1
     ''' Re-raises with the button as sender, not this control. An exception thrown by a subscriber
     ''' is caught and discarded, so it never reaches the click.
     ''' </summary>
-    Private Sub btnRetry_Click(c As Object, e As EventArgs) Handles btnRetry.Click
+    Private Sub btnRetry_Click(sender As Object, e As EventArgs) Handles btnRetry.Click
         Try
-            RaiseEvent Retry(c, e)
+            RaiseEvent Retry(sender, e)
         Catch ex As Exception
 
         End Try
     End Sub
 
-    Private Sub btnTop_Click(c As Object, e As EventArgs) Handles btnTop.Click
+    Private Sub btnTop_Click(sender As Object, e As EventArgs) Handles btnTop.Click
         Try
-            RaiseEvent FirstButtonClick(c, e)
+            RaiseEvent FirstButtonClick(sender, e)
         Catch ex As Exception
 
         End Try
     End Sub
 
-    Private Sub btnGotoScreenShot_Click(c As Object, e As EventArgs) Handles btnGotoScreenShot.Click
+    Private Sub btnGotoScreenShot_Click(sender As Object, e As EventArgs) Handles btnGotoScreenShot.Click
         Try
-            RaiseEvent ScreenShotButtonClick(c, e)
+            RaiseEvent ScreenShotButtonClick(sender, e)
         Catch ex As Exception
 
         End Try
     End Sub
 
-    Private Sub btnSelectDevice_Click(c As Object, e As EventArgs) Handles btnSelectDevice.Click
+    Private Sub btnSelectDevice_Click(sender As Object, e As EventArgs) Handles btnSelectDevice.Click
         Try
-            RaiseEvent SelectDevice(c, e)
+            RaiseEvent SelectDevice(sender, e)
         Catch ex As Exception
 
         End Try
@@ -459,9 +459,9 @@ Public Class ucVNCHint1
     ''' Raises the same SettingLinkClick event as the link handler below. Subscribers cannot tell
     ''' the two sources apart except by sender.
     ''' </summary>
-    Private Sub OnSettingClick(c As Object, e As EventArgs)
+    Private Sub OnSettingClick(sender As Object, e As EventArgs)
         Try
-            RaiseEvent SettingLinkClick(c, e)
+            RaiseEvent SettingLinkClick(sender, e)
         Catch ex As Exception
 
         End Try
@@ -471,15 +471,15 @@ Public Class ucVNCHint1
     ''' The link arguments are passed on as plain EventArgs. A subscriber must cast to read the
     ''' clicked link.
     ''' </summary>
-    Private Sub lnkViewSetting_LinkClicked(c As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkViewSetting.LinkClicked
+    Private Sub lnkViewSetting_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkViewSetting.LinkClicked
         Try
-            RaiseEvent SettingLinkClick(c, e)
+            RaiseEvent SettingLinkClick(sender, e)
         Catch ex As Exception
 
         End Try
     End Sub
 
-    Private Sub OnHintControlEvent(c As Object, e As EventArgs)
+    Private Sub OnHintControlEvent(sender As Object, e As EventArgs)
         Try
             Dim t As Type = GetType(Form)
             Dim m As System.Reflection.MethodInfo = t.GetMethod("DynamicInvoke")

@@ -66,7 +66,7 @@ Public Class ucWinScreens : Inherits skForm
 #End Region
 
 
-    Private Sub SkScreen_OnWinScreenChange(c As Object, e As EventArgs)
+    Private Sub SkScreen_OnWinScreenChange(sender As Object, e As EventArgs)
 
     End Sub
 End Class
