@@ -11,7 +11,7 @@ Public Class EnabledHelper
     ''' </summary>
     Public Const WS_DISABLED As Integer = &H8000000
 
-    Public Shared Sub SetControlEnabled(c As Control, enabled As Boolean)
+    Public Shared Sub SetControlEnabled(ctrl As Control, enabled As Boolean)
 
     End Sub
 End Class

@@ -41,8 +41,8 @@ Public Class AirMirrorView
     ''' Maps control pixels to unscaled coordinates, e.g. ratio 0.5 turns X 100 into 200. A zero
     ''' ratio gives Infinity, and CInt then throws.
     ''' </summary>
-    Private Function Location(ByVal c As MouseEventArgs) As Point
-        Return New Point(CInt(c.X / SizeZoomRatio), CInt(c.Y / SizeZoomRatio))
+    Private Function Location(ByVal e As MouseEventArgs) As Point
+        Return New Point(CInt(e.X / SizeZoomRatio), CInt(e.Y / SizeZoomRatio))
     End Function
 
     Dim lastOffsetPoint As Point

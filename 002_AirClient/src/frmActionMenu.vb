@@ -46,30 +46,30 @@ Public Class frmActionMenu
     End Sub
 
     ''' <summary>
-    ''' c is a running offset passed ByRef and shared across successive buttons. On overflow, c
-    ''' steps back 28 and the button moves to x = 150 + c * 5, y = 126. c then always gains 28, so
-    ''' an overflowing call leaves c where it started. Otherwise c advances 28 and the button stays
-    ''' put. For example, with c = 56 and overflow, the button goes to x = 290 and c ends at 56.
-    ''' Without overflow, c ends at 84.
+    ''' intOffset is a running offset passed ByRef and shared across successive buttons. On overflow, intOffset
+    ''' steps back 28 and the button moves to x = 150 + intOffset * 5, y = 126. intOffset then always gains 28, so
+    ''' an overflowing call leaves intOffset where it started. Otherwise intOffset advances 28 and the button stays
+    ''' put. For example, with intOffset = 56 and overflow, the button goes to x = 290 and intOffset ends at 56.
+    ''' Without overflow, intOffset ends at 84.
     ''' </summary>
-    Private Sub RefreshState(ByRef c As Integer, ByRef e As tbMiddleCenterIconButton)
+    Private Sub RefreshState(ByRef intOffset As Integer, ByRef btn As tbMiddleCenterIconButton)
         ' GetOverflow returns an Integer, which If reads as a Boolean, so any nonzero result
         ' counts as overflow.
-        If GetOverflow(c) Then
+        If GetOverflow(intOffset) Then
             ' This must come before the location line, because the position is computed from the
             ' stepped-back value.
-            c -= 28
-            e.Location = New Point(150 + c * 5, 126)
+            intOffset -= 28
+            btn.Location = New Point(150 + intOffset * 5, 126)
         End If
-        c += 28
+        intOffset += 28
     End Sub
 
-    Private Function GetOverflow(ByVal c As Integer) As Integer
+    Private Function GetOverflow(ByVal intOffset As Integer) As Integer
 
 
     End Function
 
-    Private Function GetNextPosition(ByVal c As Integer) As Integer
+    Private Function GetNextPosition(ByVal intOffset As Integer) As Integer
 
 
     End Function

@@ -276,8 +276,7 @@ Public Class frmAddPathFromDeviceSelectedDevice
         lvw.Invalidate()
     End Sub
 
-    Private Sub SetListViewSize(ByVal c As ListView)
-        Dim lvw As ListView = c
+    Private Sub SetListViewSize(ByVal lvw As ListView)
     End Sub
 
     Protected Function CreatePhotoLibListViewItem(strLibName As String, isLarge As Boolean, Optional blnShowPath As Boolean = False, Optional blnFavorite As Boolean = False, Optional strSrcPathOnPhone As String = "") As ListViewItem
@@ -285,7 +284,6 @@ Public Class frmAddPathFromDeviceSelectedDevice
     End Function
 
     Private Sub lvw_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawListViewItemEventArgs)
-        Dim b As Brush = Nothing
 
     End Sub
 

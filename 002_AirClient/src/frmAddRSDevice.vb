@@ -25,7 +25,7 @@ Public Class frmAddRSDevice
 
         SetInterface()
 
-        SetControlTheme(Me)
+        AddDragHandlers(Me)
 
     End Sub
 
@@ -91,15 +91,15 @@ Public Class frmAddRSDevice
     ''' Hooks the form's drag handlers onto every child so a press on a child still reaches them.
     ''' Only Panel, SplitContainer, TabPage and TabControl are searched for nested children.
     ''' </summary>
-    Private Sub SetControlTheme(c As Control)
+    Private Sub AddDragHandlers(parent As Control)
 
-        For Each s As Control In c.Controls
-            AddHandler s.MouseDown, AddressOf Me.frm_MouseDown
-            AddHandler s.MouseMove, AddressOf Me.frm_MouseMove
-            AddHandler s.MouseUp, AddressOf Me.frm_MouseUp
+        For Each child As Control In parent.Controls
+            AddHandler child.MouseDown, AddressOf Me.frm_MouseDown
+            AddHandler child.MouseMove, AddressOf Me.frm_MouseMove
+            AddHandler child.MouseUp, AddressOf Me.frm_MouseUp
 
-            If TypeOf s Is Panel OrElse TypeOf s Is SplitContainer OrElse TypeOf s Is TabPage OrElse TypeOf s Is TabControl Then
-                SetControlTheme(s)
+            If TypeOf child Is Panel OrElse TypeOf child Is SplitContainer OrElse TypeOf child Is TabPage OrElse TypeOf child Is TabControl Then
+                AddDragHandlers(child)
             End If
 
         Next

@@ -148,39 +148,39 @@ Public Class frmAnnotation
     DrawCanvas(e.Graphics)
   End Sub
 
-  Private Sub DrawCanvas(c As Graphics)
+  Private Sub DrawCanvas(g As Graphics)
     ' Areas the background image does not cover stay black.
-    c.FillRectangle(Brushes.Black, 0, 0, Me.Width, Me.Height)
+    g.FillRectangle(Brushes.Black, 0, 0, Me.Width, Me.Height)
 
-    c.DrawImage(Me.BackgroundImage, 0, 0, Me.BackgroundImage.Width, Me.BackgroundImage.Height)
+    g.DrawImage(Me.BackgroundImage, 0, 0, Me.BackgroundImage.Width, Me.BackgroundImage.Height)
 
-    c.SmoothingMode = SmoothingMode.AntiAlias
-    c.CompositingQuality = CompositingQuality.HighQuality
-    c.InterpolationMode = InterpolationMode.HighQualityBicubic
-    c.PixelOffsetMode = PixelOffsetMode.HighQuality
+    g.SmoothingMode = SmoothingMode.AntiAlias
+    g.CompositingQuality = CompositingQuality.HighQuality
+    g.InterpolationMode = InterpolationMode.HighQualityBicubic
+    g.PixelOffsetMode = PixelOffsetMode.HighQuality
 
     ' Elements paint in list order, so later ones sit on top and undo removes the topmost.
     For Each element As IAnnotationElement In Elements
-      element.Draw(c)
+      element.Draw(g)
     Next
 
     If Me.NewSelRect.Width > 0 AndAlso Me.NewSelRect.Height > 0 Then
       MakeSelectionRegions()
 
-      c.CompositingQuality = CompositingQuality.AssumeLinear
+      g.CompositingQuality = CompositingQuality.AssumeLinear
       ' SourceCopy makes the selection outline and handles replace the pixels under them instead
       ' of blending with them.
-      c.CompositingMode = CompositingMode.SourceCopy
-      c.SmoothingMode = SmoothingMode.HighQuality
-      c.InterpolationMode = InterpolationMode.HighQualityBicubic
-      c.PixelOffsetMode = PixelOffsetMode.Half
+      g.CompositingMode = CompositingMode.SourceCopy
+      g.SmoothingMode = SmoothingMode.HighQuality
+      g.InterpolationMode = InterpolationMode.HighQualityBicubic
+      g.PixelOffsetMode = PixelOffsetMode.Half
 
-      c.DrawRectangle(Pens.Red, Me.NewSelRect)
+      g.DrawRectangle(Pens.Red, Me.NewSelRect)
 
       For Each selectionArea As Rectangle In RegionsList.Values
-        c.DrawRectangle(Pens.Black, selectionArea)
+        g.DrawRectangle(Pens.Black, selectionArea)
         ' Inflating by -1 leaves a 6x6 fill, so the black outline stays visible.
-        c.FillRectangle(Brushes.Red, Rectangle.Inflate(selectionArea, -1, -1))
+        g.FillRectangle(Brushes.Red, Rectangle.Inflate(selectionArea, -1, -1))
       Next
     End If
   End Sub

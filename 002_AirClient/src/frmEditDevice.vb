@@ -58,15 +58,15 @@ Public Class frmEditDevice
         Return New frmEditDevice(dev)
     End Function
 
-    Private Sub SetControlTheme(c As Control)
+    Private Sub AddDragHandlers(parent As Control)
 
-        For Each s As Control In c.Controls
-            AddHandler s.MouseDown, AddressOf Me.frm_MouseDown
-            AddHandler s.MouseMove, AddressOf Me.frm_MouseMove
-            AddHandler s.MouseUp, AddressOf Me.frm_MouseUp
+        For Each child As Control In parent.Controls
+            AddHandler child.MouseDown, AddressOf Me.frm_MouseDown
+            AddHandler child.MouseMove, AddressOf Me.frm_MouseMove
+            AddHandler child.MouseUp, AddressOf Me.frm_MouseUp
 
-            If TypeOf s Is Panel OrElse TypeOf s Is SplitContainer OrElse TypeOf s Is TabPage OrElse TypeOf s Is TabControl Then
-                SetControlTheme(s)
+            If TypeOf child Is Panel OrElse TypeOf child Is SplitContainer OrElse TypeOf child Is TabPage OrElse TypeOf child Is TabControl Then
+                AddDragHandlers(child)
             End If
 
         Next

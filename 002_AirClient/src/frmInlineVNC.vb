@@ -176,7 +176,7 @@ Public Class frmInlineVNC
     End Property
 
     '是否可移动主窗口
-    Private Sub IsCanMoveBox(ByVal c As Boolean)
+    Private Sub IsCanMoveBox(ByVal blnCanMove As Boolean)
 
     End Sub
 

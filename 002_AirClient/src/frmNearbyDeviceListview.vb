@@ -215,8 +215,8 @@ Partial Public Class frmNearbyDeviceListview
 	''' <summary>
 	''' 显示和隐藏搜索条
 	''' </summary>
-	''' <param name="c"></param>
-	Private Sub AdjustLocationOnSearch(c As Boolean)
+	''' <param name="blnShow"></param>
+	Private Sub AdjustLocationOnSearch(blnShow As Boolean)
 	End Sub
 
 	Private Sub lblCleanSearch_Click(sender As Object, e As EventArgs)

@@ -26,10 +26,10 @@ Public Class frmNearbyNoDeviceGuideTriangle
         MyBase.OnClosing(e)
     End Sub
 
-    Private Sub SetWindowUnActive(ByVal c As Boolean)
+    Private Sub SetWindowUnActive(ByVal blnUnActive As Boolean)
         If FindForm.WindowState = FormWindowState.Normal Then
-            Dim parent_ As New gaming.FubukiWindow
-            parent_.SetFormUnActive(Me.Handle, Me.Parent.Handle, c)
+            Dim fubukiWindow As New gaming.FubukiWindow
+            fubukiWindow.SetFormUnActive(Me.Handle, Me.Parent.Handle, blnUnActive)
         End If
     End Sub
 

@@ -39,7 +39,7 @@ Partial Public Class frmNeighborInfo
            Me.blnIsInFloating = blnIsInFloating
        End Sub
 
-	Private Sub ResetInterface(c As NeighborInfoType)
+	Private Sub ResetInterface(type As NeighborInfoType)
 	End Sub
 
 	Private Sub btnClose_Click(sender As Object, e As EventArgs)

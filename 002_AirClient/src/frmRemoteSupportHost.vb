@@ -150,7 +150,7 @@ Public Class frmRemoteSupportHost
     End Sub
 
 
-    Private Sub BindEvent(c As frmRemoteSupportHost.ShareInfo)
+    Private Sub BindEvent(shareInfo As frmRemoteSupportHost.ShareInfo)
     End Sub
 
     Private Sub btnClose_PartialControlClick(sender As Object, e As EventArgs) Handles btnclose.Click

@@ -82,7 +82,7 @@ Public Class frmWinChat : Inherits tbBaseGuiForm
         Me.Close()
     End Sub
 
-    Private Sub ResizeForm(c As Control)
+    Private Sub ResizeForm(ctrl As Control)
         Return
     End Sub
 #End Region

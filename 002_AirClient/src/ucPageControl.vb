@@ -34,10 +34,10 @@ Public Class ucPageControl
         Me.GotoPage(label)
     End Sub
 
-    Private Sub GotoPage(ByVal c As LinkLabel)
+    Private Sub GotoPage(ByVal label As LinkLabel)
         ' The Tag holds the page number as text, e.g. Tag "3" gives page 3; a Tag that is not a
         ' whole number throws.
-        Me.CurrentPage = Integer.Parse(c.Tag.ToString())
+        Me.CurrentPage = Integer.Parse(label.Tag.ToString())
         Me.CurrentPageChanged()
     End Sub
 
@@ -47,8 +47,8 @@ Public Class ucPageControl
         Get
             Return Me.mCurrentPageIndex
         End Get
-        Set(ByVal c As Integer)
-            Me.mCurrentPageIndex = c
+        Set(ByVal value As Integer)
+            Me.mCurrentPageIndex = value
             Me.RefreshPageLabels()
         End Set
     End Property

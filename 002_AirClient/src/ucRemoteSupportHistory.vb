@@ -34,8 +34,8 @@ Public Class ucRemoteSupportHistory
         Me.btnEdit.Visible = Me.Visible
     End Sub
 
-    Private Function GetCodeDisplayName(ByVal c As String) As String
-        Return c
+    Private Function GetCodeDisplayName(ByVal strCode As String) As String
+        Return strCode
     End Function
 
     Private Sub lblCode_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblCode.Click, pnlMain.Click
