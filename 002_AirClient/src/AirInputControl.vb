@@ -30,8 +30,6 @@ Public Class AirAudioPlayer
     ''' the same way.
     ''' </summary>
     Shared Sub New()
-        _ObjWavePlayer = New System.Media.SoundPlayer()
-
         ' Copies the whole resource byte array (offset 0, full Length). The stream Position is
         ' left at the end, not at the start.
         _MemStreamStart.Write(My.Resources.file_transfer_start, 0, My.Resources.file_transfer_start.Length)
@@ -244,7 +242,7 @@ Public Class AirInputTextEventArgs
         End Set
     End Property
 
-    Public Sub New(mText As String)
+    Public Sub New(strText As String)
     End Sub
 
     Public Sub New()

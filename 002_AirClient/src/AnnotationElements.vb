@@ -82,12 +82,12 @@ Public Class TextElement
 
     Private rectf As RectangleF
     Private mText As String
-    Private tmpFont As Font
+    Private mFont As Font
 
     Public Sub New(ByVal strText As String, ByVal rect As Rectangle, ByVal color As Color, ByVal intWidth As Integer)
         Me.rectf = rect
         Me.mText = strText
-        Me.tmpFont = New Font(FontFamily.GenericSerif, 17, FontStyle.Regular)
+        Me.mFont = New Font(FontFamily.GenericSerif, 17, FontStyle.Regular)
         Me.mColor = color
         Me.mWidth = intWidth
     End Sub
@@ -95,7 +95,7 @@ Public Class TextElement
     Public Overrides Sub Draw(ByVal g As Graphics)
         ' Text uses its own fixed 17-point serif font and only the top-left of the rectangle.
         Using b As New SolidBrush(Me.mColor)
-            g.DrawString(Me.mText, Me.tmpFont, b, Me.rectf.X, Me.rectf.Y)
+            g.DrawString(Me.mText, Me.mFont, b, Me.rectf.X, Me.rectf.Y)
         End Using
     End Sub
 End Class

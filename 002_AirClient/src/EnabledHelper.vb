@@ -1,7 +1,7 @@
 Public Class EnabledHelper
-    Public Declare Function SetWindowLong Lib "user32.dll " Alias "SetWindowLong" (hWnd As IntPtr, nIndex As Int32, wndproc As Int32) As Int32
+    Public Declare Function SetWindowLong Lib "user32.dll" Alias "SetWindowLong" (hWnd As IntPtr, nIndex As Int32, dwNewLong As Int32) As Int32
     '设置窗体属性
-    Public Declare Function GetWindowLong Lib "user32.dll " Alias "GetWindowLong" (hWnd As IntPtr, nIndex As Int32) As Int32   '获取窗体当前属性设置
+    Public Declare Function GetWindowLong Lib "user32.dll" Alias "GetWindowLong" (hWnd As IntPtr, nIndex As Int32) As Int32   '获取窗体当前属性设置
     ''' <summary>
     ''' Index for the window style value read and written by GetWindowLong and SetWindowLong.
     ''' </summary>

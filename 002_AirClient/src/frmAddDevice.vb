@@ -74,14 +74,14 @@ Public Class frmAddDevice
     ''' browser, gets the &amp;HA1 message built below, a press on the caption (2), which drags it.
     ''' </summary>
     Private Sub wbAddDevice_MouseDown(sender As Object, e As MouseEventArgs) Handles wbAddDevice.MouseDown
-        Dim c1 As Control = sender
-        c1.Capture = False
-        Dim c2 As Control = c1.Parent
-        If c2 IsNot Nothing Then
-            c2.Capture = False
+        Dim ctlBrowser As Control = sender
+        ctlBrowser.Capture = False
+        Dim ctlParent As Control = ctlBrowser.Parent
+        If ctlParent IsNot Nothing Then
+            ctlParent.Capture = False
         End If
         '发送一个窗口消息
-        Dim m As Message = Message.Create(c2.Handle, &HA1, 2, 0)
+        Dim m As Message = Message.Create(ctlParent.Handle, &HA1, 2, 0)
         CurrentDefWndproc(m)
 
     End Sub
@@ -98,9 +98,9 @@ Public Class frmAddDevice
     Private Sub wbAddDevice_Navigating(sender As Object, e As WebNavigatingEventArgs) Handles wbAddDevice.Navigating
         Dim strUrl As String = e.Url
         If strUrl.StartsWith(WEB_ADDDEVICE_CODE_HOST) Then
-            frmMain.HandleMsg("Msg_QRCodeToken" & ChrW(10) & ChrW(13) &
+            frmMain.HandleMsg("Msg_QRCodeToken" & vbLf & vbCr &
                                     strUrl.Substring(strUrl.IndexOf(WEB_ADDDEVICE_CODE_HOST) + WEB_ADDDEVICE_CODE_HOST.Length()) &
-                                    ChrW(10) & "QRCode")
+                                    vbLf & "QRCode")
             e.Cancel = True
         End If
     End Sub

@@ -71,7 +71,7 @@ Public Class frmAddPathFromDeviceSelectedDevice
         Me.lvw.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         Me.pnlTaskHost.Controls.Add(Me.lvw)
         Me.lvw.BringToFront()
-        AddHandler Me.txtSearch.TextChanged, AddressOf Me.TextBoxY33Ex1_OnDeleteKey
+        AddHandler Me.txtSearch.TextChanged, AddressOf Me.txtSearch_TextChanged
         Me.LoadDevices()
     End Sub
 
@@ -239,8 +239,7 @@ Public Class frmAddPathFromDeviceSelectedDevice
     End Sub
 
     Protected Sub OnClickItem(ByVal mouseLocation As Point)
-        Dim lvw As ObjectListView = Me.lvw
-        Dim item As OLVListItem = lvw.GetItemAt(mouseLocation.X, mouseLocation.Y)
+        Dim item As OLVListItem = Me.lvw.GetItemAt(mouseLocation.X, mouseLocation.Y)
     End Sub
 
     Protected Sub lvw_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -249,7 +248,6 @@ Public Class frmAddPathFromDeviceSelectedDevice
         ' selected.
         If lvw.SelectedIndices.Count = 0 Then Return
         Dim rectItemBound = lvw.GetItemRect(lvw.SelectedIndices(0), ItemBoundsPortion.Entire)
-        Dim right = rectItemBound.X + Me.ITEM_WIDTH
     End Sub
 
     Protected Overridable Sub lvw_CellEditStarting(ByVal sender As Object, ByVal e As BrightIdeasSoftware.CellEditEventArgs)
@@ -339,7 +337,7 @@ Public Class frmAddPathFromDeviceSelectedDevice
     ''' <summary>
     ''' Deleting text reruns the search, so emptying the box restores the full list.
     ''' </summary>
-    Private Sub TextBoxY33Ex1_OnDeleteKey(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         OnSearch()
     End Sub
 

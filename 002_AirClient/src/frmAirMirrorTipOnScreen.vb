@@ -9,9 +9,9 @@ Public Class frmAirMirrorTipOnScreen
     ''' <summary>
     ''' Win32 calls used by SetPenetrate to change this window's extended style and opacity.
     ''' </summary>
-    Private Declare Function SetWindowLong Lib "user32" (ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As UInteger) As UInteger
-    Private Declare Function GetWindowLong Lib "user32" (ByVal p0 As IntPtr, ByVal p1 As Integer) As UInteger
-    Private Declare Function SetLayeredWindowAttributes Lib "user32" (ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer, ByVal p3 As Integer) As Integer
+    Private Declare Function SetWindowLong Lib "user32" (ByVal hWnd As IntPtr, ByVal nIndex As Integer, ByVal dwNewLong As UInteger) As UInteger
+    Private Declare Function GetWindowLong Lib "user32" (ByVal hWnd As IntPtr, ByVal nIndex As Integer) As UInteger
+    Private Declare Function SetLayeredWindowAttributes Lib "user32" (ByVal hWnd As IntPtr, ByVal crKey As Integer, ByVal bAlpha As Integer, ByVal dwFlags As Integer) As Integer
 
     Dim imgTip_clicked_large_can_swap_devices As Image
 
@@ -108,11 +108,11 @@ Public Class frmAirMirrorTipOnScreen
     ''' rectangle is at (100,100) and is 400 by 100.
     ''' </summary>
     Private Sub ShowBackground(img As Image)
-        Dim mtipX As Integer = 100
-        Dim mtipY As Integer = 100
+        Dim tipX As Integer = 100
+        Dim tipY As Integer = 100
         gp = CreateGraphics()
         Height = 100
-        gp.FillRectangles(Brushes.Azure, New Rectangle() {New Rectangle(mtipX, mtipY, TipSize.Width, TipSize.Height)})
+        gp.FillRectangles(Brushes.Azure, New Rectangle() {New Rectangle(tipX, tipY, TipSize.Width, TipSize.Height)})
         Me.Refresh()
     End Sub
 

@@ -9,7 +9,7 @@ Public Class frmBusinessUSBDeviceControl
     ''' One entry per USB DeviceId, shared by every instance of this form. AddDevice fills it, and
     ''' RemoveDevice disposes the entry before removing it.
     ''' </summary>
-    Private Shared ObjList As New Dictionary(Of String, frmUSBDevice)
+    Private Shared mDeviceWindows As New Dictionary(Of String, frmUSBDevice)
     Public Shared Event OnRefreshConnectState(ByVal sender As Object, ByVal e As EventArgs)
     Public Shared Event AllDeviceConnectEnd As EventHandler
 
@@ -35,7 +35,7 @@ Public Class frmBusinessUSBDeviceControl
         ' Replaces the shared map with an empty one, so the most recently initialized form decides
         ' which device entries exist; the device windows of the old map are disposed first.
         ClearAllWindow()
-        ObjList = New Dictionary(Of String, frmUSBDevice)
+        mDeviceWindows = New Dictionary(Of String, frmUSBDevice)
         btnclose.Anchor = AnchorStyles.Right Or AnchorStyles.Top
         btnclose.BringToFront()
         ' The host reported the devices plugged in before this window opened; list them now.
@@ -78,7 +78,7 @@ Public Class frmBusinessUSBDeviceControl
             Dim blnIsExist As Boolean = False
             ' AddDevice also checks the key, so a repeated connect for an id already in the map
             ' leaves the existing entry untouched.
-            If ObjList.Keys.Contains(e.UsbDevice.DeviceId) Then
+            If mDeviceWindows.Keys.Contains(e.UsbDevice.DeviceId) Then
                 blnIsExist = True
             End If
             ' ActionState 0 adds the device. Any other value is treated as a removal.
@@ -147,11 +147,11 @@ Public Class frmBusinessUSBDeviceControl
     ''' entry.
     ''' </summary>
     Public Sub AddDevice(ByVal [dev] As UsbDevice, ByVal blnIsConnecting As Boolean, blnMustAdd As Boolean, ByVal device As AirDevice)
-        If ObjList Is Nothing Then
+        If mDeviceWindows Is Nothing Then
             Return
         End If
         Dim deviceId As String = dev.DeviceId
-        If Not ObjList.ContainsKey(deviceId) Then
+        If Not mDeviceWindows.ContainsKey(deviceId) Then
             Dim param = New DeviceControlParam()
             ' The callbacks travel in param, so they are in place when initDevice receives it.
             param.ConnectEnd = New EventHandler(AddressOf Me.UsbGetDeviceInfo_ConnectEnd)
@@ -162,7 +162,7 @@ Public Class frmBusinessUSBDeviceControl
             deviceControl.initDevice(param)
             deviceControl.Device = dev
             ' The map owns the new form from here on; RemoveDevice and ClearAllWindow dispose it.
-            ObjList.Add(deviceId, deviceControl)
+            mDeviceWindows.Add(deviceId, deviceControl)
             Me.SetUsbConnectState(dev, param.USBConnectState)
             deviceControl.Show(Me)
         End If
@@ -193,9 +193,9 @@ Public Class frmBusinessUSBDeviceControl
     ''' it. An unknown id still removes a matching grid row. Only the first matching row is deleted.
     ''' </summary>
     Public Sub RemoveDevice(ByVal strDeviceID As String)
-        If ObjList.Keys.Contains(strDeviceID) Then
-            ObjList(strDeviceID).Dispose()
-            ObjList.Remove(strDeviceID)
+        If mDeviceWindows.Keys.Contains(strDeviceID) Then
+            mDeviceWindows(strDeviceID).Dispose()
+            mDeviceWindows.Remove(strDeviceID)
         End If
         For Each dr As tbDataGridViewRow In Me.vTabListView1.tbDataGridView1.Rows
             If DirectCast(dr.Tag, UsbDevice).DeviceId = strDeviceID Then
@@ -274,7 +274,7 @@ Public Class frmBusinessUSBDeviceControl
     ''' The map is not cleared, so its entries refer to disposed forms afterwards.
     ''' </summary>
     Public Shared Sub ClearAllWindow()
-        For Each frmUsb As frmUSBDevice In ObjList.Values
+        For Each frmUsb As frmUSBDevice In mDeviceWindows.Values
             If frmUsb IsNot Nothing Then
                 frmUsb.Dispose()
             End If

@@ -65,7 +65,7 @@ Public Class frmConnectFailedGuide
     Private Sub frmConnectFailedGuide_Disposed()
     End Sub
 
-    Private Sub btnOpenCamera_Click(sender As Object, e As EventArgs) Handles btnRetry.Click
+    Private Sub btnRetry_Click(sender As Object, e As EventArgs) Handles btnRetry.Click
         RaiseEvent OnRetry(Me, EventArgs.Empty)
     End Sub
 

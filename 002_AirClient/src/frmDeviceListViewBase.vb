@@ -11,7 +11,7 @@ Public Class frmDeviceListViewBase
         DetailsView
     End Enum
 
-    Protected mAirClient As AirUser
+    Protected mUser As AirUser
     Protected lvw As ObjectListView
     Protected pnlTool As New FlowLayoutPanel() With {.Dock = DockStyle.Top, .AutoSize = True}
     Protected btnBack As New Button() With {.Text = "<", .AutoSize = True}
@@ -38,12 +38,12 @@ Public Class frmDeviceListViewBase
 
     Public Sub New(ByVal user As AirUser)
         Me.New()
-        Me.mAirClient = user
+        Me.mUser = user
     End Sub
 
     Protected ReadOnly Property UserID As String
         Get
-            Return If(Me.mAirClient Is Nothing, Nothing, Me.mAirClient.UserID)
+            Return If(Me.mUser Is Nothing, Nothing, Me.mUser.UserID)
         End Get
     End Property
 

@@ -54,7 +54,7 @@ Public Class frmInlineVNC
 
     End Sub
 
-    Private Sub OnError(ByVal error_ As ConnectVncErrorType)
+    Private Sub OnError(ByVal errorType As ConnectVncErrorType)
 
     End Sub
 
@@ -70,7 +70,7 @@ Public Class frmInlineVNC
 
     End Sub
 
-    Private Sub frmAirMirror_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+    Private Sub frmInlineVNC_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
 
     End Sub
 
@@ -185,7 +185,7 @@ Public Class frmInlineVNC
     End Sub
 
     '窗口移动
-    Private Sub frmAirMirror_locationchanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmInlineVNC_LocationChanged(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
 

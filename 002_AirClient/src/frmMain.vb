@@ -23,7 +23,7 @@ Public Class frmMain
     Public Shared Sub HandleMsg(ByVal strMsg As String)
         Dim frm As frmMain = AppContext.Mainform
         If frm Is Nothing OrElse String.IsNullOrEmpty(strMsg) Then Return
-        Dim arrParts As String() = strMsg.Split(New String() {ChrW(10) & ChrW(13), ChrW(10)}, StringSplitOptions.None)
+        Dim arrParts As String() = strMsg.Split(New String() {vbLf & vbCr, vbLf}, StringSplitOptions.None)
         frm.OnMsg(arrParts(0), arrParts.Skip(1).ToArray())
     End Sub
 

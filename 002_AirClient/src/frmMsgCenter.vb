@@ -63,11 +63,9 @@ Public Class frmMsgCenter
         ' Windows accepts this; the backslashes become this system's separator for other systems.
         pnlinterval.CloseImage = System.Drawing.Image.FromFile((location + "\Resources\close.png").Replace("\", IO.Path.DirectorySeparatorChar))
 
-        Dim name As String = System.AppDomain.CurrentDomain.BaseDirectory()
-        pnlinterval.ImageLeft = System.Drawing.Image.FromFile((name + "\Resources\scroll-l.png").Replace("\", IO.Path.DirectorySeparatorChar))
+        pnlinterval.ImageLeft = System.Drawing.Image.FromFile((location + "\Resources\scroll-l.png").Replace("\", IO.Path.DirectorySeparatorChar))
 
-        Dim path As String = System.AppDomain.CurrentDomain.BaseDirectory()
-        pnlinterval.ImageRight = System.Drawing.Image.FromFile((path + "\Resources\scroll-r.png").Replace("\", IO.Path.DirectorySeparatorChar))
+        pnlinterval.ImageRight = System.Drawing.Image.FromFile((location + "\Resources\scroll-r.png").Replace("\", IO.Path.DirectorySeparatorChar))
 
         ' The panel is added only after its three images are set, so it is never part of the
         ' container without them.
@@ -135,10 +133,8 @@ Public Class frmMsgCenter
     ''' Only builds the path. Nothing checks whether the file exists.
     ''' </summary>
     Public Function GetShowModule() As String
-        Dim name As String
         Dim path As String = System.AppDomain.CurrentDomain.BaseDirectory()
-        name = path + "\Resources\App-image.png"
-        Return name
+        Return path + "\Resources\App-image.png"
     End Function
 
 
@@ -172,11 +168,11 @@ Public Class frmMsgCenter
     ''' Walks the whole child tree depth first and gives every descendant a transparent background,
     ''' not only direct children.
     ''' </summary>
-    Private Sub SetControlForeColor(ByVal ctrl As Control)
+    Private Sub SetBackColorTransparent(ByVal ctrl As Control)
         ctrl.BackColor = Color.Transparent
         ' A control with no children ends the recursion after its own colour is set.
         For Each child As Control In ctrl.Controls
-            SetControlForeColor(child)
+            SetBackColorTransparent(child)
         Next
     End Sub
 

@@ -69,14 +69,14 @@ Partial Public Class frmNearbyDeviceListview
 	Protected Overrides Sub IntiData()
 		MyBase.IntiData()
 		SetGuidePanelVisible()
-		mAirClient.NearbyDevices.Tick = TickTime.Second
+		mUser.NearbyDevices.Tick = TickTime.Second
 
 		' Every handler added here must be removed in BeforeFormClose. Otherwise NearbyDevices
 		' keeps a reference to this form and keeps calling into it after close.
-		AddHandler mAirClient.NearbyDevices.OnNearbyDevicesChanged, AddressOf OnNearbyDeviceChanged
-		AddHandler mAirClient.NearbyDevices.OnNeighborMessageUnRead, AddressOf OnNeighborMessageUnRead
-		AddHandler mAirClient.NearbyDevices.OnNeighborMessageInfoChanged, AddressOf OnNeighborMessageInfoChanged
-		AddHandler mAirClient.NearbyDevices.OnNearbyDevicesErrorOccur, AddressOf OnNearbyDevicesErrorOccur
+		AddHandler mUser.NearbyDevices.OnNearbyDevicesChanged, AddressOf OnNearbyDeviceChanged
+		AddHandler mUser.NearbyDevices.OnNeighborMessageUnRead, AddressOf OnNeighborMessageUnRead
+		AddHandler mUser.NearbyDevices.OnNeighborMessageInfoChanged, AddressOf OnNeighborMessageInfoChanged
+		AddHandler mUser.NearbyDevices.OnNearbyDevicesErrorOccur, AddressOf OnNearbyDevicesErrorOccur
 	End Sub
 
 	''' <summary>
@@ -86,10 +86,10 @@ Partial Public Class frmNearbyDeviceListview
 	Protected Overrides Sub BeforeFormClose(ByRef pblnCancelClose As Boolean)
 		MyBase.BeforeFormClose(pblnCancelClose)
 		If pblnCancelClose Then Return
-		RemoveHandler mAirClient.NearbyDevices.OnNearbyDevicesChanged, AddressOf OnNearbyDeviceChanged
-		RemoveHandler mAirClient.NearbyDevices.OnNeighborMessageUnRead, AddressOf OnNeighborMessageUnRead
-		RemoveHandler mAirClient.NearbyDevices.OnNeighborMessageInfoChanged, AddressOf OnNeighborMessageInfoChanged
-		RemoveHandler mAirClient.NearbyDevices.OnNearbyDevicesErrorOccur, AddressOf OnNearbyDevicesErrorOccur
+		RemoveHandler mUser.NearbyDevices.OnNearbyDevicesChanged, AddressOf OnNearbyDeviceChanged
+		RemoveHandler mUser.NearbyDevices.OnNeighborMessageUnRead, AddressOf OnNeighborMessageUnRead
+		RemoveHandler mUser.NearbyDevices.OnNeighborMessageInfoChanged, AddressOf OnNeighborMessageInfoChanged
+		RemoveHandler mUser.NearbyDevices.OnNearbyDevicesErrorOccur, AddressOf OnNearbyDevicesErrorOccur
 		If mTip IsNot Nothing Then mTip.Close()
 	End Sub
 
@@ -239,7 +239,7 @@ Partial Public Class frmNearbyDeviceListview
 #Region "事件函数"
 
 	Protected Overrides Sub OnRefresh()
-		mAirClient.NearbyDevices.Refresh()
+		mUser.NearbyDevices.Refresh()
 	End Sub
 
 	''' <summary>

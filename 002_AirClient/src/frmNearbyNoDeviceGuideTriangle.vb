@@ -1,5 +1,5 @@
 Public Class frmNearbyNoDeviceGuideTriangle
-    Private m_guideTriangleImage_ As Image
+    Private m_guideTriangleImage As Image
     Sub New(ByVal blnIsUp As Boolean)
 
         ' This call is required by the Windows Form Designer.
@@ -7,9 +7,9 @@ Public Class frmNearbyNoDeviceGuideTriangle
 
         ' Add any initialization after the InitializeComponent() call.
         If blnIsUp Then
-            m_guideTriangleImage_ = My.Resources.NoDeviceTriangleUp
+            m_guideTriangleImage = My.Resources.NoDeviceTriangleUp
         Else
-            m_guideTriangleImage_ = My.Resources.NoDeviceTriangle
+            m_guideTriangleImage = My.Resources.NoDeviceTriangle
         End If
 
 

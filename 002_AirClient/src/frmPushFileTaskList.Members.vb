@@ -21,7 +21,7 @@ Partial Public Class frmPushFileTaskList
         AddHandler Me.btnDeleteTask.Click, AddressOf Me.btnDeleteTask_Click
         AddHandler Me.btnBack.Click, AddressOf Me.BtnBack_Click
         AddHandler Me.picOperation.Click, AddressOf Me.BtnOpenLocation_Click
-        AddHandler Me.chkSelectAll.ValueChanged, AddressOf Me.tbCheckBox1_ValueChanged
+        AddHandler Me.chkSelectAll.ValueChanged, AddressOf Me.chkSelectAll_ValueChanged
         AddHandler Me.tbDataGridViewEx1.CellContentClick, AddressOf Me.tbDataGridViewEx1_CellContentClick
         AddHandler Me.ucPageControl.OnPageChanged, AddressOf Me.ShowPage
         MyBase.OnLoad(e)

@@ -79,7 +79,7 @@ Public Class frmPushFileTaskList
         Me.tbDataGridViewEx1.Columns(Me.tbDataGridViewEx1.Columns.Count - 1).FillWeight = 0.000001
 
 
-        AddHandler Me.btnAddTask.Click, AddressOf Me.outtabCreateTask_Click
+        AddHandler Me.btnAddTask.Click, AddressOf Me.btnAddTask_Click
 
       
     End Sub
@@ -87,7 +87,7 @@ Public Class frmPushFileTaskList
     ''' 创建新任务类型
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub outtabCreateTask_Click(sender As Object, e As EventArgs)
+    Private Sub btnAddTask_Click(sender As Object, e As EventArgs)
         RaiseEvent OnAddTask(Me, New EventArgs)
     End Sub
 
@@ -210,7 +210,7 @@ Public Class frmPushFileTaskList
         ' This stores the total task count passed in, not the number of rows shown.
         Me.mTaskCount = intTotalTaskCount
     End Sub
-    Private Sub tbCheckBox1_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub chkSelectAll_ValueChanged(sender As Object, e As EventArgs)
         SelectAllTasks(Me.chkSelectAll.Value)
     End Sub
 

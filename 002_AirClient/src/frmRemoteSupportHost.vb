@@ -13,7 +13,7 @@ Public Class frmRemoteSupportHost
     Private _ShareCodeForm As frmShareCode
 
     Private _Advertisement As ucAdvertisement
-    Private _pnlSOSWebPage As frmSOSWebPage
+    Private _frmSOSWebPage As frmSOSWebPage
     Private _ucVNCConnectDevice As ucVNCConnectDevice
     Private _frmBusinessSOSHome As frmBusinessSOSHome
     Private _Application As IApplication
@@ -136,8 +136,8 @@ Public Class frmRemoteSupportHost
     End Sub
 
     Private Sub InitSOSWebPage()
-        Me._pnlSOSWebPage = New frmSOSWebPage("www.product.example")
-        Me._pnlSOSWebPage.Show(Me)
+        Me._frmSOSWebPage = New frmSOSWebPage("www.product.example")
+        Me._frmSOSWebPage.Show(Me)
     End Sub
 
     Private Sub ShowTeamViewer(sender As Object, e As EventArgs)
@@ -153,15 +153,15 @@ Public Class frmRemoteSupportHost
     Private Sub BindEvent(shareInfo As frmRemoteSupportHost.ShareInfo)
     End Sub
 
-    Private Sub btnClose_PartialControlClick(sender As Object, e As EventArgs) Handles btnclose.Click
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnclose.Click
         Me.Close()
     End Sub
 
-    Private Sub btnMini_PartialControlClick(sender As Object, e As EventArgs) Handles btnMini.Click
+    Private Sub btnMini_Click(sender As Object, e As EventArgs) Handles btnMini.Click
         Me.WindowState = FormWindowState.Minimized
     End Sub
 
-    Private Sub btnMax_PartialControlClick(sender As Object, e As EventArgs) Handles btnMax.Click
+    Private Sub btnMax_Click(sender As Object, e As EventArgs) Handles btnMax.Click
         Me.WindowState = If(Me.WindowState = FormWindowState.Maximized, FormWindowState.Normal, FormWindowState.Maximized)
     End Sub
 
@@ -187,11 +187,11 @@ Public Class frmRemoteSupportHost
     ''' <summary>
     ''' Closing the host closes the support windows it opened.
     ''' </summary>
-    Private Sub frmAndroidRemoteControlSOSHome_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmRemoteSupportHost_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         frmSOS.CloseAll()
     End Sub
 
-    Private Sub frmAndroidRemoteControlSOSHome_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmRemoteSupportHost_Resize(sender As Object, e As EventArgs) Handles Me.Resize
     End Sub
 
 #End Region

@@ -1,11 +1,6 @@
 Partial Public Class frmSOS
 
     ''' <summary>
-    ''' Carries a Boolean call such as SetBtnShowDevInfo onto the UI thread.
-    ''' </summary>
-    Private Delegate Sub DB(ByVal blnValue As Boolean)
-
-    ''' <summary>
     ''' The support codes connected to, with their device and remark, kept as JSON beside the exe.
     ''' </summary>
     Public Shared ReadOnly HistoryFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SOSHistory.json")

@@ -37,12 +37,12 @@ Partial Public Class frmSOS
     Public Shared Sub ShowMe()
         ' Only the first window in the dictionary is restored and activated, because of the Exit
         ' For.
-        For Each app As frmSOS In mShownForms.Values
+        For Each frm As frmSOS In mShownForms.Values
             ' A minimized window is restored first, since activating it alone leaves it minimized.
-            If app.WindowState = FormWindowState.Minimized Then
-                app.WindowState = FormWindowState.Normal
+            If frm.WindowState = FormWindowState.Minimized Then
+                frm.WindowState = FormWindowState.Normal
             End If
-            app.Activate()
+            frm.Activate()
 
             Exit For
         Next
@@ -52,11 +52,11 @@ Partial Public Class frmSOS
     ''' Matches on the device's SOS code rather than the dictionary key, and returns Nothing when no
     ''' window matches.
     ''' </summary>
-    Public Shared Function IsExist(strShareCode As AirRemoteSupportHistory) As Object
+    Public Shared Function IsExist(history As AirRemoteSupportHistory) As Object
         SyncLock mShownForms
-            For Each app As frmSOS In mShownForms.Values
-                If app.mDevice.SOSCode = strShareCode.Code Then
-                    Return app
+            For Each frm As frmSOS In mShownForms.Values
+                If frm.mDevice.SOSCode = history.Code Then
+                    Return frm
                 End If
             Next
             Return Nothing
@@ -65,25 +65,23 @@ Partial Public Class frmSOS
 
     Protected Overrides ReadOnly Property CreateParams() As CreateParams
         Get
-            Dim cp As CreateParams = MyBase.CreateParams
-
-            Return cp
+            Return MyBase.CreateParams
         End Get
     End Property
 
-    Public Shared Sub ShowMe(strShareCode As AirRemoteSupportHistory, Optional frmParent As Form = Nothing)
-        If String.IsNullOrEmpty(strShareCode.Code) Then Exit Sub
+    Public Shared Sub ShowMe(history As AirRemoteSupportHistory, Optional frmParent As Form = Nothing)
+        If String.IsNullOrEmpty(history.Code) Then Exit Sub
         Dim form As frmSOS = Nothing
         SyncLock mShownForms
-            If Not mShownForms.TryGetValue(strShareCode.Code, form) Then
+            If Not mShownForms.TryGetValue(history.Code, form) Then
                 form = New frmSOS(TryCast(frmParent, IApplication), AirMore.CurDevice)
-                mShownForms(strShareCode.Code) = form
+                mShownForms(history.Code) = form
             End If
         End SyncLock
         If Not form.Visible Then
             form.Show(frmParent)
             form.ShowSupport()
-            form.TrySaveCode(strShareCode, form.mDevice.DeviceId)
+            form.TrySaveCode(history, form.mDevice.DeviceId)
         End If
         If form.WindowState = FormWindowState.Minimized Then form.WindowState = FormWindowState.Normal
         form.Activate()
@@ -104,7 +102,7 @@ Partial Public Class frmSOS
         If mShownForms.Count > 0 Then
             Dim form As frmSOS
             For Each code As String In mShownForms.Keys.ToList()
-                form = TryCast(mShownForms(code), frmSOS)
+                form = mShownForms(code)
                 form.ExitMe()
             Next
         End If
@@ -123,7 +121,7 @@ Partial Public Class frmSOS
         If mShownForms.Count > 0 Then
             Dim form As frmSOS
             For Each code As String In mShownForms.Keys
-                form = TryCast(mShownForms(code), frmSOS)
+                form = mShownForms(code)
 
                 ' Only a visible, non-minimized window counts as a match for the handle.
                 If form.Visible AndAlso form.WindowState <> FormWindowState.Minimized AndAlso
@@ -155,7 +153,7 @@ Partial Public Class frmSOS
 
         ' Calls from another thread are re-run on the UI thread through Invoke, which blocks until
         ' done.
-        If Me.InvokeRequired Then Me.Invoke(New DB(AddressOf SetBtnShowDevInfo), isShow) : Exit Sub
+        If Me.InvokeRequired Then Me.Invoke(New Action(Of Boolean)(AddressOf SetBtnShowDevInfo), isShow) : Exit Sub
     End Sub
 
     Public Sub ShowSupport()
@@ -313,7 +311,7 @@ Partial Public Class frmSOS
     End Function
 #End Region
 
-    Private Sub frmRemoteV3_ClientSizeChanged(sender As Object, e As EventArgs) Handles Me.ClientSizeChanged
+    Private Sub frmSOS_ClientSizeChanged(sender As Object, e As EventArgs) Handles Me.ClientSizeChanged
 
     End Sub
 
@@ -366,10 +364,10 @@ Partial Public Class frmSOS
         End If
     End Sub
 
-    Private Sub frmRemoteV2_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+    Private Sub frmSOS_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
     End Sub
 
-    Private Sub frmRemoteV2_MouseEnter(sender As Object, e As EventArgs) Handles Me.MouseEnter
+    Private Sub frmSOS_MouseEnter(sender As Object, e As EventArgs) Handles Me.MouseEnter
     End Sub
 
     Private Sub frmSOS_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged

@@ -24,9 +24,9 @@ Public Class frmSOSGuide
         MinimizeBox = False
         btnStart.Image = My.Resources.btn_download
         ' The start button raises OnSkip, so starting and skipping take the same path.
-        AddHandler btnStart.Click, AddressOf btnSkip_Click
+        AddHandler btnStart.Click, AddressOf btnStart_Click
     End Sub
-    Private Sub btnSkip_Click(sender As Object, e As EventArgs)
+    Private Sub btnStart_Click(sender As Object, e As EventArgs)
         RaiseEvent OnSkip(Me)
     End Sub
 

@@ -8,8 +8,8 @@ Public Class frmUSBDebugGuide
     Private Shared mGuideForm As New frmUSBDebugGuide
 
     Public Shared Sub ShowGuide()
-        Using dfrm As New frmUSBDebugGuide
-            dfrm.ShowDialog()
+        Using frmGuide As New frmUSBDebugGuide
+            frmGuide.ShowDialog()
         End Using
     End Sub
 

@@ -96,7 +96,7 @@ Public Class frmWinChat : Inherits tbBaseGuiForm
         mMouseDownPoint = e.Location
     End Sub
 
-    Private Sub frmSOSChat_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove, pnlTitle.MouseMove, lblTitle.MouseMove
+    Private Sub frmWinChat_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove, pnlTitle.MouseMove, lblTitle.MouseMove
         Try
             If e.Button = MouseButtons.Left Then
                 ' Moves the form by how far the cursor has moved from the press point, so the
@@ -114,7 +114,7 @@ Public Class frmWinChat : Inherits tbBaseGuiForm
     Private Sub msg_Clicked(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub frmWinSOSChat_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmWinChat_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' The chat and the application outlive this form, so the handlers of InitControls go with it.
         If e.Cancel Then Return
         RemoveHandler mChat.SOSChatClosed, AddressOf OnChatClosing

@@ -23,17 +23,17 @@ Public Class tbDataGridShowMoreViewRow
 
         ' Height is measured on the "show more" text only, and the loading text reuses it, so both
         ' labels sit at the same vertical offset.
-        Dim textHeight As SizeF = graphics.MeasureString(showMoreString, If(Me.DefaultCellStyle.Font, Me.DataGridView.Font))
+        Dim textSize As SizeF = graphics.MeasureString(showMoreString, If(Me.DefaultCellStyle.Font, Me.DataGridView.Font))
 
 
         Dim fontBrush As New SolidBrush(Color.FromArgb(&H99, &H99, &H99))
         ' The offset is centred within the row's height. With a 32-pixel row and 15-pixel text,
         ' (32 - 15) / 2 = 8.5, which becomes 8 when converted to an Integer.
-        Dim fontPoint = New Point(390, rowBounds.Top + (rowBounds.Height - textHeight.Height) / 2)
+        Dim fontPoint = New Point(390, rowBounds.Top + (rowBounds.Height - textSize.Height) / 2)
         If Me.IsLoading Then
             showMoreString = Lang.T("Loading")
             ' The loading text starts 100 pixels further right, at x = 490 instead of 390.
-            fontPoint = New Point(390 + 100, rowBounds.Top + (rowBounds.Height - textHeight.Height) / 2)
+            fontPoint = New Point(390 + 100, rowBounds.Top + (rowBounds.Height - textSize.Height) / 2)
         End If
 
         graphics.DrawString(showMoreString, If(Me.DefaultCellStyle.Font, Me.DataGridView.Font), fontBrush, fontPoint)

@@ -61,7 +61,7 @@ Public Class tbDataGridViewContactRow : Inherits tbProcessRow
     ''' 标题字体
     ''' </summary>
     ''' <remarks></remarks>
-    Private mLabelFont As Font
+    Private mGroupTextFont As Font
 
     ''' <summary>
     ''' 标题字体
@@ -69,10 +69,10 @@ Public Class tbDataGridViewContactRow : Inherits tbProcessRow
     ''' <remarks></remarks>
     Public Property tbGroupTextFont() As Font
         Get
-            Return mLabelFont
+            Return mGroupTextFont
         End Get
         Set(ByVal value As Font)
-            mLabelFont = value
+            mGroupTextFont = value
         End Set
     End Property
 

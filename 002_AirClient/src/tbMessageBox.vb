@@ -21,7 +21,7 @@ Public Class tbMessageBox
 
     Private _intCountDown As Integer = 0 ' 倒计时时间
     Private _intCountDownBtnIndex As Integer = 0 ' 倒计时与第几个按钮绑定
-    Private _blnCountDownDialogResult As DialogResult = DialogResult.OK '默认点击哪个按钮
+    Private _countDownDialogResult As DialogResult = DialogResult.OK '默认点击哪个按钮
 
 #End Region
 
@@ -88,7 +88,7 @@ Public Class tbMessageBox
                    ByVal intCountDown As Integer,
                    Optional arrServerDefinedButtons As List(Of AirServerDefinedErrMsgButtonEvent) = Nothing,
                    Optional intCountDownBtnIndex As Integer = 0,
-                   Optional blnCountDownDialogResult As DialogResult = DialogResult.OK)
+                   Optional countDownDialogResult As DialogResult = DialogResult.OK)
         InitializeComponent()
 
         ' Any value outside these five sets becomes OK, including MessageBoxButtons.OK itself and
@@ -103,10 +103,10 @@ Public Class tbMessageBox
         DefaultButtoneValue = defaultButton
 
         ' A countdown of 0 is the default. The countdown is tied to the button at
-        ' _intCountDownBtnIndex, and _blnCountDownDialogResult is the result it stands for.
+        ' _intCountDownBtnIndex, and _countDownDialogResult is the result it stands for.
         Me._intCountDown = intCountDown
         Me._intCountDownBtnIndex = intCountDownBtnIndex
-        Me._blnCountDownDialogResult = blnCountDownDialogResult
+        Me._countDownDialogResult = countDownDialogResult
 
         ' The caption is the title; the text wraps at intMaxTextSize. linkText is the clickable
         ' part after linkInfo and opens linkUrl.
@@ -413,8 +413,8 @@ Public Class tbMessageBox
         Return tbMessageBox.Show(owner, text, caption, buttons, icon, defaultButton, strCheckText, blnChecked, arrButtonText, arrButtonWidth, blnIsShowDialog, OnCloseHandler, intMaxTextWidth, intCountDown, 0, DialogResult.OK)
     End Function
 
-    Public Shared Shadows Function Show(ByVal owner As Object, ByVal text As String, ByVal caption As String, ByVal buttons As System.Windows.Forms.MessageBoxButtons, ByVal icon As tbMessageBoxIcon, ByVal defaultButton As MessageBoxDefaultButton, ByVal strCheckText As String, ByRef blnChecked As Boolean, ByVal arrButtonText As String(), ByVal arrButtonWidth As Integer(), ByVal blnIsShowDialog As Boolean, ByVal OnCloseHandler As EventHandler, ByVal intMaxTextWidth As Integer, ByVal intCountDown As Integer, ByVal intCountDownBtnIndex As Integer, blnCountDownDialogResult As DialogResult) As DialogResult
-        Return tbMessageBox.DoShow(owner, text, caption, buttons, icon, defaultButton, strCheckText, blnChecked, arrButtonText, False, Nothing, "", "", "", arrButtonWidth, blnIsShowDialog, OnCloseHandler, intMaxTextWidth, intCountDown, Nothing, intCountDownBtnIndex, blnCountDownDialogResult)
+    Public Shared Shadows Function Show(ByVal owner As Object, ByVal text As String, ByVal caption As String, ByVal buttons As System.Windows.Forms.MessageBoxButtons, ByVal icon As tbMessageBoxIcon, ByVal defaultButton As MessageBoxDefaultButton, ByVal strCheckText As String, ByRef blnChecked As Boolean, ByVal arrButtonText As String(), ByVal arrButtonWidth As Integer(), ByVal blnIsShowDialog As Boolean, ByVal OnCloseHandler As EventHandler, ByVal intMaxTextWidth As Integer, ByVal intCountDown As Integer, ByVal intCountDownBtnIndex As Integer, countDownDialogResult As DialogResult) As DialogResult
+        Return tbMessageBox.DoShow(owner, text, caption, buttons, icon, defaultButton, strCheckText, blnChecked, arrButtonText, False, Nothing, "", "", "", arrButtonWidth, blnIsShowDialog, OnCloseHandler, intMaxTextWidth, intCountDown, Nothing, intCountDownBtnIndex, countDownDialogResult)
     End Function
 
     Public Shared Shadows Function Show(ByVal owner As Object, ByVal text As String, ByVal caption As String, ByVal buttons As System.Windows.Forms.MessageBoxButtons, ByVal icon As tbMessageBoxIcon, ByVal defaultButton As MessageBoxDefaultButton, ByVal strCheckText As String, ByRef blnChecked As Boolean, ByVal intMaxTextWidth As Integer, Optional blnIsShowDialog As Boolean = True, Optional ByVal OnCloseHandler As EventHandler = Nothing) As DialogResult
@@ -475,7 +475,7 @@ Public Class tbMessageBox
     ''' (0) when nothing is shown or an exception occurs. blnChecked receives the checkbox state
     ''' afterwards.
     ''' </summary>
-    Private Shared Function DoShow(ByVal owner As Object, ByVal text As String, ByVal caption As String, ByVal buttons As MessageBoxButtons, ByVal icon As tbMessageBoxIcon, ByVal defaultButton As MessageBoxDefaultButton, ByVal strCheckText As String, ByRef blnChecked As Boolean, ByVal arrButtonText As String(), Optional blnDelFile As Boolean = False, Optional imgInMessageBootom As Image = Nothing, Optional linkInfo As String = "", Optional linkText As String = "", Optional linkUrl As String = "", Optional arrButtonWidth As Integer() = Nothing, Optional blnIsShowDialog As Boolean = True, Optional ByVal OnCloseHandler As EventHandler = Nothing, Optional ByVal intMaxTextWidth As Integer = 500, Optional ByVal intCountDown As Integer = 0, Optional ByVal arrServerDefinedButtons As List(Of AirServerDefinedErrMsgButtonEvent) = Nothing, Optional ByVal intCountDownBtnIndex As Integer = 0, Optional ByVal blnCountDownDialogResult As DialogResult = DialogResult.OK, Optional ByVal blnCheckshowDefault As Boolean = True) As DialogResult
+    Private Shared Function DoShow(ByVal owner As Object, ByVal text As String, ByVal caption As String, ByVal buttons As MessageBoxButtons, ByVal icon As tbMessageBoxIcon, ByVal defaultButton As MessageBoxDefaultButton, ByVal strCheckText As String, ByRef blnChecked As Boolean, ByVal arrButtonText As String(), Optional blnDelFile As Boolean = False, Optional imgInMessageBootom As Image = Nothing, Optional linkInfo As String = "", Optional linkText As String = "", Optional linkUrl As String = "", Optional arrButtonWidth As Integer() = Nothing, Optional blnIsShowDialog As Boolean = True, Optional ByVal OnCloseHandler As EventHandler = Nothing, Optional ByVal intMaxTextWidth As Integer = 500, Optional ByVal intCountDown As Integer = 0, Optional ByVal arrServerDefinedButtons As List(Of AirServerDefinedErrMsgButtonEvent) = Nothing, Optional ByVal intCountDownBtnIndex As Integer = 0, Optional ByVal countDownDialogResult As DialogResult = DialogResult.OK, Optional ByVal blnCheckshowDefault As Boolean = True) As DialogResult
 
         Try
 
@@ -508,9 +508,9 @@ Public Class tbMessageBox
             ' set of buttons.
             Select Case buttons
                 Case MessageBoxButtons.OKCancel, MessageBoxButtons.AbortRetryIgnore, MessageBoxButtons.YesNo, MessageBoxButtons.YesNoCancel, MessageBoxButtons.RetryCancel
-                    myMessage = New tbMessageBox(text, caption, buttons, icon, defaultButton, strCheckText, blnChecked, arrButtonText, blnDelFile, imgInMessageBootom, linkInfo, linkText, linkUrl, arrButtonWidth, intMaxTextWidth, intCountDown, arrServerDefinedButtons, intCountDownBtnIndex, blnCountDownDialogResult)
+                    myMessage = New tbMessageBox(text, caption, buttons, icon, defaultButton, strCheckText, blnChecked, arrButtonText, blnDelFile, imgInMessageBootom, linkInfo, linkText, linkUrl, arrButtonWidth, intMaxTextWidth, intCountDown, arrServerDefinedButtons, intCountDownBtnIndex, countDownDialogResult)
                 Case Else
-                    myMessage = New tbMessageBox(text, caption, MessageBoxButtons.OK, icon, defaultButton, strCheckText, blnChecked, arrButtonText, blnDelFile, imgInMessageBootom, linkInfo, linkText, linkUrl, arrButtonWidth, intMaxTextWidth, intCountDown, arrServerDefinedButtons, intCountDownBtnIndex, blnCountDownDialogResult)
+                    myMessage = New tbMessageBox(text, caption, MessageBoxButtons.OK, icon, defaultButton, strCheckText, blnChecked, arrButtonText, blnDelFile, imgInMessageBootom, linkInfo, linkText, linkUrl, arrButtonWidth, intMaxTextWidth, intCountDown, arrServerDefinedButtons, intCountDownBtnIndex, countDownDialogResult)
             End Select
 
             ' A window owner gets CenterParent and no taskbar entry. A frmPng owner is centred by

@@ -5,7 +5,7 @@ Public Class ucAdvertisement
     Public Event Back As EventHandler
 
     Private currentIndex As Integer
-    Private _designedPictures As List(Of tbRadioButton)
+    Private _dots As List(Of tbRadioButton)
 
     Sub New(advertisments As List(Of Android.AirStoreConfig))
         InitializeComponent()
@@ -98,15 +98,15 @@ Public Class ucAdvertisement
         ' Setting -1 makes the showContent(0) call below see a changed index, so the first banner
         ' is always loaded again.
         Me.currentIndex = -1
-        If _designedPictures IsNot Nothing Then
-            For Each oldDot As tbRadioButton In _designedPictures
+        If _dots IsNot Nothing Then
+            For Each oldDot As tbRadioButton In _dots
                 Me.pnlDot.Controls.Remove(oldDot)
                 oldDot.Dispose()
             Next
-            _designedPictures = Nothing
+            _dots = Nothing
         End If
         If (Not banners Is Nothing AndAlso banners.Count > 0) Then
-            _designedPictures = New List(Of tbRadioButton)
+            _dots = New List(Of tbRadioButton)
             Me.pnlDot.BackColor = Color.White
             ' This centres the row of 11-pixel dots placed 15 pixels apart. For example, with 3
             ' banners: (378 - (2*15 + 11)) / 2 = 168.5, stored as an Integer, so the dots sit at
@@ -121,7 +121,7 @@ Public Class ucAdvertisement
 
                 AddHandler dot.CheckedChanged, AddressOf dot_CheckedChanged
                 Me.pnlDot.Controls.Add(dot)
-                _designedPictures.Add(dot)
+                _dots.Add(dot)
             Next
             showContent(0)
             If Not tmrSwitch.Enabled Then
@@ -141,10 +141,10 @@ Public Class ucAdvertisement
         End If
     End Sub
 
-    Private Sub aniTimer_Tick(sender As Object, e As EventArgs) Handles tmrSwitch.Tick
+    Private Sub tmrSwitch_Tick(sender As Object, e As EventArgs) Handles tmrSwitch.Tick
         If tmrSwitch.Enabled Then
             currentIndex = currentIndex + 1
-            If (currentIndex < 0) OrElse (currentIndex > _designedPictures.Count - 1) Then currentIndex = 0
+            If (currentIndex < 0) OrElse (currentIndex > _dots.Count - 1) Then currentIndex = 0
             CType(pnlDot.Controls.Find("dot" & currentIndex, False)(0), tbRadioButton).Checked = True
         End If
 
@@ -165,12 +165,12 @@ Public Class ucAdvertisement
             Dim imgBu As New ImageBuffer
             ' Tag holds the banner data and is the cache key. A Nothing tag skips the cache and is
             ' never saved.
-            If Not _designedPictures(index).Tag Is Nothing AndAlso imgBu.imageExisted(_designedPictures(index).Tag) Then
-                img = imgBu.ImageFromCache(_designedPictures(index).Tag)
+            If Not _dots(index).Tag Is Nothing AndAlso imgBu.imageExisted(_dots(index).Tag) Then
+                img = imgBu.ImageFromCache(_dots(index).Tag)
             Else
-                img = Android.ScreenShot.GetImage(CType(_designedPictures(index).Tag, Byte()))
-                If Not _designedPictures(index).Tag Is Nothing Then
-                    imgBu.SaveImage(_designedPictures(index).Tag, img)
+                img = Android.ScreenShot.GetImage(CType(_dots(index).Tag, Byte()))
+                If Not _dots(index).Tag Is Nothing Then
+                    imgBu.SaveImage(_dots(index).Tag, img)
                 End If
             End If
             If Not img Is Nothing Then
@@ -200,7 +200,7 @@ Public Class ucAdvertisement
         Me.tmrSwitch.Stop()
         currentIndex = currentIndex - 1
         ' Stepping back from the first banner wraps to the last.
-        If (currentIndex < 0) OrElse (currentIndex > _designedPictures.Count - 1) Then currentIndex = _designedPictures.Count - 1
+        If (currentIndex < 0) OrElse (currentIndex > _dots.Count - 1) Then currentIndex = _dots.Count - 1
         CType(pnlDot.Controls.Find("dot" & currentIndex, False)(0), tbRadioButton).Checked = True
         Me.tmrSwitch.Start()
     End Sub
@@ -209,7 +209,7 @@ Public Class ucAdvertisement
         Me.tmrSwitch.Stop()
         currentIndex = currentIndex + 1
         ' Stepping past the last banner wraps to the first.
-        If (currentIndex < 0) OrElse (currentIndex > _designedPictures.Count - 1) Then currentIndex = 0
+        If (currentIndex < 0) OrElse (currentIndex > _dots.Count - 1) Then currentIndex = 0
         CType(pnlDot.Controls.Find("dot" & currentIndex, False)(0), tbRadioButton).Checked = True
         Me.tmrSwitch.Start()
     End Sub
@@ -231,7 +231,7 @@ Public Class ucAdvertisement
         Clipboard.SetText(e.Link.LinkData)
     End Sub
 
-    Private Sub Down_Click(sender As Object, e As EventArgs) Handles picDown.Click
+    Private Sub picDown_Click(sender As Object, e As EventArgs) Handles picDown.Click
         RaiseEvent Back(Me, e)
     End Sub
 
@@ -243,12 +243,12 @@ Public Class ucAdvertisement
 
     End Sub
 
-    Private Sub mouseLocation_Tick(sender As Object, e As EventArgs) Handles tmrMouseLocation.Tick
+    Private Sub tmrMouseLocation_Tick(sender As Object, e As EventArgs) Handles tmrMouseLocation.Tick
         ' The test runs against the cursor's screen position, so hovering over child controls
         ' still counts as inside. Arrows appear only when there is more than one banner.
         If pnlMain.ClientRectangle.Contains(pnlMain.PointToClient(MousePosition)) Then
-            Me.btnPre.Visible = (Not _designedPictures Is Nothing AndAlso _designedPictures.Count > 1)
-            Me.btnNext.Visible = (Not _designedPictures Is Nothing AndAlso _designedPictures.Count > 1)
+            Me.btnPre.Visible = (Not _dots Is Nothing AndAlso _dots.Count > 1)
+            Me.btnNext.Visible = (Not _dots Is Nothing AndAlso _dots.Count > 1)
         Else
             Me.btnPre.Visible = False
             Me.btnNext.Visible = False

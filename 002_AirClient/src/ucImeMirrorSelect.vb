@@ -38,7 +38,7 @@ Public Class ucImeMirrorSelect
         End If
     End Sub
 
-    Private Sub QGARCard_Load() Handles MyBase.Load
+    Private Sub ucImeMirrorSelect_Load() Handles MyBase.Load
         picIme.BackColor = Color.Transparent
         ' Each button is sent to back before its picture, so the picture ends up behind the button
         ' at the same spot. The transparent button then takes the click while the picture shows
@@ -83,7 +83,7 @@ Public Class ucImeMirrorSelect
     Private Sub _LoadCustomColor()
     End Sub
 
-    Private Sub ucMirror_MouseMove(sender As Object, e As EventArgs)
+    Private Sub ucImeMirrorSelect_MouseMove(sender As Object, e As EventArgs)
     End Sub
 
     Private Sub btnAirMirror_MouseLeave(sender As Object, e As EventArgs) Handles btnScreenShot.MouseLeave, btnMirror.MouseLeave, btnIme.MouseLeave, btnCamera.MouseLeave
@@ -117,7 +117,7 @@ Public Class ucImeMirrorSelect
     End Sub
 
 #Region "nedialog"
-    Private Sub ucMirror_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+    Private Sub ucImeMirrorSelect_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         ' The application outlives the card, so its handlers go with the card.
         If _app IsNot Nothing Then
             RemoveHandler _app.DeviceChanged, AddressOf _app_DeviceChanged

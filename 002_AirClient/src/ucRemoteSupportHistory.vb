@@ -2,14 +2,14 @@ Imports quameVik.Android
 
 Public Class ucRemoteSupportHistory
     Public Event Selected As EventHandler
-    Private mNotify As AirRemoteSupportHistory
+    Private mHistory As AirRemoteSupportHistory
 
     ''' <summary>
     ''' Returns the same history object passed to the constructor.
     ''' </summary>
     Public ReadOnly Property History As AirRemoteSupportHistory
         Get
-            Return Me.mNotify
+            Return Me.mHistory
         End Get
     End Property
 
@@ -20,7 +20,7 @@ Public Class ucRemoteSupportHistory
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
 
-        Me.mNotify = history
+        Me.mHistory = history
         Me.lblCode.Text = Me.GetCodeDisplayName(history.Code)
         Me.txtRemark.Text = history.Remark
 
@@ -61,14 +61,14 @@ Public Class ucRemoteSupportHistory
         Me.txtRemark.ReadOnly = True
     End Sub
 
-    Private Sub txtNotifyEditing_Leave() Handles txtRemark.Leave
-        If Me.mNotify.Remark <> Me.txtRemark.Text Then
-            Me.mNotify.Remark = Me.txtRemark.Text
+    Private Sub txtRemark_Leave() Handles txtRemark.Leave
+        If Me.mHistory.Remark <> Me.txtRemark.Text Then
+            Me.mHistory.Remark = Me.txtRemark.Text
         End If
         Me.FinishEditing()
     End Sub
 
-    Private Sub tbTextBox1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub txtRemark_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             Me.FinishEditing()

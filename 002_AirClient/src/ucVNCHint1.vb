@@ -25,13 +25,13 @@ Public Class ucVNCHint1
 
 #Region "初始化"
 
-    Private _hintBtn As AirMirrorHintButtonBg
+    Private _retryBackground As AirMirrorHintButtonBg
     Private _tmrCount As Object
 
 
     Private _bolMirrorProSp As Boolean
     Private _bolMirrorProSub As Boolean
-    Private _hintBtnPro As AirMirrorHintButtonBg
+    Private _screenShotBackground As AirMirrorHintButtonBg
     Private _NewTipsShowed As Boolean
     Private _Updateleft As Integer
 
@@ -209,11 +209,11 @@ Public Class ucVNCHint1
 
     Public Property RetryBackground As AirMirrorHintButtonBg
         Get
-            Return Me._hintBtn
+            Return Me._retryBackground
         End Get
 
         Set(value As AirMirrorHintButtonBg)
-            Me._hintBtn = value
+            Me._retryBackground = value
         End Set
 
     End Property
@@ -360,11 +360,11 @@ Public Class ucVNCHint1
 
     Public Property ScreenShotBackground As AirMirrorHintButtonBg
         Get
-            Return Me._hintBtnPro
+            Return Me._screenShotBackground
         End Get
 
         Set(value As AirMirrorHintButtonBg)
-            Me._hintBtnPro = value
+            Me._screenShotBackground = value
         End Set
     End Property
 
@@ -402,9 +402,9 @@ Public Class ucVNCHint1
         End If
 
         ' Auto-dismiss is always False here. StopMoveCloud is the shown way to end the animation.
-        Dim _AutoDismiss As Boolean = False
+        Dim blnAutoDismiss As Boolean = False
 
-        Me.mcpMoveCloud.StartMoveCloud(blnIsInline, _AutoDismiss, moveCloudIcon)
+        Me.mcpMoveCloud.StartMoveCloud(blnIsInline, blnAutoDismiss, moveCloudIcon)
 
     End Sub
 
