@@ -66,13 +66,9 @@ Public Class StringHelper
     ''' <param name="strLink">源字符串</param>
     ''' <returns></returns>
     Public Shared Function GetNoLinksString(strLink As String) As String
-        Dim strText As String = strLink
-
         ' The match is non-greedy, so each quoted pair is removed separately, quotes included. An
         ' unpaired quote stays in the text.
-        strText = Regex.Replace(strText, """(.+?)""", String.Empty)
-
-        Return strText
+        Return Regex.Replace(strLink, """(.+?)""", String.Empty)
     End Function
 #End Region
 

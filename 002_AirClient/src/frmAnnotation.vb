@@ -80,7 +80,7 @@ Public Class frmAnnotation
       End Using
       ' Width is padded by 5 percent, so text measured 200 wide gets a box 210 wide. Height is not
       ' padded. TextElement draws only at the box's top-left corner.
-      Dim rect As Rectangle = New Rectangle(CInt(m_DlgText.Left), CInt(m_DlgText.Top), CInt(size.Width + size.Width * 0.05), CInt(size.Height))
+      Dim rect As Rectangle = New Rectangle(m_DlgText.Left, m_DlgText.Top, CInt(size.Width + size.Width * 0.05), CInt(size.Height))
       CurElement = Nothing
       m_DlgText.Visible = False
       Elements.Add(New TextElement(m_DlgText.Text, rect, m_DlgText.ForeColor, 3))
@@ -269,7 +269,6 @@ Public Class frmAnnotation
         End If
         Me.CurElement = Nothing
         Me.Invalidate()
-        Me.Invalidate()
       Else
         Dim r As Rectangle = New Rectangle(Math.Min(Me.StickySelRect.X, e.X), Math.Min(Me.StickySelRect.Y, e.Y), Math.Abs(e.X - Me.StickySelRect.X), Math.Abs(e.Y - Me.StickySelRect.Y))
         If r.X >= 0 AndAlso r.Y >= 0 AndAlso r.Right <= Me.Width AndAlso r.Bottom <= Me.Height Then
@@ -333,7 +332,7 @@ Public Class frmAnnotation
     Using g As Graphics = Graphics.FromImage(canvas)
       ' GetHdc must be paired with ReleaseHdc before the Graphics is disposed. The copy covers the
       ' parent's full Width by Height from its screen DC.
-      BitBlt(g.GetHdc(), 0, 0, parent.Width, parent.Height, parent.GetScreenImageDC(), 0, 0, &HCC0020)
+      BitBlt(g.GetHdc(), 0, 0, parent.Width, parent.Height, parent.GetScreenImageDC(), 0, 0, CopyPixelOperation.SourceCopy)
       g.ReleaseHdc()
     End Using
     ' The caller owns the returned bitmap.

@@ -87,7 +87,7 @@ Public Class frmBusinessUSBDeviceControl
                 RaiseEvent OnRefreshConnectState(Nothing, Nothing)
             Else
                 If Me.IsHandleCreated Then
-                    RemoveDevice(TryCast(e.UsbDevice, UsbDevice))
+                    RemoveDevice(e.UsbDevice)
                     RaiseEvent OnRefreshConnectState(Nothing, Nothing)
                 End If
             End If
@@ -136,9 +136,9 @@ Public Class frmBusinessUSBDeviceControl
     ''' <summary>
     ''' A Nothing device, or one with CanAccess False, is ignored.
     ''' </summary>
-    Public Sub AddDevice(ByVal [dev] As UsbDevice, ByVal device As AirDevice)
-        If Not [dev] Is Nothing AndAlso [dev].CanAccess Then
-            AddDevice([dev], False, True, device)
+    Public Sub AddDevice(ByVal dev As UsbDevice, ByVal device As AirDevice)
+        If Not dev Is Nothing AndAlso dev.CanAccess Then
+            AddDevice(dev, False, True, device)
         End If
     End Sub
 
@@ -146,7 +146,7 @@ Public Class frmBusinessUSBDeviceControl
     ''' dev must not be Nothing, because DeviceId is read from it. A duplicate id keeps its first
     ''' entry.
     ''' </summary>
-    Public Sub AddDevice(ByVal [dev] As UsbDevice, ByVal blnIsConnecting As Boolean, blnMustAdd As Boolean, ByVal device As AirDevice)
+    Public Sub AddDevice(ByVal dev As UsbDevice, ByVal blnIsConnecting As Boolean, blnMustAdd As Boolean, ByVal device As AirDevice)
         If mDeviceWindows Is Nothing Then
             Return
         End If
@@ -171,7 +171,7 @@ Public Class frmBusinessUSBDeviceControl
     Private Sub UsbGetDeviceInfo_ConnectEnd(sender As Object, e As EventArgs)
         Log("Step2: Connect End")
         ' The sender must be a frmDeviceConnect; any other sender makes the cast throw.
-        Dim frm = DirectCast(DirectCast(sender, frmUSBDevice), frmDeviceConnect)
+        Dim frm = DirectCast(sender, frmDeviceConnect)
         For Each dr As tbDataGridViewRow In Me.vTabListView1.tbDataGridView1.Rows
             If DirectCast(dr.Tag, UsbDevice).DeviceId = frm.DeviceID Then
                 DirectCast(dr.Cells(3), tbDataGridViewComboBoxCell).IsRecommended = True
@@ -184,7 +184,7 @@ Public Class frmBusinessUSBDeviceControl
         RaiseEvent OnRefreshConnectState(sender, e)
     End Sub
 
-    Public Sub RemoveDevice(ByVal [dev] As UsbDevice)
+    Public Sub RemoveDevice(ByVal dev As UsbDevice)
         RemoveDevice(dev.DeviceId)
     End Sub
 
@@ -225,11 +225,11 @@ Public Class frmBusinessUSBDeviceControl
     ''' <summary>
     ''' Matches on serial, vendor and product, not on DeviceId. The last matching row wins.
     ''' </summary>
-    Private Function GetDrvDataRowByDevice(ByVal [dev] As UsbDevice) As tbDataGridViewRow
+    Private Function GetDrvDataRowByDevice(ByVal dev As UsbDevice) As tbDataGridViewRow
         Dim drvOfUsbDevice As tbDataGridViewRow = Nothing
         For Each drv As tbDataGridViewRow In Me.dataGridViewSync.Rows
             Dim usb As UsbDevice = TryCast(drv.Tag, UsbDevice)
-            If usb.IDSerial = [dev].IDSerial AndAlso usb.IDVendor = [dev].IDVendor AndAlso usb.IDProduct = [dev].IDProduct Then
+            If usb.IDSerial = dev.IDSerial AndAlso usb.IDVendor = dev.IDVendor AndAlso usb.IDProduct = dev.IDProduct Then
                 drvOfUsbDevice = drv
             End If
         Next

@@ -85,25 +85,21 @@ Public Class frmEditDevice
     End Sub
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOk.Click
-        Try
-            ' The check uses the trimmed name. On rejection a message is shown, DialogResult stays
-            ' unset and the window stays open.
-            If Me.PhoneNumberHavingLetter(Me.txtName.Text.Trim()) Then
-                Me.ShowKeyForm(New IMKeyFormPara() With {.BtnList = Nothing, .Parent = Me,
-                .Msg = IMUtil.GetResourceString("non_valid_input"),
-                .MsgImgList = Nothing})
-                Me.SetWindowsForeground()
-                Return
-            End If
+        ' The check uses the trimmed name. On rejection a message is shown, DialogResult stays
+        ' unset and the window stays open.
+        If Me.PhoneNumberHavingLetter(Me.txtName.Text.Trim()) Then
+            Me.ShowKeyForm(New IMKeyFormPara() With {.BtnList = Nothing, .Parent = Me,
+            .Msg = IMUtil.GetResourceString("non_valid_input"),
+            .MsgImgList = Nothing})
+            Me.SetWindowsForeground()
+            Return
+        End If
 
-            ' OK is set only after the name passes the check. Cancel and close leave DialogResult
-            ' unset.
-            Me.DialogResult = DialogResult.OK
+        ' OK is set only after the name passes the check. Cancel and close leave DialogResult
+        ' unset.
+        Me.DialogResult = DialogResult.OK
 
-            Me.Close()
-
-        Finally
-        End Try
+        Me.Close()
     End Sub
 
     Private Sub Lbl_TextChanged(sender As Object, e As EventArgs)

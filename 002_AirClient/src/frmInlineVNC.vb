@@ -31,9 +31,7 @@ Public Class frmInlineVNC
     ''' Always returns True, so a caller that asks before closing is never refused.
     ''' </summary>
     Public Function CloseingAirMirror() As Boolean
-        Dim bOK As Boolean
-        bOK = True
-        Return bOK
+        Return True
     End Function
 
 

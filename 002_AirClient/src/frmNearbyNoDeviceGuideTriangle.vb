@@ -42,7 +42,7 @@ Public Class frmNearbyNoDeviceGuideTriangle
             unitInfo = New Size(CInt(screenWidth / 300), CInt(screenWidth / 300))
         Else
             '不是手机端
-            Dim scale As Double = CDbl(screenWidth) / CDbl(screenHeight)
+            Dim scale As Double = screenWidth / screenHeight
             If scale >= (16.0 / 9.0) Then
                 unitInfo = New Size(CInt(screenWidth / 1920), CInt(screenWidth / 1920))
             Else
@@ -55,7 +55,7 @@ Public Class frmNearbyNoDeviceGuideTriangle
 
         ' CInt rounds half to even, so a unit of 1 gives 8 by 14 (13.5 rounds up) and a unit of 2
         ' gives 16 by 27.
-        Dim showHeight As Integer = CInt(8 * unitInfo.Width)
+        Dim showHeight As Integer = 8 * unitInfo.Width
         Dim showWidth As Integer = CInt(13.5 * unitInfo.Width)
         ' Placed left of the owner (the guide), overlapping it by one unit. Me.Owner must be set
         ' before this runs.

@@ -89,12 +89,12 @@ Public Class frmPushDeleteConfirm
         Translations.UpdateFormRtl(Me)
 
 
-        Me.Text = DirectCast(Me, frmFilePushBase).FormTitleText
+        Me.Text = Me.FormTitleText
         Me.pnlMain.BorderColor = Colors.FilePushFormBorder
         ' With more than one device the target reads as all devices. With exactly one it is the
         ' device name followed by the count, e.g. "Phone(1)".
         Me.lblTitle.Text = String.Format(Translations.Strings.TransferMessage._Push + " {0} " + Translations.Strings.TransferMessage._to + " {1}", Me.Files.Count, IIf(Me.SelectedDevices.Count > 1, Translations.Strings.TransferMessage._AllDevices, String.Format(Me.SelectedDevices.Item(0).DeviceName & "(" & SelectedDevices.Count & ")")))
-        Me.lblInfo.Text = IIf(Me.SelectedDevices.Count > 1, Translations.Strings.ManageFileDialog._Confirm_Delete, Translations.Strings.ManageFileDialog._Confirm_Delete)
+        Me.lblInfo.Text = Translations.Strings.ManageFileDialog._Confirm_Delete
 
         Me.picMain.Image = My.Resources.ResImages.transfer_delete
 
@@ -173,8 +173,6 @@ Public Class frmPushDeleteConfirm
     ''' so handlers that touch controls must marshal themselves.
     ''' </summary>
     Private Sub OnCallBack(ByVal result As System.IAsyncResult)
-        Dim info As AirDeleteFilesInfo = DirectCast(result.AsyncState, AirDeleteFilesInfo)
-
         Me.EndLoading()
     End Sub
 #End Region

@@ -53,7 +53,6 @@ Public Class frmPushDeleteSetting
             Dim strTaskID As String = DirectCast(Me.ParentForm, frmPushDeleteTaskList).TaskID
             Dim af As AirDeviceFile = AirMore.CurDevice.DeviceFile
 
-            Dim strTargetPath As String = Me.TargetPath
             af.AddTransTaskList(strTaskID, "FilePush", Me.UploadingTasks, New AsyncCallback(AddressOf OnCallBack), af)
         End If
     End Sub
@@ -61,10 +60,9 @@ Public Class frmPushDeleteSetting
         DeviceCmd.OnPushCallBack(result)
         ' The callback may arrive off the UI thread, so closing the parent is posted through
         ' BeginInvoke.
-        Me.BeginInvoke(New Action(Function() As Boolean
+        Me.BeginInvoke(New Action(Sub()
                                       Me.ParentForm.Close()
-                                      Return True
-                                  End Function))
+                                  End Sub))
     End Sub
 
     Protected Overrides Sub btnAddFiles_Click(ByVal sender As Object, e As EventArgs)

@@ -218,7 +218,7 @@ Public Class frmPushFileTaskList
         If e.ColumnIndex = 0 AndAlso e.RowIndex >= 0 Then
             Dim cell = Me.tbDataGridViewEx1.Rows(e.RowIndex).Cells(0)
             If TypeOf cell Is tbDataGridViewCheckBoxCell Then
-                CType(cell, tbDataGridViewCheckBoxCell).Value = Not CType(cell, tbDataGridViewCheckBoxCell).Value
+                cell.Value = Not cell.Value
             End If
         End If
     End Sub
@@ -242,7 +242,7 @@ Public Class frmPushFileTaskList
         For Each row As DataGridViewRow In Me.tbDataGridViewEx1.Rows
             Dim cell = row.Cells(0)
             If TypeOf cell Is tbDataGridViewCheckBoxCell Then
-                CType(cell, tbDataGridViewCheckBoxCell).Value = False
+                cell.Value = False
             End If
         Next
     End Sub

@@ -19,7 +19,7 @@ Public Class frmShareCode
         InitializeComponent()
     End Sub
 
-    Protected Overloads Overrides Sub SetInterface()
+    Protected Overrides Sub SetInterface()
     End Sub
 
     ''' <summary>

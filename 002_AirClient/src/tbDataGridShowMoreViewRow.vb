@@ -15,8 +15,7 @@ Public Class tbDataGridShowMoreViewRow
 
 
     Protected Overrides Sub Paint(graphics As Graphics, clipBounds As Rectangle, rowBounds As Rectangle, rowIndex As Integer, rowState As DataGridViewElementStates, isFirstDisplayedRow As Boolean, isLastVisibleRow As Boolean)
-        Dim currentPageActiveColor As Color = ColorTranslator.FromHtml("#F9F9F9")
-        Dim backColorBrush As New SolidBrush(currentPageActiveColor)
+        Dim backColorBrush As New SolidBrush(ColorTranslator.FromHtml("#F9F9F9"))
         graphics.FillRectangle(backColorBrush, rowBounds)
         backColorBrush.Dispose()
         Dim showMoreString As String = Lang.T("Clickto_show_more")

@@ -556,9 +556,9 @@ Public Class tbDataGridViewContactRow : Inherits tbProcessRow
     ''' <param name="isGroup"></param>
     ''' <remarks></remarks>
     Public Sub New(ByVal isGroup As Boolean, ByVal groupText As String)
-        ' RowType is set to 1 on every call of this overload, whatever isGroup holds. Both
+        ' RowType is set to DeviceRS on every call of this overload, whatever isGroup holds. Both
         ' assignments run before InitializeComponent.
-        RowType = 1
+        RowType = ContactRowType.DeviceRS
         ' The group caption is stored in tbText, not tbTitle. Anything that reads group
         ' headers must look there.
         tbText = groupText

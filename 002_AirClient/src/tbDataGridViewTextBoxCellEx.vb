@@ -20,7 +20,6 @@ Public Class tbDataGridViewTextBoxCellEx
 
 
         ' Paint the Text
-        g.SetClip(cellBounds)
         ' The text area is inset by the margins on every side. For example, a 100x30 cell with
         ' horizontal margin 5 and vertical margin 4 gives a 90x22 area starting 5 px right and 4
         ' px down.

@@ -547,11 +547,11 @@ Public Class tbMessageBox
                 DirectCast(myMessage, Form).Show(TryCast(owner, IWin32Window))
             End If
 
-            DoShow = CType(myMessage.DialogResult, DialogResult)
+            DoShow = myMessage.DialogResult
 
             ' Writes the checkbox state back to the caller's variable. It is False when there is
             ' no checkbox.
-            blnChecked = CType(myMessage.IsChecked, Boolean)
+            blnChecked = myMessage.IsChecked
             ' A modal dialog is done with once its result is read.
             If blnIsShowDialog Then myMessage.Dispose()
 

@@ -68,7 +68,6 @@ Public Class ucAirMirrorSwitchQuality
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
-        Me.Quality = Me._quality
         RaiseEvent OnCancel(Me, Nothing)
     End Sub
 

@@ -26,15 +26,13 @@ Public Class ucPushFileStep
 
     Private iPushFileStep As Integer
     Private Sub AlignStepLabels()
-        Dim l1LeftS2, l1LeftS3, l2LeftS2, l2LeftS3 As Integer
-        l1LeftS2 = lblStep1.Left + lblStep1.PreferredWidth - lblStep1.Width
-        l1LeftS3 = lblStep1.Left + lblStep1.PreferredWidth - lblStep1.Width
-        l2LeftS2 = lblStep2.Left + lblStep2.PreferredWidth - lblStep2.Width
-        l2LeftS3 = lblStep2.Left + lblStep2.PreferredWidth - lblStep2.Width
+        Dim intStep2Left, intStep3Left As Integer
+        intStep2Left = lblStep1.Left + lblStep1.PreferredWidth - lblStep1.Width
+        intStep3Left = lblStep2.Left + lblStep2.PreferredWidth - lblStep2.Width
         ' Step 2 starts where step 1's text would end if it outgrew its box. For example, Left 23,
         ' PreferredWidth 250 and Width 205 give 68.
-        lblStep2.Left = Math.Max(l1LeftS2, l1LeftS3)
-        lblStep3.Left = Math.Max(l2LeftS2, l2LeftS3)
+        lblStep2.Left = intStep2Left
+        lblStep3.Left = intStep3Left
     End Sub
 
     WriteOnly Property [Step]() As PushStep

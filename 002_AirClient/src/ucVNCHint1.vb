@@ -55,9 +55,7 @@ Public Class ucVNCHint1
     ''' </summary>
     Protected Overrides ReadOnly Property CreateParams As CreateParams
         Get
-            Dim cp = MyBase.CreateParams
-
-            Return cp
+            Return MyBase.CreateParams
         End Get
     End Property
 
