@@ -31,12 +31,10 @@ Public Class frmAddDevice
     Protected Overrides Sub SetInterface()
         MyBase.SetInterface()
         Me.SuspendLayout()
-        Dim bt As tbLabel
         Me.SkPictureBox1.BringToFront()
         Me.btnClose.BringToFront()
-        bt = New tbLabel()
 
-        Me.Controls.Add(bt)
+        Me.Controls.Add(New tbLabel())
         Me.ResumeLayout(False)
     End Sub
 

@@ -18,7 +18,7 @@ Public Class frmAddPathFromDeviceSelectedDevice
         End Get
     End Property
 
-    Private sort As IAirFilePush
+    Private mFilePush As IAirFilePush
     Protected ITEM_WIDTH As Integer
     Protected ITEM_HEIGHT As Integer
     Protected OUTER_ITEM_WIDTH As Integer
@@ -197,7 +197,7 @@ Public Class frmAddPathFromDeviceSelectedDevice
     ''' "a.jpg". A name whose only backslash is at index 0, such as "\a.jpg", is left unchanged
     ''' because idx must be above 0.
     ''' </summary>
-    Private Sub sort_OnCopy(sender As Object, e As ImageEventArgs)
+    Private Sub mFilePush_OnCopy(sender As Object, e As ImageEventArgs)
         Dim idx = e.File.Name.LastIndexOf("\")
         If idx > 0 Then
             e.File.Name = e.File.Name.Substring(idx + 1)

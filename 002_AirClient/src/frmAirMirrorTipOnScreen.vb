@@ -40,9 +40,6 @@ Public Class frmAirMirrorTipOnScreen
     Private _msgState As PromptMessageState
 
     Public Sub SetPenetrate()
-        ' Reading Handle creates the native window if it does not exist yet, so the style calls
-        ' below act on a real window.
-        Debug.Assert(Handle = Handle)
         Dim oldGWL_EXSTYLE As Integer = 0
         ' The current extended style is read and ORed rather than overwritten, so bits already set
         ' on the window stay set.
@@ -80,7 +77,6 @@ Public Class frmAirMirrorTipOnScreen
     ''' extended window style.
     ''' </summary>
     Private Const GWL_EXSTYLE As Integer = &HFFFFFFEC
-    'Fields
     Private Const WS_EX_TRANSPARENT As Integer = &H20
     Private Const LWA_ALPHA As Integer = &H2
     ''' <summary>

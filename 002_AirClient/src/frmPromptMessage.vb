@@ -113,7 +113,7 @@ Public Class frmPromptMessage
 
 
     ''' <summary>
-    ''' Setting e.Cancel to True here keeps the bar open instead of closing it.
+    ''' Does not call the base, so no Closing event is raised.
     ''' </summary>
     Protected Overrides Sub OnClosing(e As CancelEventArgs)
     End Sub

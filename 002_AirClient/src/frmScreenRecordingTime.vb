@@ -64,7 +64,7 @@ Public Class frmScreenRecordingTime
     End Sub
 
     ''' <summary>
-    ''' Setting e.Cancel to True keeps this window open; otherwise the close goes ahead.
+    ''' Does not call the base, so no Closing event is raised.
     ''' </summary>
     Protected Overrides Sub OnClosing(ByVal e As System.ComponentModel.CancelEventArgs)
     End Sub

@@ -6,7 +6,7 @@ Public Class frmUSBHowAuthorization
     Public Sub New()
         InitializeComponent()
         Me.Icon = ResourcesText.quamevik_logo
-        ' Maximize and minimize boxes are turned off, so only the size above applies.
+        ' Maximize and minimize boxes are turned off, so only the size below applies.
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Width = 480

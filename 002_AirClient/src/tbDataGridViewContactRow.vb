@@ -397,7 +397,7 @@ Public Class tbDataGridViewContactRow : Inherits tbProcessRow
 #Region "渲染"
 
     Protected Overrides Sub Paint(graphics As Graphics, clipBounds As Rectangle, rowBounds As Rectangle, rowIndex As Integer, rowState As DataGridViewElementStates, isFirstDisplayedRow As Boolean, isLastVisibleRow As Boolean)
-        ' The base row does all the drawing. Extra painting belongs after this call so it
+        ' The base row draws first. Extra painting belongs after this call so it
         ' lands on top of the base output.
         MyBase.Paint(graphics, clipBounds, rowBounds, rowIndex, rowState, isFirstDisplayedRow, isLastVisibleRow)
         Dim fnt As Font = If(Me.mTitleFont, Me.DataGridView.Font)

@@ -35,7 +35,7 @@ Public Class ucPageControl
     End Sub
 
     Private Sub GotoPage(ByVal label As LinkLabel)
-        ' The Tag holds the page number as text, e.g. Tag "3" gives page 3; a Tag that is not a
+        ' The Tag holds the page number, e.g. Tag 3 gives page 3; a Tag that is not a
         ' whole number throws.
         Me.CurrentPage = Integer.Parse(label.Tag.ToString())
         Me.CurrentPageChanged()
